@@ -1,0 +1,57 @@
+Partial Class frmAlignKF510_b
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAlarm_b As System.Windows.Forms.TextBox
+    Friend WithEvents txtRSSI_b As System.Windows.Forms.TextBox
+    Friend WithEvents Label938 As System.Windows.Forms.Label
+    Friend WithEvents Label939 As System.Windows.Forms.Label
+    Friend WithEvents Label940 As System.Windows.Forms.Label
+    Friend WithEvents udMuteRSSIHigh_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udMuteRSSILow_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblToneDecode_b As System.Windows.Forms.Label
+    Friend WithEvents cboCTCSS_b As System.Windows.Forms.ComboBox
+    Friend WithEvents Label943 As System.Windows.Forms.Label
+    Friend WithEvents Label946 As System.Windows.Forms.Label
+    Friend WithEvents Label947 As System.Windows.Forms.Label
+    Friend WithEvents Label948 As System.Windows.Forms.Label
+    Friend WithEvents Label949 As System.Windows.Forms.Label
+    Friend WithEvents Label950 As System.Windows.Forms.Label
+    Friend WithEvents udSet4_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udSet5_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udSet3_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udSet2_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udSet1_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents udSet0_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmdRXLineAFEnable_b As System.Windows.Forms.Button
+    Friend WithEvents cmdAFLock_b As System.Windows.Forms.Button
+    Friend WithEvents cmdTT_b As System.Windows.Forms.Button
+    Friend WithEvents cmdModOff_b As System.Windows.Forms.Button
+    Friend WithEvents udChannel_b As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmdCTCSS_b As System.Windows.Forms.Button
+    Friend WithEvents cmdTonesOff_b As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSK0_b As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSK1_b As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSKBr_b As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSKOff_b As System.Windows.Forms.Button
+    Friend WithEvents cmdTXOff_b As System.Windows.Forms.Button
+    Friend WithEvents cmdTXOn_b As System.Windows.Forms.Button
+    Friend WithEvents cmdExitServiceMode_b As System.Windows.Forms.Button
+    Friend WithEvents cmdEnterService_b As System.Windows.Forms.Button
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdWriteTuneToDisk As System.Windows.Forms.Button
+    Friend WithEvents cmdReadTuneFromDisk As System.Windows.Forms.Button
+    Friend WithEvents cmdWriteTuneToRadio As System.Windows.Forms.Button
+    Friend WithEvents cmdReadTuneFromRadio As System.Windows.Forms.Button
+    Friend WithEvents udNow As System.Windows.Forms.NumericUpDown
+    Friend WithEvents fl As MstGrid.grdView
+    Friend WithEvents cmdTest As System.Windows.Forms.Button
+    Friend WithEvents cmdEOT As System.Windows.Forms.Button
+    Friend WithEvents Beacon1 As System.Windows.Forms.Button
+    Friend WithEvents cmdBeacon0 As System.Windows.Forms.Button
+    Friend WithEvents cmdLowLevelTones As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdStopTones As System.Windows.Forms.Button
+    Friend WithEvents udLowDev As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents udHiDev As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+End Class

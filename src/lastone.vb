@@ -1,0 +1,124 @@
+Module lastone
+    Public Sub LoadLastOne(ByVal LoadProduct As Boolean)
+        Dim FileNo As Integer
+        Try
+            ' The product is marked loaded even when no saved file exists.
+            If LoadProduct Then ProductLoaded(Product) = True
+            Select Case Product
+                Case ProductType.KM3000 '4 km3000 uhf
+                    If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.3cp") Then
+                        FileNo = FreeFile()
+                        FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.3cp", OpenMode.Binary)
+                        EE3 = ""
+                        EE3 = EE3.PadRight(65536, CChar("0"))
+                        ' Only the text up to the first line break is read.
+                        EE3 = LineInput(FileNo) 'Read the first line of the file into a variable.
+                        ' Forces exactly 65536 characters. A 100-character line gives the line
+                        ' followed by 65436 "0" characters, and a 70000-character line keeps only
+                        ' its last 65536.
+                        EE3 = Right(EE3 & EE3.PadRight(65536, CChar("0")), 65536)
+                        FileClose(FileNo)
+                        frmProgKM3000.UnPackEE3(True)
+                    End If
+                Case ProductType.KM4000 ' 3- km4000 =
+                    If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.4cp") Then
+                        FileNo = FreeFile()
+                        FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.4cp", OpenMode.Binary)
+                        EE4 = ""
+                        ' Nothing pads this one, so EE4 is as long as the line read.
+                        EE4 = LineInput(FileNo) 'Read the first line of the file into a variable.
+                        FileClose(FileNo)
+                        frmProgKM4000.UnpackEE42()
+                    End If
+                Case ProductType.KF510b ' 2- kf510
+                    If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.5cx") Then
+                        FileNo = FreeFile()
+                        FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.5cx", OpenMode.Binary)
+                        EE5X = ""
+                        EE5X = EE5X.PadRight(8192, CChar("0"))
+                        ' The Mid statement replaces at most 4096 characters from the start, fewer
+                        ' if the line is shorter, and the rest of the 8192 stays "0". A
+                        ' 2304-character line fills positions 1 to 2304.
+                        Mid(EE5X, 1, 4096) = LineInput(FileNo) 'Read the first line of the file into a variable.
+                        FileClose(FileNo)
+                    End If
+                Case ProductType.KF510n '1-kf510n
+                    If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.kfp") Then
+                        FileNo = FreeFile()
+                        EE5N = ""
+                        FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.kfp", OpenMode.Binary)
+                        EE5N = EE5N.PadRight(8192, CChar("0"))
+                        Mid(EE5N, 1, 4096) = LineInput(FileNo) 'Read the first line of the file into a variable.
+                        FileClose(FileNo)
+                    End If
+            End Select
+        Catch
+            ' Read errors are dropped without logging, leaving the buffer as far as it got.
+            Err.Clear()
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The parameter hides the module-level Product, so the Select uses the value passed in.
+    ''' </summary>
+    Public Sub SaveLastOne(ByVal Product As Integer)
+        Dim FileNo As Integer
+        LoadingLast = True
+
+        'saves the last programmed item to a file
+        Select Case Product
+            Case ProductType.KM3000
+                ' Packing comes first so the file holds the current form values.
+                frmProgKM3000.PackEE3()
+                FileNo = FreeFile()
+                FileNo = FreeFile()
+                FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.3cp", OpenMode.Binary)
+
+                FilePut(FileNo, EE3)
+                FileClose(FileNo)
+            Case ProductType.KM4000 ' 3- km4000 =
+                frmProgKM4000.PackEE42()
+                FileNo = FreeFile()
+                FileNo = FreeFile()
+                FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.4cp", OpenMode.Binary)
+
+                FilePut(FileNo, EE4)
+                FileClose(FileNo)
+            Case ProductType.KF510b ' 2- kf510
+                frmProgKF510_b.PackEE5X()
+                FileNo = FreeFile()
+                FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.5cx", OpenMode.Binary)
+
+                ' Mid returns fewer than 8192 characters if EE5X is shorter.
+                FilePut(FileNo, Mid(EE5X, 1, 8192))
+                FileClose(FileNo)
+            Case ProductType.KF510n '1-kf510n
+                frmProgKF510_n.PackEE5N()
+                FileNo = FreeFile()
+                FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.kfp", OpenMode.Binary)
+
+                ' Only the first 2304 characters are saved, or the whole string if it is shorter.
+                FilePut(FileNo, Mid(EE5N, 1, 2304))
+                FileClose(FileNo)
+        End Select
+        LoadingLast = False
+    End Sub
+    Public Sub LoadAll()
+        'Loads the last programmed file for all products
+        frmProgKM3000.KM3000Startup()
+        ' Product must be set before each LoadLastOne, which picks the file by the module-level
+        ' Product. Each Startup runs first, so the saved image lands on top of the startup state.
+        ' Afterwards Product stays KF510n.
+        Product = ProductType.KM3000
+        LoadLastOne(True)
+        frmProgKM4000.KM4000Startup()
+        Product = ProductType.KM4000
+        LoadLastOne(True)
+        frmProgKF510_b.KF510BStartup()
+        Product = ProductType.KF510b
+        LoadLastOne(True)
+        frmProgKF510_n.KF510NStartup()
+        Product = ProductType.KF510n
+        LoadLastOne(True)
+    End Sub
+
+End Module
