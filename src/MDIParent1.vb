@@ -212,10 +212,10 @@ Public Class MDIParent1
             ComNames = SerialPort.GetPortNames
             For Each CurrentPort In ComNames
                 cboSerialPort.Items.Add(CurrentPort)
-                ' Strips the three-letter "COM" prefix, so "COM12" gives "12". ComArray is filled
+                ' Takes the name's trailing number, so "COM12" or "/dev/ttyUSB12" gives "12". ComArray is filled
                 ' in the same order as the combo items, so a combo index is also a ComArray index.
                 ' i starts at 0 because a local Integer begins at zero.
-                vars.ComArray(i) = Microsoft.VisualBasic.Right(CurrentPort, Len(CurrentPort) - 3)
+                vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(CurrentPort, "\d+$").Value)
                 If vars.ComArray(i) = vars.LastPort Then
                     LastPortIs = i
                 End If
@@ -361,7 +361,7 @@ Public Class MDIParent1
                     cboSerialPort.Items.Add(Currently)
                     ' i is a fresh local starting at 0, so this rescan refills ComArray from index
                     ' 0 to match the cleared combo list.
-                    vars.ComArray(i) = Microsoft.VisualBasic.Right(Currently, Len(Currently) - 3)
+                    vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(Currently, "\d+$").Value)
                     'this array is zero based and starts from the first detected COMX number.
                     If vars.ComArray(i) = vars.LastPort Then
                         LastPortIs = i
@@ -459,8 +459,8 @@ Public Class MDIParent1
         'wrapper for the serial stuff, so it is easier to make the change later to a different method.
         Dim tx As String
         Try
-            ' Every command is framed by vars.StX and vars.EtX before being written.
-            tx = vars.StX & Cmd & vars.EtX
+            ' Every command is framed by STX and ETX before being written.
+            tx = Chr(vars.STX) & Cmd & Chr(vars.ETX)
             WriteToSerial(tx)
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -477,15 +477,14 @@ Public Class MDIParent1
                 If vars.Loggit = True Then
                     LogFile(vars.Timing / 10 & " WriteToSerial " & Text)
                 End If
-                ' The bytes go out through Encoding.Default, the system ANSI code page.
-                ' MSComm_OnComm decodes with the same encoding, so characters map to the same byte
-                ' values both ways.
-                MSComm.Output = System.Text.Encoding.Default.GetBytes(Text)
-                ' Only the first StX and first EtX are swapped for "<" and ">", and only in this
+                ' The bytes go out through the ANSI code page 1252. MSComm_OnComm decodes with the
+                ' same encoding, so characters map to the same byte values both ways.
+                MSComm.Output = System.Text.Encoding.GetEncoding(1252).GetBytes(Text)
+                ' Only the first STX and first ETX are swapped for "<" and ">", and only in this
                 ' display copy. The bytes already sent keep the control characters.
-                i = InStr(Text, vars.StX, vbBinaryCompare)
+                i = InStr(Text, Chr(vars.STX), vbBinaryCompare)
                 If i > 0 Then Mid(Text, i, 1) = "<"
-                i = InStr(Text, vars.EtX, vbBinaryCompare)
+                i = InStr(Text, Chr(vars.ETX), vbBinaryCompare)
                 If i > 0 Then Mid(Text, i, 1) = ">"
                 ' Align mode (2) does not echo outgoing text to txtOut.
                 If vars.Mode <> 2 Then
@@ -710,7 +709,7 @@ Public Class MDIParent1
                 ' Only receive events are passed on; other CommEvent values are ignored. The
                 ' designer sets InputLen to 0, so Input returns everything buffered, and one frame
                 ' may arrive split across several events.
-                ReceivedData(System.Text.Encoding.Default.GetString(MSComm.Input))
+                ReceivedData(System.Text.Encoding.GetEncoding(1252).GetString(MSComm.Input))
             End If
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -767,11 +766,11 @@ Public Class MDIParent1
                     OpenACommPort()
                     ' If MAX_SER matches none of the three constants, the transfer stays at 4800.
                     Select Case vars.MAX_SER
-                        Case vars.MAX_SER_19200
+                        Case vars.MAX_19200
                             cmd19200_Click()
-                        Case vars.MAX_SER_38400
+                        Case vars.MAX_38400
                             cmd38400_Click()
-                        Case vars.MAX_SER_57600
+                        Case vars.MAX_57600
                             cmd57600_Click()
                     End Select
                     vars.Retry = 0
@@ -805,11 +804,11 @@ Public Class MDIParent1
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     Select Case vars.MAX_SER
-                        Case vars.MAX_SER_19200
+                        Case vars.MAX_19200
                             cmd19200_Click()
-                        Case vars.MAX_SER_38400
+                        Case vars.MAX_38400
                             cmd38400_Click()
-                        Case vars.MAX_SER_57600
+                        Case vars.MAX_57600
                             cmd57600_Click()
                     End Select
                     vars.Retry = 0
@@ -923,11 +922,11 @@ Public Class MDIParent1
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     Select Case vars.MAX_SER
-                        Case vars.MAX_SER_19200
+                        Case vars.MAX_19200
                             cmd19200_Click()
-                        Case vars.MAX_SER_38400
+                        Case vars.MAX_38400
                             cmd38400_Click()
-                        Case vars.MAX_SER_57600
+                        Case vars.MAX_57600
                             cmd57600_Click()
                     End Select
                     vars.Retry = 0
@@ -951,11 +950,11 @@ Public Class MDIParent1
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     Select Case vars.MAX_SER
-                        Case vars.MAX_SER_19200
+                        Case vars.MAX_19200
                             cmd19200_Click()
-                        Case vars.MAX_SER_38400
+                        Case vars.MAX_38400
                             cmd38400_Click()
-                        Case vars.MAX_SER_57600
+                        Case vars.MAX_57600
                             cmd57600_Click()
                     End Select
                     vars.Retry = 0
@@ -1091,7 +1090,7 @@ Public Class MDIParent1
         Try
             ' Leaving despatcher mode stops its connected and ping timers and resets the
             ' connection state before the new mode opens.
-            If vars.Mode = vars.Despatcher Then
+            If vars.Mode = OperationMode.Desp Then
                 frmDesp.tmrConnected.Enabled = False
                 frmDesp.tmrPing.Enabled = False
                 vars.DespCount = 0
@@ -1129,7 +1128,7 @@ Public Class MDIParent1
 
     Private Sub AlignToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlignToolStripMenuItem.Click
         Try
-            If vars.Mode = vars.Despatcher Then
+            If vars.Mode = OperationMode.Desp Then
                 frmDesp.tmrConnected.Enabled = False
                 frmDesp.tmrPing.Enabled = False
                 vars.DespCount = 0
@@ -1182,7 +1181,7 @@ Public Class MDIParent1
 
     Private Sub FlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlashToolStripMenuItem.Click
         Try
-            If vars.Mode = vars.Despatcher Then
+            If vars.Mode = OperationMode.Desp Then
                 frmDesp.tmrConnected.Enabled = False
                 frmDesp.tmrPing.Enabled = False
                 vars.DespCount = 0

@@ -43,7 +43,7 @@ Partial Public Class frmAlignKF510_b
                     MDIParent1.WriteToSerial(TxString)
                     ' The outgoing log keeps only the last 60 characters. It shows the bare
                     ' command without the framing characters.
-                    MDIParent1.txtOut.Text = Right(MDIParent1.txtOut.Text & ServCommand, 60)
+                    MDIParent1.txtOut.Text = Microsoft.VisualBasic.Right(MDIParent1.txtOut.Text & ServCommand, 60)
                 End If
             End If
             ServCommand = ""
@@ -59,13 +59,13 @@ Partial Public Class frmAlignKF510_b
 
             '-----------------------------------------
             'Add copy of data received to txtIN
-            If Left(Serv, 1) <> "L" Then MDIParent1.txtIn.Text = Right(MDIParent1.txtIn.Text & Serv, 60)
+            If Microsoft.VisualBasic.Left(Serv, 1) <> "L" Then MDIParent1.txtIn.Text = Microsoft.VisualBasic.Right(MDIParent1.txtIn.Text & Serv, 60)
 
             '-----------------------------------------
-            Select Case (Left(Serv, 1))
+            Select Case (Microsoft.VisualBasic.Left(Serv, 1))
                 Case "Q"
                     'VERSION NUMBER
-                    txtVersion_b.Text = Right(Serv, Len(Serv) - 1)
+                    txtVersion_b.Text = Microsoft.VisualBasic.Right(Serv, Len(Serv) - 1)
                 Case "C"
                     'Close *Analog sucks if active!
                 Case "D"
@@ -202,6 +202,9 @@ Partial Public Class frmAlignKF510_b
                     SendIt()
                 Case "3"
                     'Set Channel and feedback RSSI 
+                Case "u"
+                    'RX tune table reply to "uRbb"
+                    DecodeTune_b()
             End Select
 
         Catch ex As Exception
@@ -321,7 +324,7 @@ Partial Public Class frmAlignKF510_b
     Private Sub cmdCTCSS_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCTCSS_b.Click
         Try
             ' The selected index is sent as two hex digits, so index 10 sends "K10A".
-            ServCommand = "K1" & Right("00" & Hex(cboCTCSS_b.SelectedIndex), 2)
+            ServCommand = "K1" & Microsoft.VisualBasic.Right("00" & Hex(cboCTCSS_b.SelectedIndex), 2)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -331,7 +334,7 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdDCS_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDCS_b.Click
         Try
-            ServCommand = "K2" & Right("00" & Hex(cboDCS_b.SelectedIndex), 2)
+            ServCommand = "K2" & Microsoft.VisualBasic.Right("00" & Hex(cboDCS_b.SelectedIndex), 2)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -341,13 +344,16 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdSelcall_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            ServCommand = "K1" & Right("00" & Hex(cboDCS_b.SelectedIndex), 2)
+            ServCommand = "K1" & Microsoft.VisualBasic.Right("00" & Hex(cboDCS_b.SelectedIndex), 2)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
         End Try
     End Sub
+
+    ' On/off state of each toggle button below, all off when the form is created.
+    Private f, g, h, i, j, k, l As Boolean
 
     Private Sub cmdModOff_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModOff_b.Click
         ' Each toggle flag is True after its second command has been sent. The next click sends
@@ -492,7 +498,7 @@ Partial Public Class frmAlignKF510_b
     Private Sub cmdB_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdB_b.Click
         Try
             ' The channel is sent as four zero-padded decimal digits, so 7 sends "B0007".
-            ServCommand = "B" & Right("0000" & udChannel_b.Value, 4)
+            ServCommand = "B" & Microsoft.VisualBasic.Right("0000" & udChannel_b.Value, 4)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -505,7 +511,7 @@ Partial Public Class frmAlignKF510_b
             ' Until AmLoaded is set, value changes made while the form loads are not sent to the
             ' radio.
             If AmLoaded = False Then Exit Sub
-            ServCommand = "B" & Right("0000" & udChannel_b.Value, 4)
+            ServCommand = "B" & Microsoft.VisualBasic.Right("0000" & udChannel_b.Value, 4)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")

@@ -273,13 +273,15 @@ Partial Public Class frmAlignKF510_b
         End Try
     End Sub
 
-    Private Sub chkLev_b_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLev0_b.CheckedChanged
+    Private Sub chkLev_b_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLev0_b.CheckedChanged, chkLev1_b.CheckedChanged, chkLev4_b.CheckedChanged, chkLev5_b.CheckedChanged, _
+                                                                                                                chkLev8_b.CheckedChanged, chkLev9_b.CheckedChanged, chkLev12_b.CheckedChanged, chkLev13_b.CheckedChanged
 
         Try
             Dim state As String
             Dim ChkState As Integer
             Dim Kode As Integer
             If vars.AmLoaded = False Then Exit Sub
+            If vars.InhUDLev Then Exit Sub
             ' A checked box converts to -1, not 1, so the test is against zero.
             ChkState = CType(sender, CheckBox).Checked
             Kode = CType(sender, CheckBox).Tag
@@ -538,7 +540,7 @@ Partial Public Class frmAlignKF510_b
                     maxi = vars.KF510Tune(x - 1, 31)
 
                     For y = 1 To maxi
-                        .Cell(x, y + 2).Text = vars.KF510Tune(x, y)
+                        .Cell(x, y + 2).Text = vars.KF510Tune(x - 1, y)
                     Next
 
                 Next
@@ -551,7 +553,7 @@ Partial Public Class frmAlignKF510_b
         End Try
     End Sub
 
-    Private Sub fl_CellClick(ByVal sender As System.Object, ByVal e As MstGrid.CellEventArgs)
+    Private Sub fl_CellClick(ByVal sender As System.Object, ByVal e As MstGrid.CellEventArgs) Handles fl.CellClick
 
         Dim row As Integer, col As Integer
         Dim pat As Integer, maxi As Integer
@@ -570,7 +572,7 @@ Partial Public Class frmAlignKF510_b
             With fl
                 .AutoRedraw = False
                 'Clear current gridview
-                For i = 1 To 31
+                For i = 1 To .ColCount - 3
                     .Cell(0, i + 2).Text = ""
                 Next
                 'Change pattern  up down row only
@@ -594,7 +596,7 @@ Partial Public Class frmAlignKF510_b
         Try
             ' This requests tables 0 to 11 as "uR00" to "uR0B", 50 ms apart. The UI thread is held
             ' for about 600 ms.
-            For k = 0 To 11
+            For k As Integer = 0 To 11
                 vars.ServCommand = "uR" & Microsoft.VisualBasic.Right("00" & Hex(k), 2)
                 SendIt()
                 System.Threading.Thread.Sleep(50)

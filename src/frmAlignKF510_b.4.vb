@@ -7,10 +7,10 @@ Partial Public Class frmAlignKF510_b
             Dim j As Integer
             Dim s As String
             For band = 0 To 11
-                ' Each band's command body starts with KF510Tune(0, band) as 4 hex digits, then 30
+                ' Each band's command body starts with KF510Tune(band, 0) as 4 hex digits, then 30
                 ' entries at 2 hex digits each, 64 characters in all. Right() keeps only the low
                 ' digits, so 300 becomes "012C" here but "2C" below.
-                s = Microsoft.VisualBasic.Right("0000" & Trim$(Hex$(CInt(KF510Tune(0, band)))), 4)
+                s = Microsoft.VisualBasic.Right("0000" & Trim$(Hex$(CInt(KF510Tune(band, 0)))), 4)
                 For j = 1 To 30
                     s = s & Microsoft.VisualBasic.Right("00" & Trim$(Hex$(CInt(KF510Tune(band, j)))), 2)
                 Next j
@@ -67,18 +67,69 @@ Partial Public Class frmAlignKF510_b
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reads KF510rRXTune.dat, as cmdWriteTuneToDisk_Click writes it (12 bands of 32 values), into
+    ''' KF510Tune. When the file is missing or short, what was read so far is kept.
+    ''' </summary>
+    Public Sub ReadKF510TuneFromDisk()
+        Dim FileNumber As Integer
+        Dim band As Integer
+        Dim j As Integer
+        Dim s As String
+        Try
+            FileNumber = FreeFile()
+            FileOpen(FileNumber, My.Application.Info.DirectoryPath & "\" & "KF510rRXTune.dat", OpenMode.Input)
+            For band = 0 To 11
+                For j = 0 To 31
+                    s = ""
+                    Input(FileNumber, s)
+                    KF510Tune(band, j) = s
+                Next j
+            Next band
+            FileClose(FileNumber)
+        Catch
+            Err.Clear()
+            FileClose(FileNumber)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Decodes the reply to "uRbb": "uR", the band as 2 hex digits, then the body in the layout
+    ''' cmdWriteTuneToRadio_Click sends (base as 4 hex digits, 30 entries at 2 hex digits each), into
+    ''' KF510Tune(band, 0 to 30) and the grid. A band with no entry count yet (column 31, normally
+    ''' from KF510rRXTune.dat) shows as many entries as the grid has columns for.
+    ''' </summary>
+    Public Sub DecodeTune_b()
+        Dim band As Integer
+        Dim j As Integer
+        Try
+            If Mid(Serv, 2, 1) <> "R" Or Len(Serv) < 68 Then Exit Sub
+            band = Val("&h" & Mid(Serv, 3, 2))
+            If band > 11 Then Exit Sub
+            KF510Tune(band, 0) = CStr(Val("&h" & Mid(Serv, 5, 4)))
+            For j = 1 To 30
+                KF510Tune(band, j) = CStr(Val("&h" & Mid(Serv, 7 + j * 2, 2)))
+            Next j
+            If Val(KF510Tune(band, 31)) <= 0 Then KF510Tune(band, 31) = CStr(fl.ColCount - 3)
+            CopyKF510TunetoFL()
+        Catch ex As Exception
+            GetExceptionInfo(ex, "")
+            Err.Clear()
+        End Try
+    End Sub
+
     Public Sub CopyFlToKF510Tune()
 
         Try
             With fl
                 For band = 1 To 12
                     Dim LastElem As Integer
-                    ' Column 31 of the row above holds how many entries this row uses. Zero or
-                    ' less copies nothing.
+                    ' Grid row band shows table row band - 1, whose column 31 holds how many
+                    ' entries it uses. Zero or less copies nothing.
                     LastElem = KF510Tune(band - 1, 31)
-                    For j = 1 To LastElem
+                    For j As Integer = 1 To LastElem
                         ' Table column j is shown in grid column j+2.
-                        KF510Tune(band, j) = .Cell(band, j + 2).Text
+                        KF510Tune(band - 1, j) = .Cell(band, j + 2).Text
                     Next
                 Next
 
@@ -97,8 +148,8 @@ Partial Public Class frmAlignKF510_b
                 For band = 1 To 12
                     Dim LastElem As Integer
                     LastElem = KF510Tune(band - 1, 31)
-                    For j = 1 To LastElem
-                        .Cell(band, j + 2).Text = KF510Tune(band, j)
+                    For j As Integer = 1 To LastElem
+                        .Cell(band, j + 2).Text = KF510Tune(band - 1, j)
                     Next
                 Next
                 .AutoRedraw = True

@@ -3,6 +3,59 @@ Option Explicit On
 Partial Public Class frmAlignKM4000
     Inherits System.Windows.Forms.Form
 
+    Private Sub frmAlignKM4000_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
+            Call formShow()
+        Catch ex As Exception
+            Call GetExceptionInfo(ex, "")
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The form fills the parent's width, stands 100 pixels shorter than it, and sits 30 pixels
+    ''' from the top.
+    ''' </summary>
+    Public Sub formShow()
+        Try
+            Location = New Point(0, 30)
+            Width = MDIParent1.Width
+            Height = MDIParent1.Height - 100
+            Show()
+            Visible = True
+
+            Call SetupAlign4000()
+
+        Catch ex As Exception
+            Call GetExceptionInfo(ex, "")
+            Err.Clear()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the starting items of the combo boxes. Loading is held True meanwhile, so their
+    ''' SelectedIndexChanged handlers send nothing to the radio and leave the port alone.
+    ''' </summary>
+    Public Sub SetupAlign4000()
+        Try
+            Loading = True
+
+            cboAlignBand_4.SelectedIndex = 0
+            ' 4800, the speed the Align menu opens the port at.
+            cboComSpeed_4.SelectedIndex = 2
+            cboTXPwr_4.SelectedIndex = 0
+            cboTones_4.SelectedIndex = 0
+            cboCTCSS_4.SelectedIndex = 0
+            cboDCS_4.SelectedIndex = 0
+
+        Catch ex As Exception
+            Call GetExceptionInfo(ex, "")
+            Err.Clear()
+        Finally
+            Loading = False
+        End Try
+    End Sub
+
     Public Sub DecodeService_4()
         Try
             Dim rt As String
@@ -282,13 +335,14 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub tmrTimerCount_4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrTimerCount_4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTimerCount_4.Tick
         Try
             ' Counts down one unit per tick and sends the stop command "D" at zero or below. With
             ' the 1000 ms interval set in SendIt, the 30 units from cmdC_4_Click last 30 seconds.
             If vars.Interval <= 0 Then
                 vars.ServCommand = "D"
                 tmrTXTimer.Enabled = False
+                tmrTimerCount_4.Enabled = False
                 gbTxTimer_4.Text = "TX Timer"
                 chkTimer_4.Visible = True
                 SendIt_4()
@@ -310,11 +364,12 @@ Partial Public Class frmAlignKM4000
     ''' Backstop after tmrTXTimer's 30000 ms. It zeroes the countdown and sends "D" even if the
     ''' count has not reached zero.
     ''' </summary>
-    Private Sub tmrTXTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrTXTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTXTimer.Tick
         Try
             vars.Interval = 0
             vars.ServCommand = "D"
             tmrTXTimer.Enabled = False
+            tmrTimerCount_4.Enabled = False
             gbTxTimer_4.Text = "TX Timer"
             chkTimer_4.Visible = True
             SendIt_4()
@@ -368,17 +423,16 @@ Partial Public Class frmAlignKM4000
             If Strings.Left(vars.ServCommand, 1) = "C" Then OutputString = ""
             ' As in SendIt_4, the countdown starts only when tmrTXTimer is already running, which
             ' cmdC_4_Click arranges before calling this.
-            If chkTXTimer_4.Checked Then
+            If chkTimer_4.Checked Then
                 If tmrTXTimer.Enabled = True Then
                     tmrTimerCount_4.Enabled = True
                     tmrTXTimer.Interval = 30000
                     tmrTimerCount_4.Interval = 1000
-                    lblTXTime_4.Visible = True
-                    lblTXTime_4.Text = "TX Time - " & vars.Interval
-                    chkTXTimer_4.Visible = False
+                    gbTxTimer_4.Text = "TX Timer - " & vars.Interval
+                    chkTimer_4.Visible = False
                 End If
             Else        'timer is off
-                chkTXTimer_4.Enabled = False
+                tmrTXTimer.Enabled = False
             End If
 
             OutputString = Chr(vars.SSM) & vars.ServCommand & Chr(vars.ESM)
@@ -420,7 +474,7 @@ Partial Public Class frmAlignKM4000
     ''' the channel padded to four characters (7 becomes "B0007"). RSSI polling then runs every
     ''' second.
     ''' </summary>
-    Private Sub cmdA_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdA_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdA_4.Click
         Try
             ClearButtons()
             vars.ServCommand = "A"
@@ -454,7 +508,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdX_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdX_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdX_4.Click
         Try
             ClearButtons()
             vars.ServCommand = "X"
@@ -468,7 +522,7 @@ Partial Public Class frmAlignKM4000
     End Sub
 
 
-    Private Sub cmdC_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdC_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdC_4.Click
         Try
             ' tmrTXTimer and the 30-unit count must be set before SendIt, because SendIt starts
             ' the per-second countdown only when tmrTXTimer is already enabled.
@@ -489,13 +543,14 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdD_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdD_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD_4.Click
         Try
             vars.ServCommand = "D"
             ' Disabled before sending, so SendIt does not start a new countdown for the stop
             ' command.
             tmrTXTimer.Enabled = False
-            lblTXTime_4.Visible = False
+            tmrTimerCount_4.Enabled = False
+            gbTxTimer_4.Text = "TX Timer"
             chkTimer_4.Visible = True
             SendIt()
         Catch ex As Exception

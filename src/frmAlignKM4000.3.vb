@@ -1,7 +1,7 @@
 Partial Public Class frmAlignKM4000
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdG_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdG_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdG_4.Click
         Try
             ServCommand = "G"
             ' The TX timer is armed for 30 seconds before the command is sent. Its Tick handler is
@@ -16,7 +16,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmd1_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd1_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd1_4.Click
         Try
             ServCommand = "0"
             tmrTXTimer.Interval = 30000
@@ -30,7 +30,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmd0_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmd0_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd0_4.Click
         Try
             ServCommand = "1"
             tmrTXTimer.Interval = 30000
@@ -45,7 +45,7 @@ Partial Public Class frmAlignKM4000
 
     End Sub
 
-    Private Sub cmdM_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdM_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdM_4.Click
         Try
             ' When the rear PTT box is checked, the lowercase command is sent instead of "M".
             If chkRearPTT_4.Checked = False Then
@@ -64,7 +64,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdCTCSS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdCTCSS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCTCSS_4.Click
         Try
             ' A SelectedIndex of -1 becomes Hex "FFFFFFFF", and the last two characters give "FF".
             ServCommand = "NC" + Microsoft.VisualBasic.Right("00" + Hex(cboCTCSS_4.SelectedIndex), 2)
@@ -78,7 +78,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdDCS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDCS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDCS_4.Click
         Try
             ServCommand = "ND" + Microsoft.VisualBasic.Right("00" + Hex(cboDCS_4.SelectedIndex), 2)
             tmrTXTimer.Interval = 30000
@@ -91,7 +91,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdDecodeOff_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDecodeOff_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDecodeOff_4.Click
         Try
             ServCommand = "ON"
             lblToneDecode_4.Text = "Mode - Open"
@@ -107,7 +107,7 @@ Partial Public Class frmAlignKM4000
     End Sub
 
 
-    Private Sub cmdDecodeDCS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDecodeDCS_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDecodeDCS_4.Click
         Try
             ServCommand = "OD" + Microsoft.VisualBasic.Right("00" + Hex(cboDCS_4.SelectedIndex), 2)
             SendIt()
@@ -121,7 +121,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdCTCSSDecode_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdCTCSSDecode_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCTCSSDecode_4.Click
         Try
             ServCommand = "OC" + Microsoft.VisualBasic.Right("00" + Hex(cboCTCSS_4.SelectedIndex), 2)
             SendIt()
@@ -133,7 +133,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdB_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdB_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdB_4.Click
         Try
             ' The channel is zero-padded to four digits, so 7 becomes "B0007". Only the last four
             ' digits survive, so 12345 becomes "2345".
@@ -145,7 +145,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub udChannel_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub udChannel_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles udChannel_4.ValueChanged
         Try
             ' While InhibitPot is set, value changes only update the control and send nothing.
             If InhibitPot = True Then Exit Sub
@@ -159,7 +159,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdSendTones_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdSendTones_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSendTones_4.Click
         Try
             ServCommand = "T" + Microsoft.VisualBasic.Right("00" + Hex(cboTones_4.SelectedIndex), 2)
             SendIt()
@@ -169,7 +169,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdDisplayTest_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdDisplayTest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDisplayTest.Click
         Try
             ServCommand = "F1"
             ' The display test runs for 5 seconds. The tick sends F0 and restores the button
@@ -184,7 +184,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cboAlignBand_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboAlignBand_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAlignBand_4.SelectedIndexChanged
         Try
             ' Loading stops the band command from being sent while the list is filled during
             ' setup.
@@ -207,9 +207,9 @@ Partial Public Class frmAlignKM4000
 
     End Sub
 
-    Private Sub cboComSpeed_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboComSpeed_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboComSpeed_4.SelectedIndexChanged
         Try
-
+            If Loading = True Then Exit Sub
             ' Any index outside 0 to 7 leaves ComSpeed unchanged, but the port is reopened anyway.
             Select Case cboComSpeed_4.SelectedIndex
                 Case 0
@@ -238,7 +238,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdSave_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave_4.Click
         Try
 
             ' Calibration bytes go to addresses 24 to 31 (hex 18 to 1F): TX0 to TX3 at 24 to 27,
@@ -275,7 +275,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub udProd_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub udProd_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles udProd0_4.ValueChanged, udProd1_4.ValueChanged, udProd2_4.ValueChanged, udProd3_4.ValueChanged, udProd4_4.ValueChanged, udProd5_4.ValueChanged, udProd6_4.ValueChanged, udProd7_4.ValueChanged, udProd8_4.ValueChanged, udProd9_4.ValueChanged, udProd10_4.ValueChanged, udProd11_4.ValueChanged, udProd12_4.ValueChanged, udProd13_4.ValueChanged, udProd14_4.ValueChanged, udProd15_4.ValueChanged, udProd16_4.ValueChanged, udProd17_4.ValueChanged, udProd18_4.ValueChanged, udProd19_4.ValueChanged, udProd20_4.ValueChanged, udProd21_4.ValueChanged, udProd22_4.ValueChanged, udProd23_4.ValueChanged, udProd24_4.ValueChanged, udProd25_4.ValueChanged, udProd26_4.ValueChanged
         Try
             Dim mValue As Integer
             Dim Address As Integer
@@ -305,7 +305,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdAlert_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdAlert_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAlert_4.Click
         Try
             If AlertState = False Then
                 ' The flag and caption are updated before the send. If SendIt throws, they still
@@ -325,7 +325,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdAux_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdAux_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAux_4.Click
         Try
             If AuxState = False Then
                 AuxState = True
@@ -343,7 +343,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdExtPwr_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdExtPwr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExtPwr.Click
         Try
 
             If ExtPowerState = False Then
@@ -362,7 +362,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdSet_4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdSet_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSet_4.Click
         ' This assignment sits outside the Try. Only the sends below are covered by the Catch.
         ServCommand = "A"
         Try
@@ -388,8 +388,10 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub udTXPwr_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub udTXPwr_4_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles udTXPwr_4.ValueChanged
         Try
+            ' As for the other up-downs, a value the radio's "8" reply puts here is not sent back.
+            If InhibitPot = True Then Exit Sub
             ' The value is cached per level so that switching levels can restore it into the
             ' up-down control.
             TXPower(cboTXPwr_4.SelectedIndex) = Val(Me.udTXPwr_4.Value)
@@ -405,7 +407,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub tmrRSSI_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tmrRSSI_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrRSSI.Tick
         Try
             ServCommand = "R"
             SendIt()
@@ -415,7 +417,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub tmrDisplayTest_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tmrDisplayTest_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisplayTest.Tick
         Try
             ServCommand = "F0"
             ' The timer is stopped before sending so that if SendIt throws, the tick still fires
@@ -430,8 +432,9 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cboTXPwr_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboTXPwr_4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTXPwr_4.SelectedIndexChanged
         Try
+            If Loading = True Then Exit Sub
             ' Assigning a different value raises udTXPwr_4_ValueChanged, which writes the cached
             ' value back to the radio. A SelectedIndex of -1 throws here and is caught.
             udTXPwr_4.Value = TXPower(cboTXPwr_4.SelectedIndex)
@@ -441,7 +444,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmdReformatFlash_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdReformatFlash_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdReformatFlash.Click
         Dim x As Integer
         ' Nothing is sent unless the user answers Yes. There is no Try here, so an exception from
         ' SendIt is not caught in this handler.

@@ -1264,7 +1264,7 @@ Partial Class frmAlignKM4000
         Me.udProd19_4.Name = "udProd19_4"
         Me.udProd19_4.Size = New System.Drawing.Size(49, 20)
         Me.udProd19_4.TabIndex = 32
-        Me.udProd19_4.Tag = "18"
+        Me.udProd19_4.Tag = "19"
         '
         'udProd18_4
         '
@@ -1273,7 +1273,7 @@ Partial Class frmAlignKM4000
         Me.udProd18_4.Name = "udProd18_4"
         Me.udProd18_4.Size = New System.Drawing.Size(49, 20)
         Me.udProd18_4.TabIndex = 31
-        Me.udProd18_4.Tag = "17"
+        Me.udProd18_4.Tag = "18"
         '
         'udProd17_4
         '

@@ -129,7 +129,8 @@ Module funcs
     End Sub
 
     ''' <summary>
-    ''' Routes each received character to the decoders for the current Mode and Product. Any other
+    ''' Routes each received character to the decoders for the current Mode and Product. Information
+    ''' mode (10) writes the radio as Program mode does, so its replies go the same way. Any other
     ''' mode drops the data.
     ''' </summary>
     Sub ReceivedData(ByVal Data As String)
@@ -144,7 +145,7 @@ Module funcs
             Select Case Mode
                 Case 7, 8, 9
                     DecodeIntelOld(COL)
-                Case 1
+                Case 1, 10
                     Select Case Product
                         Case 1
                             DecodeIntelOld(COL)

@@ -30,7 +30,7 @@ Module lastone
                         FileClose(FileNo)
                         frmProgKM4000.UnpackEE42()
                     End If
-                Case ProductType.KF510b ' 2- kf510
+                Case ProductType.KG510B ' 2- kf510
                     If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.5cx") Then
                         FileNo = FreeFile()
                         FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.5cx", OpenMode.Binary)
@@ -42,7 +42,7 @@ Module lastone
                         Mid(EE5X, 1, 4096) = LineInput(FileNo) 'Read the first line of the file into a variable.
                         FileClose(FileNo)
                     End If
-                Case ProductType.KF510n '1-kf510n
+                Case ProductType.KG510 '1-kf510n
                     If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\lastone.kfp") Then
                         FileNo = FreeFile()
                         EE5N = ""
@@ -83,7 +83,7 @@ Module lastone
 
                 FilePut(FileNo, EE4)
                 FileClose(FileNo)
-            Case ProductType.KF510b ' 2- kf510
+            Case ProductType.KG510B ' 2- kf510
                 frmProgKF510_b.PackEE5X()
                 FileNo = FreeFile()
                 FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.5cx", OpenMode.Binary)
@@ -91,7 +91,7 @@ Module lastone
                 ' Mid returns fewer than 8192 characters if EE5X is shorter.
                 FilePut(FileNo, Mid(EE5X, 1, 8192))
                 FileClose(FileNo)
-            Case ProductType.KF510n '1-kf510n
+            Case ProductType.KG510 '1-kf510n
                 frmProgKF510_n.PackEE5N()
                 FileNo = FreeFile()
                 FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.kfp", OpenMode.Binary)
@@ -114,10 +114,10 @@ Module lastone
         Product = ProductType.KM4000
         LoadLastOne(True)
         frmProgKF510_b.KF510BStartup()
-        Product = ProductType.KF510b
+        Product = ProductType.KG510B
         LoadLastOne(True)
         frmProgKF510_n.KF510NStartup()
-        Product = ProductType.KF510n
+        Product = ProductType.KG510
         LoadLastOne(True)
     End Sub
 

@@ -56,6 +56,7 @@ Module vars
     Public Mode As Integer
     Public Const STX As Integer = 2
     Public Const ETX As Integer = 3
+    Public Const comEvReceive As Integer = 2
     ''' <summary>
     ''' A VB array declaration gives the upper bound, not the count. This array has 256 entries, 0
     ''' to 255, one fewer than the 0 to 256 arrays below.

@@ -1,0 +1,22 @@
+Imports Key_Programmer_MDI
+Imports System.Windows.Forms
+Imports Xunit
+
+Public Class MainWindowTests
+    <Fact>
+    Public Sub StartsWithDataFilesAndHostsEveryModesForm()
+        Ui.Start()
+        Ui.Run(Sub()
+                   Assert.Equal(51, vars.Maxtones)
+                   Assert.Equal("VHF", vars.KM4000IFInfo(1).Band)
+                   Assert.True(Main.KF510ToolStripMenuItem.Available And Main.KF510BToolStripMenuItem.Available)
+                   Assert.Contains("/dev/ttyUSB9", Main.cboSerialPort.Items.Cast(Of String)())
+                   Assert.True(Main.MSComm.PortOpen)
+                   With Key_Programmer_MDI.My.MyProject.Forms
+                       For Each child As Form In {.frmAlignKF510_b, .frmAlignKF510_n, .frmAlignKM4000, .frmAlignKM3000, .frmDesp, .frmFlashOld, .frmProgKF510_b, .frmProgKF510_n, .frmProgKM4000, .frmProgKM3000, .frmInfo}
+                           Assert.True(Main.Controls.Contains(child), child.GetType().Name & " is not hosted")
+                       Next
+                   End With
+               End Sub)
+    End Sub
+End Class
