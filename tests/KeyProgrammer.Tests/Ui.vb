@@ -19,13 +19,18 @@ Public Module Ui
     Public Sub Start()
         If Main IsNot Nothing Then Return
         Dim here As String = Path.GetDirectoryName(GetType(Ui).Assembly.Location)
-        Process.Start("socat", "pty,raw,echo=0,link=/dev/ttyUSB9 pty,raw,echo=0,link=/tmp/radio-test-line")
+        ' RADIO_TEST_PORT picks another line than 9, so that two runs on one machine do not meet.
+        Dim port As String = If(Environment.GetEnvironmentVariable("RADIO_TEST_PORT"), "9")
+        Dim line As String = "/tmp/radio-test-line-" & port
+        Dim config As String = Path.Combine(here, "config.dat")
+        File.WriteAllText(config, Text.RegularExpressions.Regex.Replace(File.ReadAllText(config), "port=\d+", "port=" & port))
+        Dim pair As Process = Process.Start("socat", "pty,raw,echo=0,link=/dev/ttyUSB" & port & " pty,raw,echo=0,link=" & line)
         For i As Integer = 1 To 50
-            If File.Exists("/tmp/radio-test-line") Then Exit For
+            If File.Exists(line) Then Exit For
             Thread.Sleep(100)
         Next
         Radio = New Process()
-        Radio.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(here, "Radio.exe") & """ /tmp/radio-test-line") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Radio.StartInfo = New ProcessStartInfo("mono", """" & Path.Combine(here, "Radio.exe") & """ " & line) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         AddHandler Radio.OutputDataReceived, Sub(s, e)
                                                  SyncLock RadioLog
                                                      RadioLog.AppendLine(e.Data)
@@ -33,6 +38,12 @@ Public Module Ui
                                              End Sub
         Radio.Start()
         Radio.BeginOutputReadLine()
+        ' At the end of the run the window's thread stops and the stand-in and the line go too.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                              Main.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                              Radio.Kill()
+                                                              pair.Kill()
+                                                          End Sub
         Dim ready As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
                                  Main = Key_Programmer_MDI.My.MyProject.Forms.MDIParent1
