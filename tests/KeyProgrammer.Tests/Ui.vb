@@ -38,9 +38,10 @@ Public Module Ui
                                              End Sub
         Radio.Start()
         Radio.BeginOutputReadLine()
-        ' At the end of the run the window's thread stops and the stand-in and the line go too.
+        ' At the end of the run the window goes on its own thread (Mono's finalizers fail on what is
+        ' left for them), and the stand-in and the line stop too.
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                              Main.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                              Run(Sub() Main.Dispose())
                                                               Radio.Kill()
                                                               pair.Kill()
                                                           End Sub
@@ -77,6 +78,16 @@ Public Module Ui
             Assert.True(DateTime.Now < limit, "timed out waiting for " & what)
             Thread.Sleep(50)
         Loop
+    End Sub
+
+    ''' <summary>Waits for the program's message box with this title and closes it, as OK would.</summary>
+    Public Sub CloseMessageBox(ByVal title As String, Optional ByVal seconds As Integer = 30)
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Text = title)
+                    Return box IsNot Nothing
+                End Function, "the message box " & title, seconds)
+        Run(Sub() box.Close())
     End Sub
 
     ''' <summary>What the radio stand-in has printed so far.</summary>
