@@ -611,7 +611,7 @@ Public Class frmAlignKF510_n
 					txtRX3_n.Text = CStr(RX3)
 					flevel = CInt("&h" & Mid(Serv, 46, 2))
 					' A zero flag at position 46 hides the RSSI mute settings. A nonzero flag
-					' shows them only when characters 3 and 4 are "01". Otherwise the display is
+					' shows them only when it is "01", as in the "WM" echo. Otherwise the display is
 					' left as it was.
 					If flevel = 0 Then
 						chkUseRSSIMute_n.Checked = False
@@ -620,7 +620,7 @@ Public Class frmAlignKF510_n
 						lblRssiMuteOpen_n.Visible = False
 						lblRssiMuteclose_n.Visible = False
 					Else
-						If Mid(Serv, 3, 2) = "01" Then
+						If Mid(Serv, 46, 2) = "01" Then
 							chkUseRSSIMute_n.Checked = True
 							udMuteRSSIHigh_n.Visible = True
 							udMuteRSSILow_n.Visible = True

@@ -457,8 +457,8 @@ Public Class frmAlignKM3000
                     InhibitUD = True
                     vars.CurrentMod = Val("&H" & Mid(vars.Serv, 2, 2))
                     vars.CurrentModSet = Val(Val("&H" & Mid(vars.Serv, 4, 4)))
-                    If Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) <= udMod1.Maximum And Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) >= udMod1.Minimum Then udMod1.Value = Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2)
-                    If Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) <= udMod2.Maximum And Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) >= udMod2.Minimum Then udMod2.Value = Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2)
+                    If vars.CurrentModSet \ 256 <= udMod1.Maximum And vars.CurrentModSet \ 256 >= udMod1.Minimum Then udMod1.Value = vars.CurrentModSet \ 256
+                    If (vars.CurrentModSet And 255) <= udMod2.Maximum And (vars.CurrentModSet And 255) >= udMod2.Minimum Then udMod2.Value = vars.CurrentModSet And 255
                     InhibitUD = False
                 Case "J"
                 Case "K"
@@ -522,8 +522,8 @@ Public Class frmAlignKM3000
                     InhibitUD = True
                     vars.CurrentMod = Val("&H" & Mid(vars.Serv, 2, 2))
                     vars.CurrentModSet = Val("&H" & Mid(vars.Serv, 4, 4))
-                    If Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) <= udMod1.Maximum And Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) >= udMod1.Minimum Then udMod1.Value = Strings.Left(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2)
-                    If Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) <= udMod2.Maximum And Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2) >= udMod2.Minimum Then udMod2.Value = Strings.Right(Strings.Right("0000" & Hex(vars.CurrentModSet), 4), 2)
+                    If vars.CurrentModSet \ 256 <= udMod1.Maximum And vars.CurrentModSet \ 256 >= udMod1.Minimum Then udMod1.Value = vars.CurrentModSet \ 256
+                    If (vars.CurrentModSet And 255) <= udMod2.Maximum And (vars.CurrentModSet And 255) >= udMod2.Minimum Then udMod2.Value = vars.CurrentModSet And 255
                     InhibitUD = False
                 Case "3"
                     InhibitUD = True
@@ -687,6 +687,8 @@ Public Class frmAlignKM3000
             Case "#" ' read ee byte response
                 ' Two hex digits give the item index; e.g. "#0F" ticks item 15. Only 00 to 0F
                 ' match the 16 items, and this method has no exception handler of its own.
+                ' These frames are the radio's answer to the EEPROM copy, so its reply timeout stops.
+                MDIParent1.Timer1.Enabled = False
                 i = Val("&h" & Mid(vars.Desp, 2, 2))
                 clb.SetItemChecked(i, True)
         End Select

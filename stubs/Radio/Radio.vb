@@ -38,7 +38,7 @@ Module StandIn
     Private Line As FileStream
     Private ReadOnly Gate As New Object
     Private ReadOnly Mem(65535) As Byte
-    ''' <summary>Working settings ("8" returns them, "I" and "W" change them) and the stored copy ("9").</summary>
+    ''' <summary>Working settings ("8" returns them, "I", "W" and "L8" change them) and the stored copy ("9").</summary>
     Private Settings(SettingsLength - 1) As Byte
     Private Stored(SettingsLength - 1) As Byte
     Private ReadOnly Tune As New Dictionary(Of String, String)
@@ -324,6 +324,12 @@ Module StandIn
                     Case "M" : SetSetting(22, value)
                 End Select
                 Reply(s)
+            Case "L" ' KF510 "L8": TX0 to TX3 and RX0 to RX3, kept where its "R" frame shows them
+                If Mid(s, 2, 1) = "8" Then
+                    For i As Integer = 0 To 7
+                        SetSetting(14 + i, HexVal(Mid(s, 3 + 2 * i, 2)))
+                    Next
+                End If
             Case "B" ' channel, sent in decimal, shown from hex by DecodeService_3 and _4
                 Reply("B" & Right("0000" & Hex(CInt(Val(arg))), 4))
             Case "O", "T", "V" ' tone decode state, tone/toggle commands, KM3000 volume: echoed
