@@ -343,8 +343,8 @@ Public Class frmProgKF510_b
         Try
             '
             EE5X = ""
-            ' 4096 characters is 2048 bytes, all 00. Any byte not written below stays zero.
-            EE5X = EE5X.PadRight(4096, "0")
+            ' 8192 characters is 4096 bytes, all 00. Any byte not written below stays zero.
+            EE5X = EE5X.PadRight(8192, "0")
 
             StoreString(&H110, Microsoft.VisualBasic.Left(Trim(txtChannelDisplay_b.Text) & Space(16), 16), 16)
             StoreString(&H120, Microsoft.VisualBasic.Left(Trim(txtChannelDisplay1_b.Text) & Space(16), 16), 16)
@@ -481,7 +481,9 @@ Public Class frmProgKF510_b
                     ' 32 bytes fill &H3A8..&H3C7, just below the flag at &H3C8.
                     StoreByte(&H3A8 + i, Tones(i + 1))
                 Next
-                StoreString(&H3EB, bmsg2, 1)
+                ' &H3DF + 20 = &H3F3, just past the keydown text. The two flags follow at &H3F4
+                ' and &H3F5.
+                StoreString(&H3F3, bmsg2, 1)
                 '
             End If
             '
@@ -514,21 +516,21 @@ Public Class frmProgKF510_b
 
             If chkReduceLevel.Checked = True Then
                 '
-                StoreByte(&H3EC, 1)
+                StoreByte(&H3F4, 1)
                 '
             Else
                 '
-                StoreByte(&H3EC, 0)
+                StoreByte(&H3F4, 0)
                 '
             End If
             '
             If chkBeaconCTCSS.Checked = True Then
                 '
-                StoreByte(&H3ED, 1)
+                StoreByte(&H3F5, 1)
                 '
             Else
                 '
-                StoreByte(&H3ED, 0)
+                StoreByte(&H3F5, 0)
                 '
             End If
             '
@@ -783,7 +785,7 @@ Public Class frmProgKF510_b
             ' trailing Chr(0) characters.
             Me.txtBeacon0.Text = GetString(&H3CB, 20)
             Me.txtBeacon1.Text = GetString(&H3DF, 20)
-            Me.txtCharRXClose.Text = GetString(&H3EB, 1)
+            Me.txtCharRXClose.Text = GetString(&H3F3, 1)
             '
             tmp = GetByte(&H3C8)
             If tmp = 1 Then Me.chkCharRXClose.Checked = True Else Me.chkCharRXClose.Checked = False
@@ -795,10 +797,10 @@ Public Class frmProgKF510_b
             If tmp >= cboBEACON_TIME.Items.Count Then tmp = 0
             cboBEACON_TIME.SelectedIndex = tmp
             '
-            tmp = GetByte(&H3EC)
+            tmp = GetByte(&H3F4)
             If tmp = 1 Then Me.chkReduceLevel.Checked = True Else Me.chkReduceLevel.Checked = False
             '
-            tmp = GetByte(&H3ED)
+            tmp = GetByte(&H3F5)
             If tmp = 1 Then Me.chkBeaconCTCSS.Checked = True Else Me.chkBeaconCTCSS.Checked = False
             '
             tmp = GetByte(&H40B)
@@ -836,7 +838,7 @@ Public Class frmProgKF510_b
             ReDim XPer_b.PASSWORD(6)
             '
             EE5X = ""
-            ' 8192 characters is 4096 bytes. PackEE5X later rebuilds the image at 4096 characters.
+            ' 8192 characters is 4096 bytes. PackEE5X rebuilds the image at the same length.
             EE5X = EE5X.PadRight(8192, "0")
             '
             cboDivider.SelectedIndex = 1
