@@ -77,7 +77,7 @@ Public Class MDIParent1
             ' just before the window is shown.
             vars.InhibitPot = True
             DoInits()
-            LoadAll()
+            IndexTones()
             ToolTip1.AutoPopDelay = 5000
             ToolTip1.InitialDelay = 1000
             ToolTip1.ReshowDelay = 500
@@ -191,7 +191,9 @@ Public Class MDIParent1
             frmInfo.Hide()
             frmInfo.Visible = True
 
-
+            ' The last images go in after the program forms' Load, which resets their grids, and
+            ' after IndexTones, which the KM3000 tones are unpacked with.
+            LoadAll()
             vars.InhibitPot = False
             Me.Show()
             cmdProgram.Visible = False
@@ -234,7 +236,6 @@ Public Class MDIParent1
             End If
             vars.AmLoaded = True
 
-            IndexTones()
             If vars.LastType <> -1 Then
                 vars.Product = vars.LastType
                 ' Product codes used throughout: 1 is the KF510 item (captioned KG510), 2 is
@@ -1705,9 +1706,9 @@ Public Class MDIParent1
         vars.IntelAddr = 0
         vars.IntelEndAddr = 5375
         vars.IntelCommand = "0E"
-        ' The "0E" write sends the first 40 characters of EE3 as its data. Unlike DoWrite this has
+        ' The "0E" write sends the first 32-byte block of EE3 as its data. Unlike DoWrite this has
         ' no Try, so exceptions reach the caller. It also makes no speed change.
-        vars.IntelData = Strings.Left(vars.EE3, 40)
+        vars.IntelData = Strings.Left(vars.EE3, 64)
         vars.SerialTask = "0E"
         vars.SerialRetry = 20
         SendIntel()

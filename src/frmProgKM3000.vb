@@ -333,15 +333,15 @@ Public Class frmProgKM3000
                 UnCalculatePMR(I)
             Next I
             I = GetByte(&H1478)
-            ' A stored value above the item count falls back to 4, the default StartupKM3000
+            ' A stored value past the last item falls back to 4, the default StartupKM3000
             ' selects.
-            If I <= cboPMR0.Items.Count Then
+            If I < cboPMR0.Items.Count Then
                 cboPMR0.SelectedIndex = I
             Else
                 cboPMR0.SelectedIndex = 4
             End If
             I = GetByte(&H1479)
-            If I <= cboPMR1.Items.Count Then
+            If I < cboPMR1.Items.Count Then
                 cboPMR1.SelectedIndex = I
             Else
                 cboPMR1.SelectedIndex = 4
@@ -356,13 +356,13 @@ Public Class frmProgKM3000
                 chk13.Checked = False
             End If
             I = GetByte(&H1463)
-            If I <= cboPMR2.Items.Count Then
+            If I < cboPMR2.Items.Count Then
                 cboPMR2.SelectedIndex = I
             Else
                 cboPMR2.SelectedIndex = 4
             End If
             I = GetByte(&H1464)
-            If I <= cbotone37.Items.Count Then
+            If I < cbotone37.Items.Count Then
                 cbotone37.SelectedIndex = I
             Else
                 ' These fallbacks are list indexes: 27 is Call Back, 11 Call Cleared, 17 No
@@ -370,19 +370,19 @@ Public Class frmProgKM3000
                 cbotone37.SelectedIndex = 27
             End If
             I = GetByte(&H1465)
-            If I <= cbotone38.Items.Count Then
+            If I < cbotone38.Items.Count Then
                 cbotone38.SelectedIndex = I
             Else
                 cbotone38.SelectedIndex = 11
             End If
             I = GetByte(&H1466)
-            If I <= cbotone39.Items.Count Then
+            If I < cbotone39.Items.Count Then
                 cbotone39.SelectedIndex = I
             Else
                 cbotone39.SelectedIndex = 17
             End If
             I = GetByte(&H1467)
-            If I <= cbotone40.Items.Count Then
+            If I < cbotone40.Items.Count Then
                 cbotone40.SelectedIndex = I
             Else
                 cbotone40.SelectedIndex = 1
@@ -461,22 +461,22 @@ Public Class frmProgKM3000
                 ' offset before dividing and UnPackEE3 subtracts the same table entry, so the band
                 ' selection must match on both sides.
                 tempreal = (PMRChannels3(Channel).RXFreq + IFOffset2) / (12.8 / Ref)
-                tempint = CLng(tempreal) / Divider
+                tempint = CLng(tempreal) \ Divider
                 PMRChannels3(Channel).RX_N2 = Strings.Right("0000" & Hex(tempint), 4)
                 PMRChannels3(Channel).RX_A2 = Strings.Right("00" & Hex(tempreal - (tempint * 32)), 2)
 
                 tempreal = PMRChannels3(Channel).TXFreq / (12.8 / Ref)
-                tempint = CLng(tempreal) / Divider
+                tempint = CLng(tempreal) \ Divider
                 PMRChannels3(Channel).TX_N2 = Strings.Right("0000" & Hex(tempint + &H0), 4)
                 PMRChannels3(Channel).TX_A2 = Strings.Right("00" & Hex(tempreal - (tempint * 32)), 2)
 
                 tempreal = (PMRChannels3(Channel).RXFreq + IFOffset2) / (12.8 / Ref)
-                tempint = CLng(tempreal) / Divider
+                tempint = CLng(tempreal) \ Divider
                 PMRChannels3(Channel).RX_N = Strings.Right("0000" & Hex(tempint), 4)
                 PMRChannels3(Channel).RX_A = Strings.Right("00" & Hex(tempreal - (tempint * Divider)), 2)
 
                 tempreal = PMRChannels3(Channel).TXFreq / (12.8 / Ref)
-                tempint = CLng(tempreal) / Divider
+                tempint = CLng(tempreal) \ Divider
                 PMRChannels3(Channel).TX_N = Strings.Right("0000" & Hex(tempint + &H0), 4)
                 PMRChannels3(Channel).TX_A = Strings.Right("00" & Hex(tempreal - (tempint * Divider)), 2)
             Else

@@ -896,8 +896,8 @@ Public Class frmProgKM4000
 
             Next
 
-            ' Byte 44 takes PMRMuteLevel, not the PMRMuteValue the Inc/Dec buttons change.
-            StoreByte(44, PMRMuteLevel)
+            ' Byte 44 takes the mute level the Inc/Dec buttons set.
+            StoreByte(44, PMRMuteValue)
             ExtPowerMode = FromCBOByte(cboExternalPower)
             ' Bytes 48–50 hold external power mode, CTCSS defeat and button swap.
             StoreByte(48, ExtPowerMode)
@@ -934,14 +934,14 @@ Public Class frmProgKM4000
 
             b = GetByte(20)
             ' Bytes out of range fall back to index 4, the StartupKM4000 default.
-            If b <= cboPMR0.Items.Count Then
+            If b < cboPMR0.Items.Count Then
                 cboPMR0.SelectedIndex = b
             Else
                 cboPMR0.SelectedIndex = 4
             End If
 
             b = GetByte(21)
-            If b <= cboPMR1.Items.Count Then
+            If b < cboPMR1.Items.Count Then
                 cboPMR1.SelectedIndex = b
             Else
                 cboPMR1.SelectedIndex = 4
@@ -960,7 +960,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(39)
-            If b <= cboPMR2.Items.Count Then
+            If b < cboPMR2.Items.Count Then
                 cboPMR2.SelectedIndex = b
             Else
                 cboPMR2.SelectedIndex = 4
@@ -969,28 +969,28 @@ Public Class frmProgKM4000
             ' Bytes out of range fall back to Call Back, Call Cleared, No Service and Blip for the
             ' four tones.
             b = GetByte(40)
-            If b <= cbotone37.Items.Count Then
+            If b < cbotone37.Items.Count Then
                 cbotone37.SelectedIndex = b
             Else
                 cbotone37.SelectedIndex = 27
             End If
 
             b = GetByte(41)
-            If b <= cbotone38.Items.Count Then
+            If b < cbotone38.Items.Count Then
                 cbotone38.SelectedIndex = b
             Else
                 cbotone38.SelectedIndex = 11
             End If
 
             b = GetByte(42)
-            If b <= cbotone39.Items.Count Then
+            If b < cbotone39.Items.Count Then
                 cbotone39.SelectedIndex = b
             Else
                 cbotone39.SelectedIndex = 17
             End If
 
             b = GetByte(43)
-            If b <= cbotone40.Items.Count Then
+            If b < cbotone40.Items.Count Then
                 cbotone40.SelectedIndex = b
             Else
                 cbotone40.SelectedIndex = 1

@@ -746,7 +746,9 @@ Module funcs
                                             Case 1
                                                 MDIParent1.DoWrite()
                                         End Select
-                                        rres = True
+                                        ' DoRead and DoWrite have sent the first request and armed its
+                                        ' timer, so the address advance below is skipped.
+                                        Exit Sub
                                     Case "0F"
                                         If Message.Buffer = "01" Then
                                             Select Case Product

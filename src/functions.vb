@@ -349,6 +349,8 @@ Module functions
     ''' </summary>
     Public Sub Copy3to4()
         Try
+            ' Packing takes the channels from the grid into PMRChannels3 and PMRDisplay3.
+            frmProgKM3000.PackEE3()
             For I As Integer = 0 To 255
                 PMRChannels(I).TXFreq = 0
                 PMRChannels(I).RXFreq = 0
@@ -379,6 +381,10 @@ Module functions
     End Sub
     Public Sub Copy4to3()
         Try
+            ' Packing takes the channels from the grid into PMRChannels and Dial4000, and the
+            ' KM3000 grid is reset, since UnCalculatePMR below writes in-use channels only.
+            frmProgKM4000.PackEE42()
+            frmProgKM3000.flpmrset()
             For I As Integer = 0 To 255
                 PMRChannels3(I).TXFreq = 0
                 PMRChannels3(I).RXFreq = 0
