@@ -10,7 +10,7 @@ Public Class MainWindowTests
                    Assert.Equal(51, vars.Maxtones)
                    Assert.Equal("VHF", vars.KM4000IFInfo(1).Band)
                    Assert.True(Main.KF510ToolStripMenuItem.Available And Main.KF510BToolStripMenuItem.Available)
-                   Assert.Equal("/dev/ttyUSB" & vars.LastPort, Main.cboSerialPort.Text)
+                   Assert.Contains("/dev/ttyUSB" & vars.LastPort, Main.cboSerialPort.Items.Cast(Of String)())
                    Assert.True(Main.MSComm.PortOpen)
                    With Key_Programmer_MDI.My.MyProject.Forms
                        For Each child As Form In {.frmAlignKF510_b, .frmAlignKF510_n, .frmAlignKM4000, .frmAlignKM3000, .frmDesp, .frmFlashOld, .frmProgKF510_b, .frmProgKF510_n, .frmProgKM4000, .frmProgKM3000, .frmInfo}

@@ -100,11 +100,19 @@ Public Class ProgramKMTests
                    box.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
                    box.Controls.OfType(Of Button)().First(Function(b) b.Text = Title.Split(" "c)(0)).PerformClick()
                End Sub)
+        Ui.WaitFor(Function() Not clicking, "the end of the button's work after the " & Title & " dialog")
     End Sub
+
+    ''' <summary>True while a button clicked by ClickLater is still at work.</summary>
+    Private Shared clicking As Boolean
 
     ''' <summary>Clicks a main window button that opens a modal dialog, without waiting for it.</summary>
     Private Shared Sub ClickLater(ByVal b As Button)
-        Ui.Run(Sub() Main.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick)))
+        clicking = True
+        Ui.Run(Sub() Main.BeginInvoke(New MethodInvoker(Sub()
+                                                             b.PerformClick()
+                                                             clicking = False
+                                                         End Sub)))
     End Sub
 
     ''' <summary>

@@ -75,7 +75,10 @@ Public Module Ui
     Public Sub WaitFor(ByVal cond As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 30)
         Dim limit As DateTime = DateTime.Now.AddSeconds(seconds)
         Do Until Run(cond)
-            Assert.True(DateTime.Now < limit, "timed out waiting for " & what)
+            If DateTime.Now > limit Then
+                Dim open As String = Run(Function() String.Join(", ", Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).Select(Function(f) f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))))
+                Assert.True(False, "timed out waiting for " & what & "; open: " & open & vbLf & "radio: " & Right(RadioSaw(), 2000))
+            End If
             Thread.Sleep(50)
         Loop
     End Sub
