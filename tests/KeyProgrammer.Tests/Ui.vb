@@ -91,6 +91,9 @@ Public Module Ui
                     Return box IsNot Nothing
                 End Function, "the message box " & title, seconds)
         Run(Sub() box.Close())
+        ' Time for the code after the message box to run before the next step is posted, which the
+        ' box's own message loop would otherwise take first.
+        Thread.Sleep(300)
     End Sub
 
     ''' <summary>What the radio stand-in has printed so far.</summary>
