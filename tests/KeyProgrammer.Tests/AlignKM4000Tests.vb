@@ -9,15 +9,29 @@ Public Class AlignKM4000Tests
         Return Key_Programmer_MDI.My.MyProject.Forms.frmAlignKM4000
     End Function
 
-    ''' <summary>Service frames the radio stand-in has received since the log was Mark long.</summary>
-    Private Shared Function SawSince(ByVal Mark As Integer) As String
-        Return Ui.RadioSaw().Substring(Mark)
+    ''' <summary>
+    ''' What the radio stand-in logged from the moment Since on, by the time at the head of each line:
+    ''' its output reaches the log a little late, so lines from an earlier test can still arrive.
+    ''' </summary>
+    Private Shared Function SawSince(ByVal Since As DateTime) As String
+        Dim start As TimeSpan = TimeSpan.FromMilliseconds(Math.Floor(Since.TimeOfDay.TotalMilliseconds))
+        Dim sb As New Text.StringBuilder
+        For Each line As String In Ui.RadioSaw().Split(ControlChars.Lf)
+            Dim at As DateTime
+            If line.Length > 12 AndAlso DateTime.TryParseExact(line.Substring(0, 12), "HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, at) AndAlso at.TimeOfDay >= start Then
+                sb.Append(line.TrimEnd(ControlChars.Cr)).Append(ControlChars.Lf)
+            End If
+        Next
+        Return sb.ToString()
     End Function
 
     ''' <summary>KM4000 picked, then Align: the form loads and its Load sends nothing.</summary>
     Private Shared Sub OpenAlign()
         Ui.Start()
-        Dim mark As Integer = Ui.RadioSaw().Length
+        Ui.WaitFor(Function() Ui.RadioSaw().Contains("radio stand-in on"), "the radio stand-in")
+        ' RSSI polling left on by an earlier test would show up as frames sent.
+        Ui.Run(Sub() Frm().tmrRSSI.Enabled = False)
+        Dim mark As DateTime = DateTime.Now
         Ui.Run(Sub()
                    Main.KM4000ToolStripMenuItem.PerformClick()
                    Main.AlignToolStripMenuItem.PerformClick()
@@ -37,7 +51,7 @@ Public Class AlignKM4000Tests
     <Fact>
     Public Sub EnterSendsServiceModeAndTheReplyFillsTheScreen()
         OpenAlign()
-        Dim mark As Integer = Ui.RadioSaw().Length
+        Dim mark As DateTime = DateTime.Now
         Ui.Run(Sub()
                    Main.txtVersion.Text = ""
                    Frm().cmdA_4.PerformClick()
@@ -53,7 +67,7 @@ Public Class AlignKM4000Tests
         Ui.WaitFor(Function() Frm().lblRSSIvalue_4.Text = "32", "the RSSI poll")
 
         ' Production values and timings out to the radio, stored, and read back by Save's "8".
-        mark = Ui.RadioSaw().Length
+        mark = DateTime.Now
         Ui.Run(Sub()
                    Frm().udProd5_4.Value = 42
                    Frm().udProd18_4.Value = 9
@@ -68,7 +82,7 @@ Public Class AlignKM4000Tests
         Next
 
         ' The screen is cleared without sending; Enter's "8" reply brings the stored values back.
-        mark = Ui.RadioSaw().Length
+        mark = DateTime.Now
         Ui.Run(Sub()
                    vars.InhibitPot = True
                    Frm().udProd5_4.Value = 0
@@ -107,7 +121,7 @@ Public Class AlignKM4000Tests
         For Each b As Integer In data
             s &= Microsoft.VisualBasic.Right("00" & Hex(b), 2)
         Next
-        Dim mark As Integer = Ui.RadioSaw().Length
+        Dim mark As DateTime = DateTime.Now
         Ui.Run(Sub()
                    vars.Serv = s
                    Frm().DecodeService_4()

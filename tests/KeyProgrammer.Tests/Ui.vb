@@ -41,9 +41,9 @@ Public Module Ui
         ' At the end of the run the window goes on its own thread (Mono's finalizers fail on what is
         ' left for them), and the stand-in and the line stop too.
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                              Run(Sub() Main.Dispose())
                                                               Radio.Kill()
                                                               pair.Kill()
+                                                              If Main IsNot Nothing Then Run(Sub() Main.Dispose())
                                                           End Sub
         Dim ready As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
