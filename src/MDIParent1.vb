@@ -66,6 +66,7 @@ Public Class MDIParent1
         Try
             Dim currentDomain As AppDomain = AppDomain.CurrentDomain
             AddHandler currentDomain.UnhandledException, AddressOf MyHandler
+            AddHandler cboSerialPort.ComboBox.MouseDown, AddressOf cboSerialPort_MouseDown
             LastPortIs = -1
             Me.Text = Me.Text & " " & VersionInfo()
             vars.appData = Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData)
@@ -348,7 +349,7 @@ Public Class MDIParent1
         End Try
     End Sub
 
-    Private Sub cboSerialPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboSerialPort.MouseDown
+    Private Sub cboSerialPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim ComNames() As String
         Dim i, LastPortIs As Integer
         Dim Currently As String

@@ -19,4 +19,23 @@ Public Class MainWindowTests
                    End With
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub RightClickOnThePortListRescansAndReopensTheLastPort()
+        Ui.Start()
+        Dim added As String = "/dev/ttyUSB" & (Ui.Run(Function() vars.LastPort) + 50)
+        Diagnostics.Process.Start("ln", "-sf /dev/null " & added).WaitForExit()
+        Try
+            Ui.Run(Sub()
+                       Main.MSComm.PortOpen = False
+                       Dim down As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                       down.Invoke(Main.cboSerialPort.ComboBox, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                       Assert.Contains(added, Main.cboSerialPort.Items.Cast(Of String)())
+                       Assert.Equal("/dev/ttyUSB" & vars.LastPort, Main.cboSerialPort.Text)
+                       Assert.True(Main.MSComm.PortOpen)
+                   End Sub)
+        Finally
+            IO.File.Delete(added)
+        End Try
+    End Sub
 End Class
