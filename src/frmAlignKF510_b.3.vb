@@ -230,14 +230,14 @@ Partial Public Class frmAlignKF510_b
     End Sub
 
     ''' <summary>
-    ''' This sends every index from 0 to MaxServArray inclusive, one "I" command each. Index 14
+    ''' This sends every index read, 0 to MaxServArray - 1, one "I" command each. Index 14
     ''' holding 5 gives "I0E05".
     ''' </summary>
     Private Sub cmdUpdateAll_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateAll_b.Click
         Try
             Dim i As Integer
             ' Update all values on the radio
-            For i = 0 To vars.MaxServArray
+            For i = 0 To vars.MaxServArray - 1
                 vars.ServCommand = "I" & Microsoft.VisualBasic.Right("00" & Hex(i), 2) & Microsoft.VisualBasic.Right("00" & Hex(vars.ServArray(i)), 2)
                 SendIt()
             Next i
@@ -313,9 +313,10 @@ Partial Public Class frmAlignKF510_b
 
         Try
             Try
-                ' While this is set, the level, set and combo handlers return early, so radio
-                ' values written to the screen are not sent straight back.
+                ' While these are set, the level, set, combo, mute and deviation handlers return
+                ' early, so radio values written to the screen are not sent straight back.
                 vars.InhUDLev = True  ' Can't handle events here
+                vars.Change = True
                 ' Move all values from array to screen items
                 For i = 0 To J
                     ' Control names are offset by 14 from array indexes. For example, index 54
@@ -425,10 +426,8 @@ Partial Public Class frmAlignKF510_b
                         Case 51
                             TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
                             If vars.ServArray(i) > TU.Maximum Then vars.ServArray(i) = 0
+                            TU.Value = CType(vars.ServArray(i), Decimal)
                         Case 177
-                            ' The mute handlers test vars.Change, not InhUDLev, so unless Change
-                            ' is set these assignments send WG and WH. The high value is applied
-                            ' first and may push the low one down before index 178 is applied.
                             If vars.ServArray(177) > udMuteRSSIHigh_b.Maximum Then vars.ServArray(177) = 0
                             udMuteRSSIHigh_b.Value = CType(vars.ServArray(177), Decimal)
                         Case 178
@@ -446,6 +445,7 @@ Partial Public Class frmAlignKF510_b
                 Err.Clear()
             End Try
             vars.InhUDLev = False
+            vars.Change = False
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()

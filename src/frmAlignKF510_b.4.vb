@@ -6,6 +6,8 @@ Partial Public Class frmAlignKF510_b
             Dim band As Integer
             Dim j As Integer
             Dim s As String
+            ' Pulls grid edits into the table first, as Write to Disk does.
+            CopyFlToKF510Tune()
             For band = 0 To 11
                 ' Each band's command body starts with KF510Tune(band, 0) as 4 hex digits, then 30
                 ' entries at 2 hex digits each, 64 characters in all. Right() keeps only the low

@@ -47,7 +47,7 @@ Public Class AlignKF510bTests
         Next
 
         ' Cleared on the screen alone, they come back with the radio's settings reply.
-        Dim echoes As Func(Of Integer) = Function() Text.RegularExpressions.Regex.Matches(Ui.RadioSaw(), "<82>I(5F|56)01<83>").Count
+        Dim echoes As Func(Of Integer) = Function() Text.RegularExpressions.Regex.Matches(Ui.RadioSaw(), "<82>(I(5F|56)01|W)").Count
         Dim sent As Integer = echoes()
         Ui.Run(Sub()
                    vars.InhUDLev = True
@@ -56,11 +56,12 @@ Public Class AlignKF510bTests
                    frm.chkLev4_b.Checked = False
                    frm.cboSet1_b.SelectedIndex = 0
                    frm.udHiDev.Value = 0
+                   frm.udLev37_b.Value = 15
                    vars.Change = False
                    vars.InhUDLev = False
                    Handler(frm, "cmdRead_b_Click")
                End Sub)
-        Ui.WaitFor(Function() frm.chkLev13_b.Checked AndAlso frm.chkLev4_b.Checked AndAlso frm.cboSet1_b.SelectedIndex = 2 AndAlso frm.udHiDev.Value = 150, "the settings on the screen")
+        Ui.WaitFor(Function() frm.chkLev13_b.Checked AndAlso frm.chkLev4_b.Checked AndAlso frm.cboSet1_b.SelectedIndex = 2 AndAlso frm.udHiDev.Value = 150 AndAlso frm.udLev37_b.Value = 0, "the settings on the screen")
         ' Filling the screen from the reply sends nothing back to the radio.
         Threading.Thread.Sleep(500)
         Assert.Equal(sent, echoes())
@@ -114,6 +115,9 @@ Public Class AlignKF510bTests
                        Next
                    Next
                    frm.CopyKF510TunetoFL()
+                   ' A value typed into the grid goes out too.
+                   frm.fl.Cell(1, 3).Text = "11"
+                   expected(0, 1) = "11"
                    Handler(frm, "cmdWriteTuneToRadio_Click")
                End Sub)
         Ui.WaitFor(Function() Ui.RadioSaw().Contains("<82>uW0B"), "the last band at the radio")
