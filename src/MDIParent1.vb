@@ -832,7 +832,10 @@ Public Class MDIParent1
                     SendIntel()
 
                 Case 1
-                    frmProgKF510_n.PackEE5N()
+                    If frmProgKF510_n.PackEE5N() = False Then
+                        MsgBox("Frequency Setting Incorrect")
+                        Exit Sub
+                    End If
                     vars.EEDataBuffer = vars.EE5N
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()

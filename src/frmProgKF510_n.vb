@@ -966,6 +966,11 @@ Public Class frmProgKF510_n
                     l = l + &H10
                 Else
                 End If
+
+                If optfreq12.Checked Then
+                    l = l + &H2
+                Else
+                End If
                 l = l + myFreqword
                 KF510Chan_n(0).Feature1 = 0
                 KF510Chan_n(0).Feature2 = l
@@ -1005,6 +1010,11 @@ Public Class frmProgKF510_n
 
                 If cboChanBW.SelectedIndex = 1 Then
                     l = l + &H10
+                Else
+                End If
+
+                If optfreq12.Checked Then
+                    l = l + &H2
                 Else
                 End If
                 l = l + myFreqword
@@ -1094,7 +1104,9 @@ Public Class frmProgKF510_n
 
             bit_on = KF510Chan_n(0).Feature2 And &H2
             If bit_on Then
+                optfreq12.Checked = True
             Else
+                optfreq12.Checked = False
             End If
 
             bit_on = KF510Chan_n(0).Feature2 And &H1
@@ -1156,7 +1168,9 @@ Public Class frmProgKF510_n
 
             bit_on = KF510Chan_n(1).Feature2 And &H2
             If bit_on Then
+                optfreq12.Checked = True
             Else
+                optfreq12.Checked = False
             End If
 
             bit_on = KF510Chan_n(1).Feature2 And &H1

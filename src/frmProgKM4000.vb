@@ -750,6 +750,7 @@ Public Class frmProgKM4000
             ' value changes even when the port is closed or ProgMode is not 0 and nothing is sent.
             If PMRMuteValue < 255 Then
                 PMRMuteValue = PMRMuteValue + 1
+                lblPMRMuteLevel.Text = CStr(PMRMuteValue)
 
                 Dim st As String
 
@@ -770,6 +771,7 @@ Public Class frmProgKM4000
 
             If PMRMuteValue > 0 Then
                 PMRMuteValue = PMRMuteValue - 1
+                lblPMRMuteLevel.Text = CStr(PMRMuteValue)
                 Dim st As String
 
                 st = Chr(2) & "M" & Strings.Right("00" & Trim$(Hex(PMRMuteValue)), 2) & Chr(3)
@@ -1039,6 +1041,8 @@ Public Class frmProgKM4000
             flPMRLoad()
 
             tcKM4000.SelectedTab = tcKM4000.TabPages.Item("PMR")
+            PMRMuteValue = GetByte(44)
+            lblPMRMuteLevel.Text = CStr(PMRMuteValue)
             ExtPowerMode = GetByte(48)
             CBORange(cboExternalPower, ExtPowerMode)
             If GetByte(49) = 1 Then

@@ -19,12 +19,10 @@ Public Class ProgramKF510Tests
             {"txtToneFreq_b", "1750"}, {"txtToneDur0", "100"}, {"txtToneDur1", "200"}, {"txtToneDur2", "300"},
             {"txtBeacon0", "GB3AB BEACON"}, {"txtBeacon1", "KEYDOWN TEXT 20CHARS"}, {"txtCharRXClose", "K"},
             {"chkCharRXClose", True}, {"chkKeydownText", True}, {"cboBEACON_TIME", 10},
-            {"chkReduceLevel", True}, {"chkBeaconCTCSS", True}, {"chkRemoteControl", True}, {"optfreq10", True},
+            {"chkReduceLevel", True}, {"chkBeaconCTCSS", True}, {"chkRemoteControl", True}, {"optfreq10", True}, {"optfreq12", True},
             {"cboBand" & s, 1}, {"cboRefBW" & s, 3}, {"cboChanBW" & s, 0},
             {"txtTXFreq0" & s, "433.5"}, {"txtRXFreq0" & s, "434.125"}, {"txtTXFreq1" & s, "433.55"}, {"txtRXFreq1" & s, "434.2"},
             {"cboTXTone0" & s, 5}, {"cboRXTone0" & s, 6}, {"cboTXTone1" & s, 7}, {"cboRXTone1" & s, 8}}
-        ' Only KF510X stores the compander.
-        If x Then p.Add("optfreq12", True)
         Return p
     End Function
 
@@ -107,6 +105,20 @@ Public Class ProgramKF510Tests
     <Fact>
     Public Sub KF510ProgramThenReadBringsThePersonalityBack()
         ProgramThenRead(False)
+    End Sub
+
+    <Fact>
+    Public Sub KF510ProgramWithAMalformedFrequencySaysSoAndSendsNothing()
+        Dim frm As Form = Screen(False)
+        Dim p As Dictionary(Of String, Object) = Personality(False)
+        p("txtTXFreq1") = "439.x"
+        Dim before As Integer = Ui.RadioSaw().Length
+        Ui.Run(Sub()
+                   Type(frm, p)
+                   Main.BeginInvoke(New MethodInvoker(Sub() Main.cmdProgram.PerformClick()))
+               End Sub)
+        Ui.CloseMessageBox("KeyProgrammerMDI")
+        Assert.DoesNotContain("<- :", Ui.RadioSaw().Substring(before))
     End Sub
 
     <Fact>

@@ -271,7 +271,7 @@ Public Class ProgramKMTests
         Assert.Equal(typed, Ui.Run(Function() Rows(Km3())))
     End Sub
 
-    ''' <summary>KM4000 mute up, down and save go out as STX/ETX frames; the level set is packed.</summary>
+    ''' <summary>KM4000 mute up, down and save go out as STX/ETX frames; the level set is shown, programmed and read back.</summary>
     <Fact>
     Public Sub Km4000MuteUpDownAndSaveSendFramesAndTheLevelIsPacked()
         Open(False)
@@ -288,9 +288,17 @@ Public Class ProgramKMTests
         Dim up1 As Integer = saw.IndexOf("<- <02>M" & Hex(level + 1) & "<03>")
         Dim up2 As Integer = saw.IndexOf("<- <02>M" & Hex(level + 2) & "<03>")
         Assert.True(up1 >= 0 And up2 > up1 And saw.LastIndexOf("<- <02>M" & Hex(level + 1) & "<03>") > up2, saw)
-        Assert.Equal(Hex(level + 1), Ui.Run(Function()
-                                                Km4().PackEE42()
-                                                Return Mid(vars.EE4, 44 * 2 + 1, 2)
-                                            End Function))
+        Assert.Equal(CStr(level + 1), Ui.Run(Function() Km4().lblPMRMuteLevel.Text))
+        Ui.Run(Sub() Main.cmdProgram.PerformClick())
+        Ui.CloseMessageBox("Programming Completed", 120)
+        Ui.Run(Sub()
+                   vars.PMRMuteValue = 128
+                   Main.cmdRead.PerformClick()
+               End Sub)
+        Ui.CloseMessageBox("Reading Completed", 120)
+        Ui.Run(Sub()
+                   Assert.Equal(level + 1, vars.PMRMuteValue)
+                   Assert.Equal(CStr(level + 1), Km4().lblPMRMuteLevel.Text)
+               End Sub)
     End Sub
 End Class
