@@ -392,6 +392,8 @@ Public Class MDIParent1
             MSComm.PortOpen = False
         End If
         Try
+            ' Clearing the list for a rescan leaves no port picked; the rescan picks one after.
+            If cboSerialPort.SelectedIndex = -1 Then Exit Sub
             vars.CurrentComPort = vars.ComArray(cboSerialPort.SelectedIndex)
             vars.ComSpeed = "4800,N,8,1"
             vars.LastPort = vars.ComArray(cboSerialPort.SelectedIndex)

@@ -419,12 +419,12 @@ Partial Public Class frmAlignKF510_b
                 i = False
                 ServCommand = "T6"
                 SendIt()
-                cmdRXLineAFEnable_b.Text = "RX Line AF On"
+                cmdRXLineAFEnable_b.Text = "RX Line AF Off"
             Else
                 i = True
                 ServCommand = "T7"
                 SendIt()
-                cmdRXLineAFEnable_b.Text = "RX Line AF Off"
+                cmdRXLineAFEnable_b.Text = "RX Line AF On"
             End If
         Catch ex As Exception
             GetExceptionInfo(ex, "")

@@ -59,9 +59,10 @@ Partial Public Class frmAlignKF510_b
                     Next j
                 Next band
                 FileClose(FileNumber)
-            Catch
+            Catch ex As Exception
                 Err.Clear()
                 FileClose(FileNumber)
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Tune Not Saved")
             End Try
         Catch ex As Exception
             GetExceptionInfo(ex, "")

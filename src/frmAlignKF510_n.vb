@@ -675,15 +675,19 @@ Public Class frmAlignKF510_n
 		Catch excep As Exception
 			Call GetExceptionInfo(excep, "")
 			Err.Clear()
+			' A reply that fails part way must not leave the level handlers blocked.
+			Change = False
 		End Try
 	End Sub
 	
 	Private Sub udTXPower_n_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles udTXPower_n.ValueChanged
 		Try
-			' Power is sent as two hex digits plus a trailing "0", for example 200 gives "WIC80".
-			ServCommand = "WI" & Microsoft.VisualBasic.Right("00" & Hex(udTXPower_n.Value), 2)
-			ServCommand = ServCommand & "0"
-			SendIt()
+			If Not (Change) Then
+				' Power is sent as two hex digits plus a trailing "0", for example 200 gives "WIC80".
+				ServCommand = "WI" & Microsoft.VisualBasic.Right("00" & Hex(udTXPower_n.Value), 2)
+				ServCommand = ServCommand & "0"
+				SendIt()
+			End If
 		Catch excep As Exception
 			Call GetExceptionInfo(excep, "")
 			Err.Clear()

@@ -548,6 +548,8 @@ Public Class frmProgKF510_b
             '
             GetExceptionInfo(ex, "")
             Err.Clear()
+            ' A conversion that throws part way leaves the image unfinished.
+            PackEE5X = False
             '
         End Try
         '

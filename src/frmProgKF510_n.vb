@@ -589,12 +589,12 @@ Public Class frmProgKF510_n
             For i = 0 To 255
                 If ToneLookup(i) = KF510Chan_n(0).TXTone Then
                     If KF510Chan_n(0).TXToneStr = "" Then
-                        KF510Chan_n(0).TXToneStr = cboTXTone1.Items(ToneLookup(i)).ToString
+                        KF510Chan_n(0).TXToneStr = cboTXTone1.Items(RadioToToneLookup(i)).ToString
                     End If
                 End If
                 If ToneLookup(i) = KF510Chan_n(0).RXTone Then
                     If KF510Chan_n(0).RXToneStr = "" Then
-                        KF510Chan_n(0).RXToneStr = cboRXTone1.Items(ToneLookup(i)).ToString
+                        KF510Chan_n(0).RXToneStr = cboRXTone1.Items(RadioToToneLookup(i)).ToString
                     End If
                 End If
             Next i
@@ -655,12 +655,12 @@ Public Class frmProgKF510_n
             For i = 0 To 255
                 If ToneLookup(i) = KF510Chan_n(1).TXTone Then
                     If KF510Chan_n(1).TXToneStr = "" Then
-                        KF510Chan_n(1).TXToneStr = cboTXTone1.Items(ToneLookup(i)).ToString
+                        KF510Chan_n(1).TXToneStr = cboTXTone1.Items(RadioToToneLookup(i)).ToString
                     End If
                 End If
                 If ToneLookup(i) = KF510Chan_n(1).RXTone Then
                     If KF510Chan_n(1).RXToneStr = "" Then
-                        KF510Chan_n(1).RXToneStr = cboRXTone1.Items(ToneLookup(i)).ToString
+                        KF510Chan_n(1).RXToneStr = cboRXTone1.Items(RadioToToneLookup(i)).ToString
                     End If
                 End If
             Next i

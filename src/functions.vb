@@ -302,15 +302,13 @@ Module functions
             For Each fram1 In st.GetFrames
                 If fram1.GetFileLineNumber > 0 Then
                     strError = strError & "Line:" & fram1.GetFileLineNumber & " Filename: " & System.IO.Path.GetFileName(fram1.GetFileName) & Environment.NewLine
-                    If Not Info = "" Then strError = strError & " Info-" & Info
-                    ' Each qualifying frame writes all the text gathered so far, so three such
-                    ' frames give three log entries, each longer than the last. If no frame has a
-                    ' line number, nothing is logged.
-                    AddToLocalLog("GetExceptionInfo Error Line: " & strError)
-                    Console.WriteLine("GetExceptionInfo Error Line: " & strError)
                 End If
 
             Next
+            ' One entry per error, written whether or not any frame had a line number.
+            If Not Info = "" Then strError = strError & " Info-" & Info
+            AddToLocalLog("GetExceptionInfo Error Line: " & strError)
+            Console.WriteLine("GetExceptionInfo Error Line: " & strError)
         Catch
             Err.Clear()
         End Try

@@ -36,10 +36,10 @@ Module lastone
                         FileOpen(FileNo, My.Application.Info.DirectoryPath & "\lastone.5cx", OpenMode.Binary)
                         EE5X = ""
                         EE5X = EE5X.PadRight(8192, CChar("0"))
-                        ' The Mid statement replaces at most 4096 characters from the start, fewer
-                        ' if the line is shorter, and the rest of the 8192 stays "0". A
+                        ' The Mid statement replaces at most the 8192 characters SaveLastOne
+                        ' writes, fewer if the line is shorter, and the rest stays "0". A
                         ' 2304-character line fills positions 1 to 2304.
-                        Mid(EE5X, 1, 4096) = LineInput(FileNo) 'Read the first line of the file into a variable.
+                        Mid(EE5X, 1, 8192) = LineInput(FileNo) 'Read the first line of the file into a variable.
                         FileClose(FileNo)
                     End If
                 Case ProductType.KG510 '1-kf510n

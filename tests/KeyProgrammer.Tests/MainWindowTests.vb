@@ -38,4 +38,25 @@ Public Class MainWindowTests
             IO.File.Delete(added)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AnErrorIsWrittenOutOnceWithItsInfo()
+        Ui.Start()
+        Dim out As New IO.StringWriter()
+        Dim was As IO.TextWriter = Console.Out
+        Ui.Run(Sub()
+                   Console.SetOut(out)
+                   Try
+                       Try
+                           Key_Programmer_MDI.funcs.CheckPfix("x")
+                       Catch ex As Exception
+                           GetExceptionInfo(ex, "pfix")
+                       End Try
+                   Finally
+                       Console.SetOut(was)
+                   End Try
+               End Sub)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(out.ToString(), "GetExceptionInfo Error Line").Count)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(out.ToString(), "Info-pfix").Count)
+    End Sub
 End Class

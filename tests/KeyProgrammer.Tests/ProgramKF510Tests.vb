@@ -108,17 +108,20 @@ Public Class ProgramKF510Tests
     End Sub
 
     <Fact>
-    Public Sub KF510ProgramWithAMalformedFrequencySaysSoAndSendsNothing()
-        Dim frm As Form = Screen(False)
-        Dim p As Dictionary(Of String, Object) = Personality(False)
-        p("txtTXFreq1") = "439.x"
-        Dim before As Integer = Ui.RadioSaw().Length
-        Ui.Run(Sub()
-                   Type(frm, p)
-                   Main.BeginInvoke(New MethodInvoker(Sub() Main.cmdProgram.PerformClick()))
-               End Sub)
-        Ui.CloseMessageBox("KeyProgrammerMDI")
-        Assert.DoesNotContain("<- :", Ui.RadioSaw().Substring(before))
+    Public Sub ProgramWithAMalformedSettingSaysSoAndSendsNothing()
+        ' KF510: a frequency that is not a number; KF510X: a CTCSS level past a byte.
+        For Each x As Boolean In {False, True}
+            Dim frm As Form = Screen(x)
+            Dim p As Dictionary(Of String, Object) = Personality(x)
+            If x Then p("txtDCS_OPEN_b") = "300" Else p("txtTXFreq1") = "439.x"
+            Dim before As Integer = Ui.RadioSaw().Length
+            Ui.Run(Sub()
+                       Type(frm, p)
+                       Main.BeginInvoke(New MethodInvoker(Sub() Main.cmdProgram.PerformClick()))
+                   End Sub)
+            Ui.CloseMessageBox("KeyProgrammerMDI")
+            Assert.DoesNotContain("<- :", Ui.RadioSaw().Substring(before))
+        Next
     End Sub
 
     <Fact>
