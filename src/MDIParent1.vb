@@ -52,9 +52,9 @@ Public Class MDIParent1
         Dim SecondsSince1970 As Integer = System.BitConverter.ToInt32(b, (i + 8))
         Dim dt As DateTime = New DateTime(1970, 1, 1, 0, 0, 0)
         dt = dt.AddSeconds(SecondsSince1970)
-        ' The timestamp counts seconds since 1970 in UTC. Only the whole-hour part of the local
-        ' offset is added, so an offset of +5:30 shifts the result by 5 hours.
-        dt = dt.AddHours(TimeZone.CurrentTimeZone.GetUtcOffset(dt).Hours)
+        ' The timestamp counts seconds since 1970 in UTC; the local offset is added, minutes
+        ' included.
+        dt = dt.AddHours(TimeZone.CurrentTimeZone.GetUtcOffset(dt).TotalHours)
         Return dt
     End Function
 
@@ -1428,6 +1428,8 @@ Public Class MDIParent1
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
+            ' An empty or short file throws in LineInput, before its own FileClose.
+            FileClose(ldFile)
         End Try
     End Sub
     Private Sub cmdSaveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveFile.Click

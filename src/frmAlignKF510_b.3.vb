@@ -441,7 +441,8 @@ Partial Public Class frmAlignKF510_b
                             udLowDev.Value = CType(vars.ServArray(181), Decimal)
                     End Select
                 Next
-            Catch
+            Catch ex As Exception
+                GetExceptionInfo(ex, "")
                 Err.Clear()
             End Try
             vars.InhUDLev = False

@@ -858,6 +858,7 @@ Public Class frmProgKM3000
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
+            FileClose(I)
         End Try
     End Sub
 End Class

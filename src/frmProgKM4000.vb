@@ -1065,7 +1065,7 @@ Public Class frmProgKM4000
     End Sub
 
     Private Sub cmdImportKM4000_Click(sender As Object, e As EventArgs) Handles cmdImportKM4000.Click
-
+        Dim i As Integer
 
         Try
 
@@ -1076,8 +1076,6 @@ Public Class frmProgKM4000
             OpenFileDialog1.ShowDialog()
             If OpenFileDialog1.FileName <> "" Then
                 CompleteFileName = OpenFileDialog1.FileName
-
-                Dim i As Integer
 
                 i = FreeFile()
                 i = FreeFile()
@@ -1104,6 +1102,7 @@ Public Class frmProgKM4000
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
+            FileClose(i)
         End Try
     End Sub
 
@@ -1128,7 +1127,7 @@ Public Class frmProgKM4000
 
             b = GetByte(&HBD9)
 
-            If (b <= cboPMR0.Items.Count) Then
+            If (b < cboPMR0.Items.Count) Then
                 cboPMR0.SelectedIndex = b
             Else
                 cboPMR0.SelectedIndex = 4
@@ -1137,7 +1136,7 @@ Public Class frmProgKM4000
 
             b = GetByte(&HBDA)
 
-            If (b <= cboPMR1.Items.Count) Then
+            If (b < cboPMR1.Items.Count) Then
                 cboPMR1.SelectedIndex = b
             Else
                 cboPMR1.SelectedIndex = 4
@@ -1158,7 +1157,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBEC)
-            If (b <= cboPMR2.Items.Count) Then
+            If (b < cboPMR2.Items.Count) Then
                 cboPMR2.SelectedIndex = b
             Else
                 cboPMR2.SelectedIndex = 4
@@ -1166,7 +1165,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBED)
-            If (b <= cbotone37.Items.Count) Then
+            If (b < cbotone37.Items.Count) Then
                 cbotone37.SelectedIndex = b
             Else
                 cbotone37.SelectedIndex = 27
@@ -1174,7 +1173,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBEE)
-            If (b <= cbotone38.Items.Count) Then
+            If (b < cbotone38.Items.Count) Then
                 cbotone38.SelectedIndex = b
             Else
                 cbotone38.SelectedIndex = 11
@@ -1182,7 +1181,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBEF)
-            If (b <= cbotone39.Items.Count) Then
+            If (b < cbotone39.Items.Count) Then
                 cbotone39.SelectedIndex = b
             Else
                 cbotone39.SelectedIndex = 17
@@ -1190,7 +1189,7 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBF0)
-            If (b <= cbotone40.Items.Count) Then
+            If (b < cbotone40.Items.Count) Then
                 cbotone40.SelectedIndex = b
             Else
                 cbotone40.SelectedIndex = 1

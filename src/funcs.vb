@@ -1254,7 +1254,7 @@ Module funcs
     Function CheckIdent(ByVal IdentStr As String) As Boolean
         Dim pval As Integer
         pval = CInt("0" & IdentStr)
-        If pval > 0 And pval < 8191 Then
+        If pval > 0 And pval <= 8191 Then
             Return True
         Else
             MsgBox("Ident out of range - Should be 1 to 8191")

@@ -55,6 +55,7 @@ Module lastone
         Catch
             ' Read errors are dropped without logging, leaving the buffer as far as it got.
             Err.Clear()
+            FileClose(FileNo)
         End Try
     End Sub
     ''' <summary>
