@@ -469,7 +469,7 @@ Partial Public Class frmAlignKF510_b
 
                 ' Set text alignment to centre
 
-                .Range(0, 0, 12, 31).Alignment = 4
+                .Range(0, 0, 12, 31).Alignment = MstGrid.TextAlignment.CenterCenter
 
                 'Set width of 1st 3 columns
 

@@ -63,11 +63,11 @@ Public Class frmProgKM4000
             flPMR.ScrollBars = MstGrid.ScrollBars.Vertical
             flPMR.Cell(0, 0).Text = "Chan"
             flPMR.Column(0).Width = 45
-            flPMR.Column(0).Alignment = MstGrid.TextAlignment.MiddleCenter
+            flPMR.Column(0).Alignment = MstGrid.TextAlignment.CenterCenter
 
             flPMR.Cell(0, 1).Text = "In Use"
             flPMR.Column(1).Width = 50
-            flPMR.Column(1).CellType = MstGrid.CellType.ctCheck
+            flPMR.Column(1).CellType = MstGrid.CellType.CheckBox
 
             flPMR.Cell(0, 2).Text = "TX Freq"
             flPMR.Column(2).Width = 70
@@ -75,25 +75,25 @@ Public Class frmProgKM4000
             flPMR.Column(3).Width = 70
             flPMR.Cell(0, 4).Text = "TX Tone"
             flPMR.Column(4).Width = 50
-            flPMR.Column(4).CellType = MstGrid.CellType.ctCombo
+            flPMR.Column(4).CellType = MstGrid.CellType.ComboBox
             flPMR.Cell(0, 5).Text = "RX Tone"
             flPMR.Column(5).Width = 50
-            flPMR.Column(5).CellType = MstGrid.CellType.ctCombo
+            flPMR.Column(5).CellType = MstGrid.CellType.ComboBox
             flPMR.Cell(0, 6).Text = "TXTone Inv"
             flPMR.Column(6).Width = 65
-            flPMR.Column(6).CellType = MstGrid.CellType.ctCheck
+            flPMR.Column(6).CellType = MstGrid.CellType.CheckBox
             flPMR.Cell(0, 7).Text = "RXTone Inv"
             flPMR.Column(7).Width = 65
-            flPMR.Column(7).CellType = MstGrid.CellType.ctCheck
+            flPMR.Column(7).CellType = MstGrid.CellType.CheckBox
             flPMR.Cell(0, 8).Text = "Scan"
             flPMR.Column(8).Width = 50
-            flPMR.Column(8).CellType = MstGrid.CellType.ctCheck
+            flPMR.Column(8).CellType = MstGrid.CellType.CheckBox
             flPMR.Cell(0, 9).Text = "Scan Type"
             flPMR.Column(9).Width = 60
-            flPMR.Column(9).CellType = MstGrid.CellType.ctCombo
+            flPMR.Column(9).CellType = MstGrid.CellType.ComboBox
             flPMR.Cell(0, 10).Text = "TX Pwr"
             flPMR.Column(10).Width = 50
-            flPMR.Column(10).CellType = MstGrid.CellType.ctCheck
+            flPMR.Column(10).CellType = MstGrid.CellType.CheckBox
             flPMR.Cell(0, 11).Text = "Channel Name"
             flPMR.Column(11).Width = 100
 

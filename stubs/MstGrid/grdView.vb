@@ -13,17 +13,12 @@ Public Enum CellType
     TextBox = 0
     CheckBox = 1
     ComboBox = 2
-    ' frmProgKM4000 spells the same two types this way.
-    ctCheck = 1
-    ctCombo = 2
 End Enum
 
 Public Enum TextAlignment
     ' The grid's default: left, vertically centred.
     General = 0
-    ' 4 is centre: frmAlignKF510_b sets Range().Alignment = 4 under "Set text alignment to centre".
     CenterCenter = 4
-    MiddleCenter = 4
 End Enum
 
 ' Same values as System.Windows.Forms.ScrollBars.
