@@ -17,9 +17,9 @@ Module funcs
     Public Sub DoInits()
 
         Dim fnum As Integer
-        Dim msg As String
+        Dim key As String
         Dim value As String
-        Dim tstr As String = ""
+        Dim lineText As String = ""
         Dim cnt As Integer
 
         value = ""
@@ -29,17 +29,17 @@ Module funcs
 
 
         Do Until EOF(fnum)
-            tstr = LineInput(fnum)
+            lineText = LineInput(fnum)
             ' Lines are KEY=VALUE, both upper-cased. A line without "=" keeps the previous value,
             ' which only the flag keys KF510 and KF510-B ignore.
-            Dim param As Integer = InStr(tstr, "=")
-            If param > 0 Then
-                msg = UCase(Left(tstr, param - 1))
-                value = UCase(Right(tstr, Len(tstr) - param))
+            Dim eqPos As Integer = InStr(lineText, "=")
+            If eqPos > 0 Then
+                key = UCase(Left(lineText, eqPos - 1))
+                value = UCase(Right(lineText, Len(lineText) - eqPos))
             Else
-                msg = UCase(tstr)
+                key = UCase(lineText)
             End If
-            Select Case msg
+            Select Case key
                 Case "PORT"
                     ' The "0" prefix turns an empty value into port 0.
                     LastPort = CInt("0" & value)
@@ -49,9 +49,9 @@ Module funcs
                     LastMode = CInt(value)
                 Case "MAXSER"
                     ' Any other MAXSER value leaves MAX_SER unchanged.
-                    If value = "19200" Then MAX_SER = 0
-                    If value = "38400" Then MAX_SER = 1
-                    If value = "57600" Then MAX_SER = 2
+                    If value = "19200" Then MAX_SER = MAX_19200
+                    If value = "38400" Then MAX_SER = MAX_38400
+                    If value = "57600" Then MAX_SER = MAX_57600
                 Case "KF510"
                     KF510 = True
                 Case "KF510-B"
@@ -79,14 +79,14 @@ Module funcs
         cnt = 0
         Do Until EOF(fnum)
             cnt = cnt + 1
-            If Not EOF(fnum) Then tstr = LineInput(fnum)
+            If Not EOF(fnum) Then lineText = LineInput(fnum)
             ' Every line, the last included, needs four comma fields here (three in the KM
             ' tables), or the index throws.
-            Dim tsstr() As String = Split(tstr, ",")
-            KF510IFInfo(cnt).Band = tsstr(0)
-            KF510IFInfo(cnt).Freq = tsstr(1)
-            KF510IFInfo(cnt).StartFreq = tsstr(2)
-            KF510IFInfo(cnt).RefFreq = tsstr(3)
+            Dim fields() As String = Split(lineText, ",")
+            KF510IFInfo(cnt).Band = fields(0)
+            KF510IFInfo(cnt).Freq = fields(1)
+            KF510IFInfo(cnt).StartFreq = fields(2)
+            KF510IFInfo(cnt).RefFreq = fields(3)
         Loop
         FileClose(fnum)
         MaxKF510IFInfo = cnt
@@ -96,11 +96,11 @@ Module funcs
         cnt = 0
         Do Until EOF(fnum)
             cnt = cnt + 1
-            If Not EOF(fnum) Then tstr = LineInput(fnum)
-            Dim tsstr() As String = Split(tstr, ",")
-            KM3000IFInfo(cnt).Band = tsstr(0)
-            KM3000IFInfo(cnt).Freq = tsstr(1)
-            KM3000IFInfo(cnt).StartFreq = tsstr(2)
+            If Not EOF(fnum) Then lineText = LineInput(fnum)
+            Dim fields() As String = Split(lineText, ",")
+            KM3000IFInfo(cnt).Band = fields(0)
+            KM3000IFInfo(cnt).Freq = fields(1)
+            KM3000IFInfo(cnt).StartFreq = fields(2)
         Loop
         FileClose(fnum)
         MaxKM3000IFInfo = cnt
@@ -110,11 +110,11 @@ Module funcs
         cnt = 0
         Do Until EOF(fnum)
             cnt = cnt + 1
-            If Not EOF(fnum) Then tstr = LineInput(fnum)
-            Dim tsstr() As String = Split(tstr, ",")
-            KM4000IFInfo(cnt).Band = tsstr(0)
-            KM4000IFInfo(cnt).Freq = tsstr(1)
-            KM4000IFInfo(cnt).StartFreq = tsstr(2)
+            If Not EOF(fnum) Then lineText = LineInput(fnum)
+            Dim fields() As String = Split(lineText, ",")
+            KM4000IFInfo(cnt).Band = fields(0)
+            KM4000IFInfo(cnt).Freq = fields(1)
+            KM4000IFInfo(cnt).StartFreq = fields(2)
         Loop
         FileClose(fnum)
         MaxKM4000IFInfo = cnt
@@ -135,34 +135,33 @@ Module funcs
     ''' </summary>
     Sub ReceivedData(ByVal Data As String)
         Dim loopy As Integer
-        Dim COL As String
-        Dim start As Integer = 1
+        Dim ch As String
 
         If Loggit Then LogFile(Timing / 10 & " ReceivedData " & Data)
 
-        For loopy = start To Len(Data)
-            COL = Mid(Data, loopy, 1)
+        For loopy = 1 To Len(Data)
+            ch = Mid(Data, loopy, 1)
             Select Case Mode
-                Case 7, 8, 9
-                    DecodeIntelOld(COL)
-                Case 1, 10
+                Case OperationMode.FlashKM4000, OperationMode.FlashKF510B, OperationMode.FlashKM3000
+                    DecodeIntelOld(ch)
+                Case OperationMode.Program, OperationMode.Info
                     Select Case Product
-                        Case 1
-                            DecodeIntelOld(COL)
-                        Case 2
-                            DecodeIntelOld(COL)
-                        Case 3
-                            DecodeIntelOld(COL)
-                            CheckDespatch(COL)
-                        Case 4
-                            DecodeIntelOld(COL)
-                            CheckDespatch(COL)
+                        Case ProductType.KG510
+                            DecodeIntelOld(ch)
+                        Case ProductType.KG510B
+                            DecodeIntelOld(ch)
+                        Case ProductType.KM4000
+                            DecodeIntelOld(ch)
+                            CheckDespatch(ch)
+                        Case ProductType.KM3000
+                            DecodeIntelOld(ch)
+                            CheckDespatch(ch)
                     End Select
-                Case 2
-                    CheckService(COL)
-                    CheckDespatch(COL)
-                Case 6
-                    CheckDespatch(COL)
+                Case OperationMode.Align
+                    CheckService(ch)
+                    CheckDespatch(ch)
+                Case OperationMode.Desp
+                    CheckDespatch(ch)
             End Select
         Next loopy
 
@@ -181,18 +180,18 @@ Module funcs
                 DespPos = 0
                 Desp = ""
             End If
-            If ch = Chr(2) Then
+            If ch = Chr(STX) Then
                 Desp = ""
                 DecDesp = True
                 DespPos = 1
                 Exit Sub
             End If
-            If ch = Chr(3) Then
+            If ch = Chr(ETX) Then
                 ' DecDesp is cleared before the append below, which keeps ETX out of Desp.
                 DecDesp = False
                 Select Case Product
-                    Case 4
-                        If Mode = 2 Then
+                    Case ProductType.KM3000
+                        If Mode = OperationMode.Align Then
 
                             frmAlignKM3000.DecodeDespatch()
                         End If
@@ -232,14 +231,14 @@ Module funcs
             ' Decoding runs before the append below, so the form sees Serv without the ESM
             ' character.
             Select Case Product
-                Case 4
+                Case ProductType.KM3000
                     frmAlignKM3000.DecodeService_3()
-                Case 3
+                Case ProductType.KM4000
                     frmAlignKM4000.DecodeService_4()
-                Case 2
+                Case ProductType.KG510B
                     frmAlignKF510_b.DecodeService_b()
 
-                Case 1
+                Case ProductType.KG510
                     frmAlignKF510_n.DecodeService_n()
 
             End Select
@@ -261,7 +260,7 @@ Module funcs
     ''' </summary>
     Public Sub SendIntel()
         Dim intelTimeout As Integer
-        Dim ctrlSend As String
+        Dim recordBody As String
         Try
             If Loggit Then LogFile("SendIntel " & IntelCommand)
             MDIParent1.txtIn.Visible = True
@@ -271,64 +270,64 @@ Module funcs
             ' Sets a base timeout per command, later scaled by ComDelay. Commands not listed here,
             ' "13" among them, get 0 and no timer.
             Select Case IntelCommand
-                Case "0F"  ' Erase
+                Case EraseSector  ' Erase
                     intelTimeout = 4000
                     If Loggit Then LogFile("EraseSector")
-                Case "0E" ' Write Flash
+                Case WriteFlash ' Write Flash
                     intelTimeout = 1000
                     If Loggit Then LogFile("WriteFlash")
-                Case "0D" ' Read Flash
+                Case ReadSector ' Read Flash
                     intelTimeout = 2000
                     If Loggit Then LogFile("ReadSector")
-                Case "01" ' Read EEProm
+                Case ReadEEprom ' Read EEProm
                     intelTimeout = 1000
                     If Loggit Then LogFile("ReadEEprom")
-                Case "0B" ' Read Version
+                Case ReadVersion ' Read Version
                     intelTimeout = 1000
                     If Loggit Then LogFile("ReadVersion")
-                Case "00" ' Write EEprom
+                Case WriteEEprom ' Write EEprom
                     If FirstTry Then
                         intelTimeout = 2000
                     Else
                         intelTimeout = 2000
                     End If
                     If Loggit Then LogFile("WriteEEprom")
-                Case "10" ' speed
+                Case Set4800 ' speed
                     intelTimeout = 2000
                     If Loggit Then LogFile("Set4800")
-                Case "14" ' speed
+                Case Set57600 ' speed
                     intelTimeout = 2000
                     If Loggit Then LogFile("Set57600")
-                Case "11" ' speed
+                Case Set19200 ' speed
                     intelTimeout = 2000
                     If Loggit Then LogFile("Set19200")
-                Case "0C" ' copy buffer
+                Case CopyFlash ' copy buffer
                     intelTimeout = 1000
                     If Loggit Then LogFile("CopyFlash")
-                Case "81" ' RadioRFType
+                Case RadioRFType
                     intelTimeout = 1000
                     If Loggit Then LogFile("RadioRFType")
-                Case "FE", "FD" ' Erase
+                Case EraseFlash, EraseFlash2 ' Erase
                     intelTimeout = 0
                     If Loggit Then LogFile("EraseFlash")
-                Case "80"
+                Case WriteFile
                     intelTimeout = 1000
                     ' "80" sends the prepared file line as it stands, with no framing or checksum
                     ' added, and uses frmFlashOld.Timer1 instead.
                     MDIParent1.WriteToSerial(FileIn(FileIndex))
                     Thread.Sleep(10)
                     frmFlashOld.Timer1.Enabled = True
-                    If Loggit Then LogFile("WriteFile " & FileIn(FileIndex) & " " & CStr(FileIndex))
+                    If Loggit Then LogFile("WriteFile " & FileIn(FileIndex) & " " & FileIndex)
                     Exit Sub
                 Case Else
             End Select
 
             Bytes = 0
             Select Case IntelCommand
-                Case "0E", "00" ' Write Flash
+                Case WriteFlash, WriteEEprom ' Write Flash
                     Bytes = Len(IntelData) / 2
 
-                Case "0D", "01", "0B" ' Read Flash
+                Case ReadSector, ReadEEprom, ReadVersion ' Read Flash
                     Bytes = IntelAmount
             End Select
 
@@ -341,8 +340,8 @@ Module funcs
             If intelTimeout > 0 Then MDIParent1.Timer1.Enabled = True
             ' Count is the low byte of the data length and the address is cut to its low 16 bits;
             ' longer data or higher addresses are truncated by Right.
-            ctrlSend = Right("00" & Hex(Len(IntelData) / 2), 2) & Right("0000" & Hex(IntelAddr), 4) & IntelCommand & IntelData
-            EncodeIntel(ctrlSend)
+            recordBody = Right("00" & Hex(Len(IntelData) / 2), 2) & Right("0000" & Hex(IntelAddr), 4) & IntelCommand & IntelData
+            EncodeIntel(recordBody)
 
             If Loggit Then LogFile(Timing / 10 & " Set Timer Interval  " & Trim(Str(MDIParent1.Timer1.Interval)))
 
@@ -368,18 +367,18 @@ Module funcs
     Sub EncodeIntel(ByVal Send As String)
         Dim loopy As Integer
         Dim sum As Integer
-        Dim cntrl As String
+        Dim frame As String
         sum = 0
         For loopy = 1 To Len(Send) Step 2
             sum = sum + CInt("&h" & Mid(Send, loopy, 2))
         Next loopy
-        cntrl = ":" & Send & Right(Hex(0 - sum), 2)
-        IntelOutgoing = cntrl
+        frame = ":" & Send & Right(Hex(0 - sum), 2)
+        IntelOutgoing = frame
         IntelLen = Len(IntelOutgoing)
-        MDIParent1.WriteToSerial(cntrl)
-        MDIParent1.txtOut.Text = cntrl
+        MDIParent1.WriteToSerial(frame)
+        MDIParent1.txtOut.Text = frame
 
-        If Loggit Then LogFile(Timing / 10 & " Intel Write " & cntrl)
+        If Loggit Then LogFile(Timing / 10 & " Intel Write " & frame)
     End Sub
 
 
@@ -394,34 +393,34 @@ Module funcs
 
         Try
             Select Case Message.Type
-                Case "81" 'RFType reply
+                Case RadioRFType 'RFType reply
 
-                Case "FF", "FE", "0F"
-                Case "0E"
-                Case "0D"
+                Case IntelReset, EraseFlash, EraseSector
+                Case WriteFlash
+                Case ReadSector
                     ' Each byte is two hex digits and Mid is 1-based: address &H0040 with count
                     ' &H20 writes 64 characters from position 129.
                     Mid(EE3, (CInt("&h" & Message.Address) * 2) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
-                Case "0C"
-                Case "01"
+                Case CopyFlash
+                Case ReadEEprom
 
 
                     Select Case Product
-                        Case 3
+                        Case ProductType.KM4000
                             Mid(EE4, (CInt("&h" & Message.Address) * 2) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
-                        Case 2
+                        Case ProductType.KG510B
                             Mid(EE5X, (CInt("&h" & Message.Address) * 2) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
-                        Case 1
+                        Case ProductType.KG510
                             ' This equals (address - 5888) * 2, because the product 1 buffer
                             ' begins at radio address 5888.
                             Mid(EEDataBuffer, (((CInt("&h" & Message.Address) * 2)) - 11776) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
                     End Select
 
-                Case "00"
+                Case WriteEEprom
                 ' Only ComSpeed changes here; the port is not reopened.
-                Case "10" 'SET SPEED 4800
+                Case Set4800 'SET SPEED 4800
                     ComSpeed = "4800,N,8,1"
-                Case "11" 'SET SPEED 19200
+                Case Set19200 'SET SPEED 19200
                     ComSpeed = "19200,N,8,1"
             End Select
         Catch ex As Exception
@@ -444,7 +443,7 @@ Module funcs
         IntelAmount = 0
         IntelAddr = 0
         IntelEndAddr = 0
-        IntelCommand = "10"
+        IntelCommand = Set4800
         IntelData = ""
         SendIntel()
         MDIParent1.Timer1.Enabled = False
@@ -465,7 +464,7 @@ Module funcs
         IntelAmount = 0
         IntelAddr = 0
         IntelEndAddr = 0
-        IntelCommand = "11"
+        IntelCommand = Set19200
         IntelData = ""
         SendIntel()
         MDIParent1.Timer1.Enabled = False
@@ -480,7 +479,7 @@ Module funcs
         IntelAmount = 0
         IntelAddr = 0
         IntelEndAddr = 0
-        IntelCommand = "13"
+        IntelCommand = Set38400
         IntelData = ""
         SendIntel()
         MDIParent1.Timer1.Enabled = False
@@ -495,7 +494,7 @@ Module funcs
         IntelAmount = 0
         IntelAddr = 0
         IntelEndAddr = 0
-        IntelCommand = "14"
+        IntelCommand = Set57600
         IntelData = ""
         SendIntel()
         MDIParent1.Timer1.Enabled = False
@@ -529,7 +528,7 @@ Module funcs
     ''' 16128, then sends the fixed reset frame.
     ''' </summary>
     Sub ResetRadio()
-        Dim value As String
+        Dim serialLow As String
 
         Select Case Product
             Case Else
@@ -541,8 +540,8 @@ Module funcs
                     ' Example: "120C01E240" gives "012/12/123456".
                     MDIParent1.txtSerial.Text = Right("000" & Mid(Message.Buffer, 1, 2), 3)
                     MDIParent1.txtSerial.Text = MDIParent1.txtSerial.Text & "/" & Right("00" & Trim(Str(Val("&h" & Mid(Message.Buffer, 3, 2)))), 2) & "/"
-                    value = (Val("&H" & Mid(Message.Buffer, 5, 2)) * 65536) + (Val("&H" & Mid(Message.Buffer, 7, 2)) * 256) + Val("&H" & Mid(Message.Buffer, 9, 2))
-                    MDIParent1.txtSerial.Text = MDIParent1.txtSerial.Text & Right("000000" & value, 6)
+                    serialLow = (Val("&H" & Mid(Message.Buffer, 5, 2)) * 65536) + (Val("&H" & Mid(Message.Buffer, 7, 2)) * 256) + Val("&H" & Mid(Message.Buffer, 9, 2))
+                    MDIParent1.txtSerial.Text = MDIParent1.txtSerial.Text & Right("000000" & serialLow, 6)
                     DoingESN = False
                 Else
                     MDIParent1.lblSerial.Visible = False
@@ -556,17 +555,17 @@ Module funcs
 
     ''' <summary>
     ''' Decodes one character of a ":CCAAAATT&lt;data&gt;KK" reply per call. DecodeStatus holds the
-    ''' field (1 count, 2 address, 3 type, 4 data, 5 checksum), and the Static loopy counts
+    ''' field (1 count, 2 address, 3 type, 4 data, 5 checksum), and the Static fieldCharCount counts
     ''' characters within it between calls. Any exception drops the character silently.
     ''' </summary>
     Sub DecodeIntelOld(ByVal ch As String)
-        Static loopy As Integer
-        Dim cntrl, inp As String
-        Dim loop2, key As Integer
+        Static fieldCharCount As Integer
+        Dim replyBody, sentBody As String
+        Dim loop2, byteSum As Integer
         Dim Mins, Secs As Integer
-        Dim msgB As String
-        Dim rres As Boolean
-        Dim dum As String
+        Dim elapsedText As String
+        Dim replyOk As Boolean
+        Dim versionText As String
         Try
             ' "*" is ignored unless AmProgramming is set. CR, LF and NUL never reach the fields,
             ' so line breaks between frames are harmless.
@@ -575,68 +574,68 @@ Module funcs
 
             Select Case DecodeStatus
 
-                Case 1
+                Case IntelCount
                     Message.Count = Message.Count & ch
 
-                    loopy = loopy + 1
-                    If loopy = 2 Then
-                        DecodeStatus = 2
-                        loopy = 0
+                    fieldCharCount = fieldCharCount + 1
+                    If fieldCharCount = NumCountBytes Then
+                        DecodeStatus = IntelAddress
+                        fieldCharCount = 0
 
                     End If
-                Case 2
+                Case IntelAddress
                     Message.Address = Message.Address & ch
 
-                    loopy = loopy + 1
-                    If loopy = 4 Then
-                        DecodeStatus = 3
-                        loopy = 0
+                    fieldCharCount = fieldCharCount + 1
+                    If fieldCharCount = NumAddressBytes Then
+                        DecodeStatus = IntelType
+                        fieldCharCount = 0
 
 
                     End If
-                Case 3
+                Case IntelType
                     Message.Type = Message.Type & ch
-                    loopy = loopy + 1
-                    If loopy = 2 Then
-                        loopy = 0
+                    fieldCharCount = fieldCharCount + 1
+                    If fieldCharCount = NumTypeBytes Then
+                        fieldCharCount = 0
                         ' A count of zero goes straight to the checksum, with no data state.
                         If Val("&h" & Message.Count) > 0 Then
-                            DecodeStatus = 4
+                            DecodeStatus = IntelString
                         Else
-                            DecodeStatus = 5
+                            DecodeStatus = IntelCRC
                         End If
 
                     End If
-                Case 4
+                Case IntelString
                     Message.Buffer = Message.Buffer & ch
 
-                    loopy = loopy + 1
-                    If loopy = CInt("&h" & Trim(Message.Count)) * 2 Then
-                        loopy = 0
-                        DecodeStatus = 5
+                    fieldCharCount = fieldCharCount + 1
+                    If fieldCharCount = CInt("&h" & Trim(Message.Count)) * 2 Then
+                        fieldCharCount = 0
+                        DecodeStatus = IntelCRC
 
                     End If
-                Case 5
+                Case IntelCRC
                     Message.Checksum = Message.Checksum & ch
-                    loopy = loopy + 1
+                    fieldCharCount = fieldCharCount + 1
                     ' After flashing ends (SerialTask "99"), checksum characters are still
                     ' collected but no frame is acted on.
-                    If SerialTask = "99" Then
+                    If SerialTask = DummyTask Then
                         Exit Sub
                     End If
-                    If loopy = 2 Then
-                        loopy = 0
-                        DecodeStatus = 0
-                        key = CInt("&h" & Message.Count)
-                        key = key + CInt("&h" & Left(Message.Address, 2))
-                        key = key + CInt("&h" & Right(Message.Address, 2))
-                        key = key + CInt("&h" & Right(Message.Type, 2))
+                    If fieldCharCount = NumCRCBytes Then
+                        fieldCharCount = 0
+                        DecodeStatus = IntelIdle
+                        byteSum = CInt("&h" & Message.Count)
+                        byteSum = byteSum + CInt("&h" & Left(Message.Address, 2))
+                        byteSum = byteSum + CInt("&h" & Right(Message.Address, 2))
+                        byteSum = byteSum + CInt("&h" & Right(Message.Type, 2))
                         IntelIncoming = Message.Count & Message.Address & Message.Type
                         ' The loop runs Count+1 times. The last Mid lies past the data and gives
-                        ' "", which adds nothing, so key and IntelIncoming cover exactly Count
+                        ' "", which adds nothing, so byteSum and IntelIncoming cover exactly Count
                         ' bytes.
                         For loop2 = 0 To CInt("&h" & Message.Count)
-                            key = key + CInt(Val("&h" & Mid(Message.Buffer, (loop2 * 2) + 1, 2)))
+                            byteSum = byteSum + CInt(Val("&h" & Mid(Message.Buffer, (loop2 * 2) + 1, 2)))
                             IntelIncoming = IntelIncoming & Mid(Message.Buffer, (loop2 * 2) + 1, 2)
 
                         Next loop2
@@ -647,7 +646,7 @@ Module funcs
 
                         ' This flash-file path runs before the checksum test, so any complete
                         ' reply moves on to the next file line.
-                        If SerialTask = "80" Then
+                        If SerialTask = WriteFile Then
                             FileIndex = FileIndex + 1
                             ' File lines are ":CCAAAATT" then data, so data starts at column 10. A
                             ' reply count of hex 10 means 16 bytes (32 digits) are compared;
@@ -668,7 +667,7 @@ Module funcs
                                 frmFlashOld.proFlash.Value = FileIndex
                                 ' Progress shows one decimal place: 123 of 400 lines gives
                                 ' Int(307.5)/10 = 30.7%.
-                                frmFlashOld.lblProgress.Text = "Progress - " & CStr(FileIndex) & "/" & CStr(FileInLen) & " - " & Int((FileIndex / FileInLen) * 1000) / 10 & "% "
+                                frmFlashOld.lblProgress.Text = "Progress - " & FileIndex & "/" & FileInLen & " - " & Int((FileIndex / FileInLen) * 1000) / 10 & "% "
                                 frmFlashOld.Timer1.Enabled = False
 
                                 MDIParent1.Timer1.Enabled = False
@@ -689,16 +688,16 @@ Module funcs
                                 If Int(EndTime - StartTime) > 59 Then
                                     Mins = Int(EndTime - StartTime) \ 60
                                     Secs = (EndTime - StartTime) - (Mins * 60)
-                                    msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                    elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                 Else
-                                    msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                    elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                 End If
                                 Beep()
                                 MDIParent1.WriteToSerial(":000000FF01")
                                 frmFlashOld.Timer1.Enabled = False
                                 ' SerialTask "99" stops replies from being decoded any further.
-                                SerialTask = "99"
-                                MsgBox("Programming Time " & msgB, , "Flash Programming Completed")
+                                SerialTask = DummyTask
+                                MsgBox("Programming Time " & elapsedText, , "Flash Programming Completed")
                                 MDIParent1.Timer1.Enabled = False
                                 frmFlashOld.Timer1.Enabled = False
                                 frmFlashOld.proFlash.Visible = False
@@ -712,27 +711,27 @@ Module funcs
                         ' The checksum is compared as text with the low byte of minus the byte
                         ' sum, and Hex gives upper case, so lower-case digits fail. Example: count
                         ' 01, address 0199, type 0B, data 41 sum to 0xE7, which expects "19".
-                        If Right("00" & Hex(0 - key), 2) = Message.Checksum Then
+                        If Right("00" & Hex(0 - byteSum), 2) = Message.Checksum Then
                             ' IntelIncoming has no ":" and no checksum, while IntelLen counts both
                             ' in the sent frame. Cutting 3 and 2 characters leaves the same count,
                             ' address, type and data span in each string.
-                            cntrl = Left(IntelIncoming, IntelLen - 3)
-                            inp = Left(IntelOutgoing, IntelLen - 2)
-                            inp = Right(inp, Len(inp) - 1)
-                            ' rres is a fresh local, so a reply identical to the sent frame leaves
+                            replyBody = Left(IntelIncoming, IntelLen - 3)
+                            sentBody = Left(IntelOutgoing, IntelLen - 2)
+                            sentBody = Right(sentBody, Len(sentBody) - 1)
+                            ' replyOk is a fresh local, so a reply identical to the sent frame leaves
                             ' it False and skips the type check below.
-                            If cntrl <> inp Then
-                                rres = False
+                            If replyBody <> sentBody Then
+                                replyOk = False
                                 Select Case Message.Type
                                     ' An RF type reply continues the pending read or write, chosen
                                     ' by ActionType. For products other than 4, a "01" reply
                                     ' leaves RFType as it was.
-                                    Case "81"
+                                    Case RadioRFType
                                         If Loggit Then LogFile(Timing / 10 & " RadioRFType Reply to " & Trim(Hex(IntelAddr)))
                                         MDIParent1.tmrRFType.Enabled = False
                                         If Message.Buffer = "01" Then
                                             Select Case Product
-                                                Case 4
+                                                Case ProductType.KM3000
                                                     RFType = 1
                                             End Select
 
@@ -741,18 +740,18 @@ Module funcs
                                             RFType = 0
                                         End If
                                         Select Case ActionType
-                                            Case 0
+                                            Case ACTION_READ
                                                 MDIParent1.DoRead()
-                                            Case 1
+                                            Case ACTION_WRITE
                                                 MDIParent1.DoWrite()
                                         End Select
                                         ' DoRead and DoWrite have sent the first request and armed its
                                         ' timer, so the address advance below is skipped.
                                         Exit Sub
-                                    Case "0F"
+                                    Case EraseSector
                                         If Message.Buffer = "01" Then
                                             Select Case Product
-                                                Case 4
+                                                Case ProductType.KM3000
                                                     RFType = 1
                                             End Select
 
@@ -763,33 +762,33 @@ Module funcs
 
                                         ' An erase acknowledged during a KM3000 write starts the
                                         ' writing from here and skips the address advance below.
-                                        If SerialTask = "0F" Then
+                                        If SerialTask = EraseSector Then
                                             MDIParent1.DoWriteKM3000()
 
                                             Exit Sub
                                         End If
-                                        If SerialTask = "0E" Then
+                                        If SerialTask = WriteFlash Then
                                             Exit Sub
                                         End If
-                                        rres = True
-                                    Case "01", "0D", "00", "0B", "FE", "FD", "FF"
-                                        rres = True
-                                    Case "11"
-                                        rres = True
-                                        If SerialTask = "0E" Then
+                                        replyOk = True
+                                    Case ReadEEprom, ReadSector, WriteEEprom, ReadVersion, EraseFlash, EraseFlash2, IntelReset
+                                        replyOk = True
+                                    Case Set19200
+                                        replyOk = True
+                                        If SerialTask = WriteFlash Then
                                             Exit Sub
                                         End If
-                                    Case "10"
-                                        rres = True
-                                        If SerialTask = "0E" Then
+                                    Case Set4800
+                                        replyOk = True
+                                        If SerialTask = WriteFlash Then
                                             Exit Sub
                                         End If
-                                    Case "0C"
-                                        rres = True
+                                    Case CopyFlash
+                                        replyOk = True
                                 End Select
 
 
-                                If rres = False Then
+                                If replyOk = False Then
                                     MDIParent1.Timer1.Enabled = False
                                     MsgBox("Incorrect Reply - Programming Failure", , "Intel Write")
                                 Else
@@ -798,22 +797,22 @@ Module funcs
                             End If
 
                             '  RESPONSE OK
-                            If rres Then
+                            If replyOk Then
                                 MDIParent1.Timer1.Enabled = False
                                 SerialRetry = 20
                             End If
                             ' More blocks remain while the next block would start below
                             ' IntelEndAddr.
                             If (IntelAddr + IntelAmount) < IntelEndAddr Then
-                                If SerialTask = "0D" Then
+                                If SerialTask = ReadSector Then
                                     IntelAddr = IntelAddr + IntelAmount
                                 End If
 
 
-                                If SerialTask = "01" Then
+                                If SerialTask = ReadEEprom Then
                                     IntelAddr = IntelAddr + IntelAmount
                                 End If
-                                If SerialTask = "0E" Then 'ACTION THE WRITING TO NOVRAM
+                                If SerialTask = WriteFlash Then 'ACTION THE WRITING TO NOVRAM
 
                                     IntelAddr = IntelAddr + IntelAmount
                                     ' Blocks that are all FF are skipped. The test string is 64
@@ -826,8 +825,8 @@ Module funcs
 
                                 End If
 
-                                If SerialTask = "00" Then
-                                    If Product = 3 Then
+                                If SerialTask = WriteEEprom Then
+                                    If Product = ProductType.KM4000 Then
                                         ' For product 3, once a write reaches the window &H3D00 to
                                         ' &H3FFF, the next block goes to &H4000 and the rest of
                                         ' the window is left unwritten. With 32-byte blocks the
@@ -842,9 +841,9 @@ Module funcs
                                     End If
 
                                     Select Case Product
-                                        Case 2, 3
+                                        Case ProductType.KG510B, ProductType.KM4000
                                             IntelData = Mid(EEDataBuffer, (IntelAddr * 2) + 1, IntelAmount * 2)
-                                        Case 1
+                                        Case ProductType.KG510
                                             ' Product 1's image starts at radio address 5888, so
                                             ' address 5920 maps to buffer position 65.
                                             IntelData = Mid(EEDataBuffer, ((IntelAddr - 5888) * 2) + 1, IntelAmount * 2)
@@ -857,9 +856,9 @@ Module funcs
                                 SerialRetry = 20
                                 SendIntel()
 
-                                If SerialTask = "01" Or SerialTask = "00" Or SerialTask = "0E" Or SerialTask = "0D" And SerialTask <> "" Then
+                                If SerialTask = ReadEEprom Or SerialTask = WriteEEprom Or SerialTask = WriteFlash Or SerialTask = ReadSector And SerialTask <> "" Then
                                     Select Case Product
-                                        Case 1
+                                        Case ProductType.KG510
                                             MDIParent1.txtProg.Text = Str(Int((IntelAddr - ProgStart) / (ProgEnd - ProgStart) * 100)) & "%"
                                             MDIParent1.ProgressBar1.Value = (((IntelAddr - ProgStart) / (ProgEnd - ProgStart)) * 100)
                                         Case Else
@@ -875,13 +874,13 @@ Module funcs
 
 
                                 ' The reset reply (type FF) carries no data to store.
-                                If Message.Type <> "FF" Then ActionIntel()
+                                If Message.Type <> IntelReset Then ActionIntel()
 
                                 ' Each product's completion branch resets the radio, drops the
                                 ' link back to 4800 and reports the elapsed time. A read (ProgMode
                                 ' 1) unpacks the image first. Erase and version tasks fall through
                                 ' to the checks further down.
-                                If Product = 2 And SerialTask <> "FE" And SerialTask <> "FD" And SerialTask <> "0B" Then
+                                If Product = ProductType.KG510B And SerialTask <> EraseFlash And SerialTask <> EraseFlash2 And SerialTask <> ReadVersion Then
 
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
                                     MDIParent1.txtProg.Visible = False
@@ -894,25 +893,25 @@ Module funcs
                                     If Int(EndTime - StartTime) > 59 Then
                                         Mins = Int(EndTime - StartTime) \ 60
                                         Secs = (EndTime - StartTime) - (Mins * 60)
-                                        msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                        elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                     Else
-                                        msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                        elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                     End If
                                     Beep()
                                     MDIParent1.Timer1.Enabled = False
-                                    If ProgMode = 1 Then
+                                    If ProgMode = ProgRead Then
                                         frmProgKF510_b.UnPackEE5X()
-                                        MsgBox("Read Time " & msgB, , "Reading Completed")
-                                    ElseIf ProgMode = 2 Then
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Read Time " & elapsedText, , "Reading Completed")
+                                    ElseIf ProgMode = ProgWrite Then
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
 
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                     Exit Sub
                                 End If
 
 
-                                If Product = 1 And SerialTask = "01" And SerialTask <> "0B" Then
+                                If Product = ProductType.KG510 And SerialTask = ReadEEprom And SerialTask <> ReadVersion Then
 
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
                                     MDIParent1.txtProg.Visible = False
@@ -925,28 +924,28 @@ Module funcs
                                     If Int(EndTime - StartTime) > 59 Then
                                         Mins = Int(EndTime - StartTime) \ 60
                                         Secs = (EndTime - StartTime) - (Mins * 60)
-                                        msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                        elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                     Else
-                                        msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                        elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                     End If
                                     Beep()
                                     MDIParent1.Timer1.Enabled = False
-                                    If ProgMode = 1 Then
+                                    If ProgMode = ProgRead Then
                                         ' Product 1 reads into EEDataBuffer, so the image is
                                         ' copied into EE5N before unpacking.
                                         EE5N = EEDataBuffer
                                         frmProgKF510_n.UnPackEE5N()
-                                        MsgBox("Read Time " & msgB, , "Reading Completed")
-                                    ElseIf ProgMode = 2 Then
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Read Time " & elapsedText, , "Reading Completed")
+                                    ElseIf ProgMode = ProgWrite Then
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
 
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                     Exit Sub
                                 End If
 
 
-                                If Product = 3 And SerialTask <> "FE" And SerialTask <> "FD" And SerialTask <> "0B" Then
+                                If Product = ProductType.KM4000 And SerialTask <> EraseFlash And SerialTask <> EraseFlash2 And SerialTask <> ReadVersion Then
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
                                     MDIParent1.txtProg.Visible = False
                                     MDIParent1.ProgressBar1.Visible = False
@@ -959,25 +958,25 @@ Module funcs
                                     If Int(EndTime - StartTime) > 59 Then
                                         Mins = Int(EndTime - StartTime) \ 60
                                         Secs = (EndTime - StartTime) - (Mins * 60)
-                                        msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                        elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                     Else
-                                        msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                        elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                     End If
                                     Beep()
                                     MDIParent1.Timer1.Enabled = False
-                                    If ProgMode = 1 Then
+                                    If ProgMode = ProgRead Then
 
                                         frmProgKM4000.UnpackEE42()
-                                        MsgBox("Read Time " & msgB, , "Reading Completed")
-                                    ElseIf ProgMode = 2 Then
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Read Time " & elapsedText, , "Reading Completed")
+                                    ElseIf ProgMode = ProgWrite Then
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                     Exit Sub
 
 
                                 End If
-                                If Product = 4 And SerialTask = "0D" Then
+                                If Product = ProductType.KM3000 And SerialTask = ReadSector Then
 
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
                                     MDIParent1.txtProg.Visible = False
@@ -990,26 +989,26 @@ Module funcs
                                     If Int(EndTime - StartTime) > 59 Then
                                         Mins = Int(EndTime - StartTime) \ 60
                                         Secs = (EndTime - StartTime) - (Mins * 60)
-                                        msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                        elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                     Else
-                                        msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                        elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                     End If
                                     Beep()
                                     MDIParent1.Timer1.Enabled = False
-                                    If ProgMode = 1 Then
+                                    If ProgMode = ProgRead Then
                                         frmProgKM3000.UnPackEE3(False)
-                                        MsgBox("Read Time " & msgB, , "Reading Completed")
-                                    ElseIf ProgMode = 2 Then
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Read Time " & elapsedText, , "Reading Completed")
+                                    ElseIf ProgMode = ProgWrite Then
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                     Exit Sub
                                 End If
                                 MDIParent1.txtProg.Visible = False
                                 MDIParent1.ProgressBar1.Visible = False
 
-                                If SerialTask = "01" Or SerialTask = "00" Then
-                                    If SerialTask <> "0B" Then
+                                If SerialTask = ReadEEprom Or SerialTask = WriteEEprom Then
+                                    If SerialTask <> ReadVersion Then
                                         ResetRadio()
                                         ComSpeed = "4800,N,8,1"
                                         MDIParent1.OpenACommPort()
@@ -1019,25 +1018,25 @@ Module funcs
                                     End If
 
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
-                                    If ProgMode = 1 Then
-                                        If Message.Type = "FF" Then Exit Sub
-                                    ElseIf ProgMode = 2 Then
+                                    If ProgMode = ProgRead Then
+                                        If Message.Type = IntelReset Then Exit Sub
+                                    ElseIf ProgMode = ProgWrite Then
                                         If Int(EndTime - StartTime) > 59 Then
                                             Mins = Int(EndTime - StartTime) \ 60
                                             Secs = (EndTime - StartTime) - (Mins * 60)
-                                            msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                            elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                         Else
-                                            msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                            elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                         End If
                                         Beep()
                                         MDIParent1.Timer1.Enabled = False
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                 End If
 
 
-                                If SerialTask = "0E" Then
+                                If SerialTask = WriteFlash Then
 
 
                                     '  Return to 4800
@@ -1048,50 +1047,48 @@ Module funcs
                                     SerialTask = ""
 
                                     EndTime = DateDiff(DateInterval.Second, Now.Date, Now)
-                                    If ProgMode = 1 Then
-                                        If Message.Type = "FF" Then Exit Sub
-                                    ElseIf ProgMode = 2 Then
+                                    If ProgMode = ProgRead Then
+                                        If Message.Type = IntelReset Then Exit Sub
+                                    ElseIf ProgMode = ProgWrite Then
                                         If Int(EndTime - StartTime) > 59 Then
                                             Mins = Int(EndTime - StartTime) \ 60
                                             Secs = (EndTime - StartTime) - (Mins * 60)
-                                            msgB = Str(Mins) & " min" & Str(Secs) & " sec"
+                                            elapsedText = Str(Mins) & " min" & Str(Secs) & " sec"
                                         Else
-                                            msgB = Str(Int(EndTime - StartTime)) & " secs"
+                                            elapsedText = Str(Int(EndTime - StartTime)) & " secs"
                                         End If
                                         Beep()
                                         MDIParent1.Timer1.Enabled = False
-                                        MsgBox("Write Time " & msgB, , "Programming Completed")
+                                        MsgBox("Write Time " & elapsedText, , "Programming Completed")
                                     End If
-                                    ProgMode = 0
+                                    ProgMode = ProgNone
                                 End If
 
-                                If SerialTask = "0B" Then
+                                If SerialTask = ReadVersion Then
 
-                                    dum = ""
+                                    versionText = ""
                                     ' Version text starts after the 8 header digits of
                                     ' IntelIncoming, and bytes outside 32 to 127 become spaces.
                                     ' The loop covers every data byte but the last: a 4-byte reply
-                                    ' has length 16, key 6, and gives 3 characters.
-                                    key = Len(IntelIncoming)
-                                    key = key - 10
-                                    For loop2 = 1 To key Step 2
+                                    ' has length 16, so the loop runs to 6 and gives 3 characters.
+                                    For loop2 = 1 To Len(IntelIncoming) - 10 Step 2
                                         If Val("&h" & Mid(IntelIncoming, loop2 + 8, 2)) < 32 Or Val("&h" & Mid(IntelIncoming, loop2 + 8, 2)) > 127 Then
                                             If (loop2 + 7) < Len(IntelIncoming) Then
                                                 Mid(IntelIncoming, loop2 + 8, 2) = "20"
                                             End If
                                         End If
-                                        dum = dum & Chr(CInt("&h" & Mid(IntelIncoming, loop2 + 8, 2)))
+                                        versionText = versionText & Chr(CInt("&h" & Mid(IntelIncoming, loop2 + 8, 2)))
                                     Next loop2
-                                    If Product = 2 Then
+                                    If Product = ProductType.KG510B Then
                                         MDIParent1.lblVersion.Visible = True
                                         MDIParent1.txtVersion.Visible = True
-                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & dum
+                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & versionText
                                         ResetRadio()
 
-                                    ElseIf Product = 3 Then
+                                    ElseIf Product = ProductType.KM4000 Then
                                         MDIParent1.lblVersion.Visible = True
                                         MDIParent1.txtVersion.Visible = True
-                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & dum
+                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & versionText
                                         Console.WriteLine(MDIParent1.txtVersion.Text)
                                         ' Product 3 expects DoingVersion replies, and the radio is
                                         ' reset only after the last one.
@@ -1104,12 +1101,12 @@ Module funcs
                                     Else
                                         MDIParent1.lblVersion.Visible = True
                                         MDIParent1.txtVersion.Visible = True
-                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & dum
+                                        MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & versionText
                                         ResetRadio()
                                     End If
                                 End If
 
-                                If SerialTask = "FE" Then
+                                If SerialTask = EraseFlash Then
                                     frmFlashOld.Timer1.Enabled = False
                                     MsgBox("Flash Erased")
                                 End If
@@ -1117,14 +1114,14 @@ Module funcs
                         Else
                             ' On a bad checksum the frame is dropped and Timer1 keeps running, so
                             ' the request's own timeout still applies.
-                            DecodeStatus = 0
+                            DecodeStatus = IntelIdle
                         End If
                     End If
 
                     Exit Select
                 Case Else
 
-                    DecodeStatus = 0
+                    DecodeStatus = IntelIdle
 
             End Select
 
@@ -1137,13 +1134,13 @@ Module funcs
                     SerialRetry = 10
                 End If
 
-                DecodeStatus = 1
+                DecodeStatus = IntelCount
                 Message.Count = ""
                 Message.Address = ""
                 Message.Buffer = ""
                 Message.Type = ""
                 Message.Checksum = ""
-                loopy = 0
+                fieldCharCount = 0
                 FirstTry = False
             End If
 
@@ -1168,21 +1165,21 @@ Module funcs
         lngStart = InStr(1, sTarget, sFind, iCompare)
         Do While lngStart > 0
             lngResult = lngStart
-            lngStart = InStr(CInt(lngResult + 1), sTarget, sFind, iCompare)
+            lngStart = InStr(lngResult + 1, sTarget, sFind, iCompare)
         Loop
         InStrR = lngResult
 
     End Function
 
     ''' <summary>
-    ''' A Count of 0 or less gives "".
+    ''' A count of 0 or less gives "".
     ''' </summary>
-    Public Function DoString(ByVal Count As Int16, ByVal InStrg As String) As String
+    Public Function RepeatString(ByVal count As Int16, ByVal text As String) As String
         Dim loopy As Int16
         Dim strg As String
         strg = ""
-        For loopy = 1 To Count
-            strg = strg & InStrg
+        For loopy = 1 To count
+            strg = strg & text
         Next loopy
         Return strg
     End Function
@@ -1194,13 +1191,13 @@ Module funcs
     ''' </summary>
     Public Sub IndexTones()
         Dim loopy As Integer
-        Dim cntr As Integer
-        cntr = 0
+        Dim radioCode As Integer
+        radioCode = 0
         ' Stops one short of UBound so ToneInfo(loopy + 1) stays in range.
         For loopy = 0 To UBound(ToneInfo) - 1
             If loopy = 0 Or (loopy > 0 And ToneInfo(loopy + 1) <> "0") Then
-                ToneLookup(loopy) = cntr
-                cntr = cntr + 1
+                ToneLookup(loopy) = radioCode
+                radioCode = radioCode + 1
             End If
         Next loopy
 
@@ -1267,19 +1264,17 @@ Module funcs
     ''' Cuts at the first "F": "1234FFFF" gives "1234", "F123" gives "", and text without an F comes
     ''' back whole.
     ''' </summary>
-    Public Function RemoveF(ByVal Inst As String) As String
-        Dim fpos As Integer = InStr(1, Inst, "F")
+    Public Function RemoveF(ByVal text As String) As String
+        Dim fpos As Integer = InStr(1, text, "F")
         If fpos > 0 Then
-            Return Mid(Inst, 1, fpos - 1)
+            Return Mid(text, 1, fpos - 1)
         Else
-            Return Inst
+            Return text
         End If
 
     End Function
     Public Function GetIPv4Address() As String
-        GetIPv4Address = String.Empty
-        Dim strHostName As String = System.Net.Dns.GetHostName()
-        GetIPv4Address = System.Net.Dns.Resolve(strHostName).AddressList(0).ToString()
+        GetIPv4Address = System.Net.Dns.Resolve(System.Net.Dns.GetHostName()).AddressList(0).ToString()
     End Function
 
 
@@ -1417,35 +1412,33 @@ Module funcs
     ''' </summary>
     Function RepeaterToMorse(ByVal txt As String) As Boolean
         Dim loopy As Integer
-        Dim sstr As String
-        Dim col As String
-        Dim iac As Boolean
+        Dim morse As String
+        Dim symbol As String
         Try
             RepeaterToMorse = True
-            iac = IsAlphaNumeric(txt)
-            If Not iac Then
+            If Not IsAlphaNumeric(txt) Then
                 MsgBox("Not alphanumeric", , "Repeater Message")
                 RepeaterToMorse = False
                 Exit Function
             End If
-            sstr = ConvertMorse(" " & txt & " ")
+            morse = ConvertMorse(" " & txt & " ")
 
             ' Positions past the message stay 0.
             For loopy = 1 To 300
                 Tones(loopy) = 0
             Next loopy
 
-            Console.WriteLine(CStr(Len(sstr)))
-            For loopy = 1 To Len(sstr)
+            Console.WriteLine(Len(morse))
+            For loopy = 1 To Len(morse)
 
-                col = Mid(sstr, loopy, 1)
-                If col = "." Then
+                symbol = Mid(morse, loopy, 1)
+                If symbol = "." Then
                     Tones(loopy) = 17
-                ElseIf col = "-" Then
+                ElseIf symbol = "-" Then
                     Tones(loopy) = 19
-                ElseIf col = " " Then
+                ElseIf symbol = " " Then
                     Tones(loopy) = 3
-                ElseIf col = "_" Then
+                ElseIf symbol = "_" Then
                     Tones(loopy) = 1
                 End If
 
@@ -1465,17 +1458,17 @@ Module funcs
     ''' </summary>
     Function ConvertMorse(ByVal txt As String) As String
         Dim loopy As Integer
-        Dim str As String
+        Dim morse As String
         Try
 
-            str = ""
+            morse = ""
             For loopy = 1 To Len(txt)
-                str = str & GetMorse(Mid(txt, loopy, 1))
-                If loopy < Len(txt) Then str = str & " "
+                morse = morse & GetMorse(Mid(txt, loopy, 1))
+                If loopy < Len(txt) Then morse = morse & " "
 
             Next loopy
-            str = str & "   "
-            Return str
+            morse = morse & "   "
+            Return morse
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()

@@ -103,7 +103,7 @@ Module functions
             Err.Clear()
         End Try
     End Sub
-    Public Sub UDSetLong(ByVal UD As NumericUpDown, ByVal Value As UInteger)
+    Public Sub UDSetUInt(ByVal UD As NumericUpDown, ByVal Value As UInteger)
         Try
             ' Compares as UInteger, so values above the Integer range are checked rather than
             ' failing conversion.
@@ -151,9 +151,9 @@ Module functions
             Err.Clear()
         End Try
     End Function
-    Public Function UDGetLong(ByVal UD As NumericUpDown) As UInteger
+    Public Function UDGetUInt(ByVal UD As NumericUpDown) As UInteger
         Try
-            UDGetLong = UD.Value
+            UDGetUInt = UD.Value
         Catch Excep As Exception
             GetExceptionInfo(Excep)
             Err.Clear()
@@ -236,10 +236,8 @@ Module functions
     End Function
     Public Function GetTextInt(ByVal Box As TextBox) As UInt16
         Try
-            Dim Temp As UInteger
-            Temp = CUInt("0" & Trim(Box.Text))
             ' Keeps only the low 16 bits, so 70000 gives 4464 (70000 - 65536).
-            GetTextInt = Temp And 65535
+            GetTextInt = CUInt("0" & Trim(Box.Text)) And 65535
         Catch ex As Exception
             GetExceptionInfo(ex)
             Err.Clear()
@@ -298,10 +296,10 @@ Module functions
             ' Only frames with debug symbols carry a file line number. Frames without them report
             ' 0 and are skipped.
             Dim st As New Diagnostics.StackTrace(ex, True)
-            Dim fram1 As Diagnostics.StackFrame
-            For Each fram1 In st.GetFrames
-                If fram1.GetFileLineNumber > 0 Then
-                    strError = strError & "Line:" & fram1.GetFileLineNumber & " Filename: " & System.IO.Path.GetFileName(fram1.GetFileName) & Environment.NewLine
+            Dim frame As Diagnostics.StackFrame
+            For Each frame In st.GetFrames
+                If frame.GetFileLineNumber > 0 Then
+                    strError = strError & "Line:" & frame.GetFileLineNumber & " Filename: " & System.IO.Path.GetFileName(frame.GetFileName) & Environment.NewLine
                 End If
 
             Next

@@ -658,7 +658,10 @@ Module vars
     Public RotateIn As Integer
     Public appData As String = ""
     Public ComArray(32) As Integer
-    Public MAX_SER As Integer = 2
+    ''' <summary>
+    ''' MAX_SER starts at 2, which equals MAX_57600.
+    ''' </summary>
+    Public MAX_SER As Integer = MAX_57600
     Public ComDelay As Integer = 2
     ''' <summary>
     ''' These start at -1, a value no OperationMode or ProductType member takes, so the starting
@@ -705,7 +708,7 @@ Module vars
     Public DoingESN As Boolean = False
     Public DoingVersion As Integer = 0
     Public AmLoaded As Boolean = False
-    Public LoadingLast As Boolean = False
+    Public SavingLast As Boolean = False
     Public Port(24) As CHANNEL_INFO
     Public TXPower(4) As String
     Public MyTextForeColor(24) As Color
@@ -803,9 +806,6 @@ Module vars
     Public ProgEnd As Long
     Public CPDoEEPROM As Boolean
     Public CPEE As String
-    ''' <summary>
-    ''' MAX_SER starts at 2, which equals MAX_57600.
-    ''' </summary>
     Public Const MAX_19200 As Integer = 0
     Public Const MAX_38400 As Integer = 1
     Public Const MAX_57600 As Integer = 2
