@@ -21,24 +21,22 @@ Public Class MDIParent1
     ''' This only logs to the console. An unhandled exception still ends the process. It is
     ''' registered in Load, so exceptions before Load are not seen.
     ''' </summary>
-    Public Sub MyHandler(ByVal sender As System.Object, ByVal args As UnhandledExceptionEventArgs)
+    Public Sub OnUnhandledException(ByVal sender As System.Object, ByVal args As UnhandledExceptionEventArgs)
         Dim e As Exception = CType(args.ExceptionObject, Exception)
         Console.WriteLine("MyHandler caught : " + e.Message)
-    End Sub 'MyHandler
+    End Sub 'OnUnhandledException
     Public Function VersionInfo() As String
-        Dim appStartupPath As String
         Dim fvi As FileVersionInfo
-        appStartupPath = System.Reflection.Assembly.GetExecutingAssembly.Location
-        fvi = FileVersionInfo.GetVersionInfo(appStartupPath)
+        fvi = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly.Location)
         VersionInfo = fvi.FileMajorPart & "." & fvi.FileMinorPart & "." & fvi.FileBuildPart & "." & fvi.FilePrivatePart
     End Function
     Public Function RetrieveLinkerTimestamp(ByVal filePath As String) As DateTime
-        Dim b(2047) As Byte
+        Dim peHeader(2047) As Byte
         Dim s As Stream = Nothing
 
         Try
             s = New FileStream(filePath, FileMode.Open, FileAccess.Read)
-            s.Read(b, 0, 2048)
+            s.Read(peHeader, 0, 2048)
         Finally
             If (s IsNot Nothing) Then
                 s.Close()
@@ -48,8 +46,8 @@ Public Class MDIParent1
         ' timestamp sits 8 bytes past that offset, after the 4-byte signature, the 2-byte machine
         ' field and the 2-byte section count. For example, 0x3C holding 128 means the timestamp is
         ' read at offset 136. Both offsets must fall inside the 2048 bytes read above.
-        Dim i As Integer = System.BitConverter.ToInt32(b, &H3C)
-        Dim SecondsSince1970 As Integer = System.BitConverter.ToInt32(b, (i + 8))
+        Dim peOffset As Integer = System.BitConverter.ToInt32(peHeader, &H3C)
+        Dim SecondsSince1970 As Integer = System.BitConverter.ToInt32(peHeader, (peOffset + 8))
         Dim dt As DateTime = New DateTime(1970, 1, 1, 0, 0, 0)
         dt = dt.AddSeconds(SecondsSince1970)
         ' The timestamp counts seconds since 1970 in UTC; the local offset is added, minutes
@@ -61,11 +59,10 @@ Public Class MDIParent1
     Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim LastPortIs As Integer
-        Dim CurrentPort As String
+        Dim portName As String
         Dim ComNames() As String
         Try
-            Dim currentDomain As AppDomain = AppDomain.CurrentDomain
-            AddHandler currentDomain.UnhandledException, AddressOf MyHandler
+            AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf OnUnhandledException
             AddHandler cboSerialPort.ComboBox.MouseDown, AddressOf cboSerialPort_MouseDown
             LastPortIs = -1
             Me.Text = Me.Text & " " & VersionInfo()
@@ -213,12 +210,12 @@ Public Class MDIParent1
 
             ProgressBar1.Visible = False
             ComNames = SerialPort.GetPortNames
-            For Each CurrentPort In ComNames
-                cboSerialPort.Items.Add(CurrentPort)
+            For Each portName In ComNames
+                cboSerialPort.Items.Add(portName)
                 ' Takes the name's trailing number, so "COM12" or "/dev/ttyUSB12" gives "12". ComArray is filled
                 ' in the same order as the combo items, so a combo index is also a ComArray index.
                 ' i starts at 0 because a local Integer begins at zero.
-                vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(CurrentPort, "\d+$").Value)
+                vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(portName, "\d+$").Value)
                 If vars.ComArray(i) = vars.LastPort Then
                     LastPortIs = i
                 End If
@@ -243,19 +240,19 @@ Public Class MDIParent1
                 ' KF510B (KG510X), 3 is KM4000 and 4 is KM3000. A code outside 1–4 restores
                 ' nothing.
                 Select Case vars.Product
-                    Case 1
+                    Case ProductType.KG510
                         KF510ToolStripMenuItem_Click(sender, e)
                         ProgramToolStripMenuItem_Click(sender, e)
-                    Case 2
+                    Case ProductType.KG510B
                         KF510BToolStripMenuItem_Click(sender, e)
                         ProgramToolStripMenuItem_Click(sender, e)
-                    Case 3
+                    Case ProductType.KM4000
                         KM4000ToolStripMenuItem_Click(sender, e)
                         ProgramToolStripMenuItem_Click(sender, e)
                         vars.EE4 = ""
                         vars.EE4 = vars.EE4.PadRight(65536, "0")
                         vars.EE4 = vars.EE4.PadRight(32768, "0")
-                    Case 4
+                    Case ProductType.KM3000
                         KM3000ToolStripMenuItem_Click(sender, e)
                         ProgramToolStripMenuItem_Click(sender, e)
                         vars.EE3 = ""
@@ -272,15 +269,15 @@ Public Class MDIParent1
                     ' for KF510B, 9 for KM3000 and KF510), 10 info. Mode 10 has no case here, so
                     ' an info session comes back in program mode.
                     Select Case vars.Mode
-                        Case 1
+                        Case OperationMode.Program
                             ProgramToolStripMenuItem_Click(sender, e)
-                        Case 2
+                        Case OperationMode.Align
                             AlignToolStripMenuItem_Click(sender, e)
-                        Case 6
+                        Case OperationMode.Desp
                             DespatcherToolStripMenuItem_Click(sender, e)
-                        Case 8
+                        Case OperationMode.FlashKF510B
                             FlashToolStripMenuItem_Click(sender, e)
-                        Case 7
+                        Case OperationMode.FlashKM4000
                             FlashToolStripMenuItem_Click(sender, e)
                         Case 9
                             FlashToolStripMenuItem_Click(sender, e)
@@ -300,18 +297,18 @@ Public Class MDIParent1
         ' AppData. It is outside the Try, so a failure here ends the close handler before
         ' SaveLastOne runs.
         FileOpen(fileNo, My.Application.Info.DirectoryPath & "\config.dat", OpenMode.Output)
-        PrintLine(fileNo, "port=" & CStr(vars.LastPort))
-        PrintLine(fileNo, "type=" & CStr(vars.Product))
-        PrintLine(fileNo, "mode=" & CStr(vars.Mode))
+        PrintLine(fileNo, "port=" & vars.LastPort)
+        PrintLine(fileNo, "type=" & vars.Product)
+        PrintLine(fileNo, "mode=" & vars.Mode)
         ' MAX_SER 0, 1 and 2 are stored as 19200, 38400 and 57600. Any other value writes no
         ' maxser line.
-        If vars.MAX_SER = 0 Then
+        If vars.MAX_SER = vars.MAX_19200 Then
             PrintLine(fileNo, "maxser=" & "19200")
         End If
-        If vars.MAX_SER = 1 Then
+        If vars.MAX_SER = vars.MAX_38400 Then
             PrintLine(fileNo, "maxser=" & "38400")
         End If
-        If vars.MAX_SER = 2 Then
+        If vars.MAX_SER = vars.MAX_57600 Then
             PrintLine(fileNo, "maxser=" & "57600")
         End If
 
@@ -333,8 +330,8 @@ Public Class MDIParent1
                 End If
             Next
             ' Only products 3 and 4 get SaveLastOne on close, and any error there is swallowed.
-            SaveLastOne(3) 'last selected
-            SaveLastOne(4) 'last selected
+            SaveLastOne(ProductType.KM4000) 'last selected
+            SaveLastOne(ProductType.KM3000) 'last selected
         Catch
             Err.Clear()
         End Try
@@ -352,18 +349,18 @@ Public Class MDIParent1
     Private Sub cboSerialPort_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim ComNames() As String
         Dim i, LastPortIs As Integer
-        Dim Currently As String
+        Dim portName As String
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
                 'read the names of available ports into an array
                 ComNames = SerialPort.GetPortNames
                 LastPortIs = -1
                 cboSerialPort.Items.Clear()
-                For Each Currently In ComNames
-                    cboSerialPort.Items.Add(Currently)
+                For Each portName In ComNames
+                    cboSerialPort.Items.Add(portName)
                     ' i is a fresh local starting at 0, so this rescan refills ComArray from index
                     ' 0 to match the cleared combo list.
-                    vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(Currently, "\d+$").Value)
+                    vars.ComArray(i) = Val(System.Text.RegularExpressions.Regex.Match(portName, "\d+$").Value)
                     'this array is zero based and starts from the first detected COMX number.
                     If vars.ComArray(i) = vars.LastPort Then
                         LastPortIs = i
@@ -461,11 +458,9 @@ Public Class MDIParent1
     End Sub
     Public Sub SendToSerial(ByVal Cmd As String)
         'wrapper for the serial stuff, so it is easier to make the change later to a different method.
-        Dim tx As String
         Try
             ' Every command is framed by STX and ETX before being written.
-            tx = Chr(vars.STX) & Cmd & Chr(vars.ETX)
-            WriteToSerial(tx)
+            WriteToSerial(Chr(vars.STX) & Cmd & Chr(vars.ETX))
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
@@ -475,8 +470,6 @@ Public Class MDIParent1
     Public Sub WriteToSerial(ByVal Text As String)
         Dim i As Integer
         Try
-            Dim thismode As Integer
-            thismode = vars.Mode
             If MSComm.PortOpen = True Then
                 If vars.Loggit = True Then
                     LogFile(vars.Timing / 10 & " WriteToSerial " & Text)
@@ -490,8 +483,8 @@ Public Class MDIParent1
                 If i > 0 Then Mid(Text, i, 1) = "<"
                 i = InStr(Text, Chr(vars.ETX), vbBinaryCompare)
                 If i > 0 Then Mid(Text, i, 1) = ">"
-                ' Align mode (2) does not echo outgoing text to txtOut.
-                If vars.Mode <> 2 Then
+                ' Align mode does not echo outgoing text to txtOut.
+                If vars.Mode <> OperationMode.Align Then
                     txtOut.Text = Text
                 End If
             Else
@@ -516,8 +509,6 @@ Public Class MDIParent1
                 ' There is a fixed 100 ms wait between closing and reopening the same port.
                 Threading.Thread.Sleep(100)
             End If
-            Dim thismode As Integer
-            thismode = vars.Mode
             ' RTS is held low when opening. The designer default is True, and for product 4 the
             ' despatcher key handlers drive RTS high only while space is held.
             MSComm.RTSEnable = False
@@ -579,10 +570,8 @@ Public Class MDIParent1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim Interval As Long
         Try
             If vars.Loggit = True Then LogFile(vars.Timing / 10 & " Timer1 " & Trim(Hex(vars.IntelAddr)))
-            Interval = Timer1.Interval
             ' Timer1 is one-shot here: it is disabled on every tick, and a resend through
             ' SendIntel is left to arm it again.
             Timer1.Enabled = False
@@ -593,7 +582,7 @@ Public Class MDIParent1
                 ' The very first timeout of an operation resends once without touching SerialRetry
                 ' or Retry. Only later timeouts count.
                 vars.FirstFirstTry = False
-                If vars.Loggit = True Then LogFile(vars.Timing / 10 & " Very First Retry. Speed is " & vars.ComSpeed & " Timer Interval is " & CStr(Timer1.Interval))
+                If vars.Loggit = True Then LogFile(vars.Timing / 10 & " Very First Retry. Speed is " & vars.ComSpeed & " Timer Interval is " & Timer1.Interval)
                 SendIntel()
             Else
                 If vars.Retry > 0 Then
@@ -606,7 +595,7 @@ Public Class MDIParent1
                 ' counted" marker. The first counted timeout trims it to 10 for the erase task
                 ' "FE" and to 5 for everything else. With 5, ticks see 5, 4, 3, 2, 1 and resend
                 ' each time, then the tick that sees 0 reports the time-out.
-                If vars.SerialTask = "FE" Then
+                If vars.SerialTask = vars.EraseFlash Then
                     If vars.SerialRetry = 20 Then vars.SerialRetry = 10
                 Else
                     If vars.SerialRetry = 20 Then vars.SerialRetry = 5
@@ -617,7 +606,7 @@ Public Class MDIParent1
                     vars.Retry = vars.Retry + 1
                     If vars.FirstTry = True Then
                         Select Case vars.Product
-                            Case 1, 2
+                            Case ProductType.KG510, ProductType.KG510B
                                 ' The speed is hunted only for products 1 and 2, and only while
                                 ' FirstTry is True. After the decrement, SerialRetry 4 gives 9600,
                                 ' 3 gives 4800, 2 gives 19200, 1 gives 9600 and 0 gives 4800.
@@ -671,16 +660,16 @@ Public Class MDIParent1
                 Select Case vars.SerialTask
                     ' An erase retry resends command "FD" with all address fields zeroed.
                     ' SerialTask is kept as "FE" so later ticks stay on this branch.
-                    Case "FE"
+                    Case vars.EraseFlash
                         ' timed out sending fd again for erase, reset out vars to all zeros 
                         vars.IntelAmount = 0
                         vars.IntelAddr = 0
                         vars.IntelEndAddr = 0
-                        vars.IntelCommand = "FD"
+                        vars.IntelCommand = vars.EraseFlash2
                         vars.IntelData = ""
-                        vars.SerialTask = "FE"
+                        vars.SerialTask = vars.EraseFlash
                         SendIntel()
-                    Case "80"
+                    Case vars.WriteFile
                         ' A programming retry resends the current file line vars.FileIn(FileIndex)
                         ' as raw text, not through SendIntel, so it gets no StX/EtX framing here.
                         WriteToSerial(vars.FileIn(vars.FileIndex))
@@ -691,9 +680,9 @@ Public Class MDIParent1
                 Timer1.Enabled = False
                 flashTimer1.Enabled = False
                 Select Case vars.SerialTask
-                    Case "FE", "FD"
+                    Case vars.EraseFlash, vars.EraseFlash2
                         MsgBox("Erase Retries exceeded", vbOKOnly, "Flash Programming")
-                    Case "80"
+                    Case vars.WriteFile
                         MsgBox("Program Retries exceeded", vbOKOnly, "Flash Programming")
                 End Select
                 vars.SerialTask = ""
@@ -723,7 +712,6 @@ Public Class MDIParent1
 
 
     Public Sub DoWrite()
-        Dim Now1 As DateTime
         Try
             If vars.Loggit = True Then
                 tmrTiming.Interval = 100
@@ -740,13 +728,12 @@ Public Class MDIParent1
             txtRetryCount.Visible = False
             vars.FirstTry = True
             vars.FirstFirstTry = True
-            Now1 = Now()
             ' StartTime is seconds since midnight; 14:30:05 gives 52205.
-            vars.StartTime = DateDiff(DateInterval.Second, Now1.Date, Now)
-            vars.ProgMode = 2
+            vars.StartTime = DateDiff(DateInterval.Second, Now.Date, Now)
+            vars.ProgMode = vars.ProgWrite
             ' Type Of unit...
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     ' The port is always opened at 4800 first, and the speed-change routine is
@@ -755,15 +742,15 @@ Public Class MDIParent1
                     vars.Retry = 0
                     ' KM3000 writes begin with command "0F" carrying no data. IntelAmount is still
                     ' set to 32 for the blocks that follow.
-                    vars.SerialTask = "0F"
+                    vars.SerialTask = vars.EraseSector
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 0
-                    vars.IntelCommand = "0F"
+                    vars.IntelCommand = vars.EraseSector
                     vars.IntelData = ""
                     SendIntel()
 
-                Case 3
+                Case ProductType.KM4000
                     frmProgKM4000.PackEE42()
                     vars.EEDataBuffer = vars.EE4
                     vars.ComSpeed = "4800,N,8,1"
@@ -787,16 +774,16 @@ Public Class MDIParent1
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 8176
-                    vars.IntelCommand = "00"
+                    vars.IntelCommand = vars.WriteEEprom
                     ' EEDataBuffer holds two hex characters per byte, and Mid is 1-based. Address
                     ' a starts at character a*2+1 with length IntelAmount*2. For example, address
                     ' 32 reads Mid(buffer, 65, 64).
                     vars.IntelData = Mid(vars.EEDataBuffer, vars.IntelAddr * 2 + 1, vars.IntelAmount * 2)
-                    vars.SerialTask = "00"
+                    vars.SerialTask = vars.WriteEEprom
                     vars.SerialRetry = 20
                     SendIntel()
 
-                Case 2
+                Case ProductType.KG510B
                     ' A False from PackEE5X stops before the port is touched, so nothing is sent
                     ' with a bad frequency.
                     If frmProgKF510_b.PackEE5X() = False Then
@@ -825,15 +812,15 @@ Public Class MDIParent1
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 4064
-                    vars.IntelCommand = "00"
+                    vars.IntelCommand = vars.WriteEEprom
                     ' the idea to use Mid() 1 based
                     ' IntelAddr is zero based - need to address byte 1 for first two characters so add 1 to whatever else happens
                     vars.IntelData = Mid(vars.EEDataBuffer, vars.IntelAddr * 2 + 1, vars.IntelAmount * 2)
-                    vars.SerialTask = "00"
+                    vars.SerialTask = vars.WriteEEprom
                     vars.SerialRetry = 20
                     SendIntel()
 
-                Case 1
+                Case ProductType.KG510
                     If frmProgKF510_n.PackEE5N() = False Then
                         MsgBox("Frequency Setting Incorrect")
                         Exit Sub
@@ -851,12 +838,12 @@ Public Class MDIParent1
                     vars.IntelAmount = 32
                     vars.IntelAddr = 5888
                     vars.IntelEndAddr = 6688
-                    vars.IntelCommand = "00"
+                    vars.IntelCommand = vars.WriteEEprom
                     ' KF510 works on addresses 5888–6688, but EE5N starts at address 5888. That
                     ' offset is subtracted, so address 5888 maps to character 1 and 5920 to
                     ' character 65. This product never leaves 4800.
                     vars.IntelData = Mid(vars.EEDataBuffer, (vars.IntelAddr - 5888) * 2 + 1, vars.IntelAmount * 2)
-                    vars.SerialTask = "00"
+                    vars.SerialTask = vars.WriteEEprom
                     vars.SerialRetry = 20
                     SendIntel()
 
@@ -868,7 +855,6 @@ Public Class MDIParent1
     End Sub
 
     Public Sub DoRead()
-        Dim Now1 As DateTime
         Try
             If vars.Loggit = True Then
                 tmrTiming.Interval = 100
@@ -895,12 +881,11 @@ Public Class MDIParent1
             vars.EEDataBuffer = vars.EEDataBuffer.PadRight(65536, "0")
             vars.FirstTry = True
             vars.FirstFirstTry = True
-            Now1 = Now()
-            vars.StartTime = DateDiff(DateInterval.Second, Now1.Date, Now)
-            vars.ProgMode = 1
+            vars.StartTime = DateDiff(DateInterval.Second, Now.Date, Now)
+            vars.ProgMode = vars.ProgRead
             ' Type Of unit...
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     cmd19200_Click()
@@ -915,17 +900,17 @@ Public Class MDIParent1
                     ProgressBar1.Value = 0
                     ' KM3000 reads use command "0D" over 0–5375. The other products read with
                     ' "01".
-                    vars.SerialTask = "0D"
+                    vars.SerialTask = vars.ReadSector
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 5375
-                    vars.IntelCommand = "0D"
+                    vars.IntelCommand = vars.ReadSector
                     ' IntelData carries the block length as two hex digits, so 32 is "20"; the ESN
                     ' read uses 6 as "06". It must change together with IntelAmount.
                     vars.IntelData = "20"
                     SendIntel()
 
-                Case 3
+                Case ProductType.KM4000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     Select Case vars.MAX_SER
@@ -944,15 +929,15 @@ Public Class MDIParent1
                     txtProg.Visible = True
                     ProgressBar1.Visible = True
                     ProgressBar1.Value = 0
-                    vars.SerialTask = "01"
+                    vars.SerialTask = vars.ReadEEprom
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 8176
-                    vars.IntelCommand = "01"
+                    vars.IntelCommand = vars.ReadEEprom
                     vars.IntelData = "20"
                     SendIntel()
 
-                Case 2
+                Case ProductType.KG510B
                     vars.EEDataBuffer = vars.EEDataBuffer.PadRight(512, "0")
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
@@ -972,15 +957,15 @@ Public Class MDIParent1
                     txtProg.Visible = True
                     ProgressBar1.Visible = True
                     ProgressBar1.Value = 0
-                    vars.SerialTask = "01"
+                    vars.SerialTask = vars.ReadEEprom
                     vars.IntelAmount = 32
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 4064
-                    vars.IntelCommand = "01"
+                    vars.IntelCommand = vars.ReadEEprom
                     vars.IntelData = "20"
                     SendIntel()
 
-                Case 1
+                Case ProductType.KG510
                     vars.EEDataBuffer = vars.EEDataBuffer.PadRight(8192, "0")
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
@@ -992,11 +977,11 @@ Public Class MDIParent1
                     txtProg.Visible = True
                     ProgressBar1.Visible = True
                     ProgressBar1.Value = 0
-                    vars.SerialTask = "01"
+                    vars.SerialTask = vars.ReadEEprom
                     vars.IntelAmount = 32
                     vars.IntelAddr = 5888
                     vars.IntelEndAddr = 6688
-                    vars.IntelCommand = "01"
+                    vars.IntelCommand = vars.ReadEEprom
                     vars.IntelData = "20"
                     SendIntel()
             End Select
@@ -1009,12 +994,12 @@ Public Class MDIParent1
     Private Sub KF510ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KF510ToolStripMenuItem.Click
         Try
             HideThemAll()
-            vars.Product = 1
+            vars.Product = ProductType.KG510
             ModeToolStripMenuItem.Enabled = True
             RadioTypeToolStripMenuItem.Text = "KG510"
             ModeToolStripMenuItem.Text = "Select Mode"
             FlashToolStripMenuItem.Visible = True
-            vars.Mode = 0
+            vars.Mode = OperationMode.None
             ' LoadLastOne runs only the first time a product is picked in a session. Switching
             ' back to a product keeps its current edits.
             If vars.ProductLoaded(vars.Product) = False Then
@@ -1031,12 +1016,12 @@ Public Class MDIParent1
     Private Sub KF510BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KF510BToolStripMenuItem.Click
         Try
             HideThemAll()
-            vars.Product = 2
+            vars.Product = ProductType.KG510B
             ModeToolStripMenuItem.Enabled = True
             RadioTypeToolStripMenuItem.Text = "KG510X"
             ModeToolStripMenuItem.Text = "Select Mode"
             FlashToolStripMenuItem.Visible = True
-            vars.Mode = 0
+            vars.Mode = OperationMode.None
             If vars.ProductLoaded(vars.Product) = False Then
                 LoadLastOne(True)
             End If
@@ -1053,14 +1038,14 @@ Public Class MDIParent1
         Try
             HideThemAll()
             frmFlashOld.lblFlashFile.Text = ""
-            vars.Product = 3
+            vars.Product = ProductType.KM4000
             ModeToolStripMenuItem.Enabled = True
             RadioTypeToolStripMenuItem.Text = "KM4000"
             ModeToolStripMenuItem.Text = "Select Mode"
             FlashToolStripMenuItem.Visible = True
             ' Only the KM4000 and KM3000 handlers make the Despatcher item visible.
             DespatcherToolStripMenuItem.Visible = True
-            vars.Mode = 0
+            vars.Mode = OperationMode.None
             If vars.ProductLoaded(vars.Product) = False Then
                 LoadLastOne(True)
             End If
@@ -1076,13 +1061,13 @@ Public Class MDIParent1
         Try
             HideThemAll()
             frmFlashOld.lblFlashFile.Text = ""
-            vars.Product = 4
+            vars.Product = ProductType.KM3000
             ModeToolStripMenuItem.Enabled = True
             RadioTypeToolStripMenuItem.Text = "KM3000"
             ModeToolStripMenuItem.Text = "Select Mode"
             FlashToolStripMenuItem.Visible = True
             DespatcherToolStripMenuItem.Visible = True
-            vars.Mode = 0
+            vars.Mode = OperationMode.None
             If vars.ProductLoaded(vars.Product) = False Then
                 LoadLastOne(True)
             End If
@@ -1106,7 +1091,7 @@ Public Class MDIParent1
             vars.ComSpeed = "4800,N,8,1"
             OpenACommPort()
             HideThemAll()
-            vars.Mode = 1
+            vars.Mode = OperationMode.Program
             cmdProgram.Visible = True
             cmdRead.Visible = True
             cmdLoadFile.Visible = True
@@ -1115,15 +1100,15 @@ Public Class MDIParent1
             cmdVersion.Visible = True
             ModeToolStripMenuItem.Text = "Program"
             Select Case vars.Product
-                Case 2
+                Case ProductType.KG510B
                     ShowChildForm(frmProgKF510_b)
-                Case 1
+                Case ProductType.KG510
                     ShowChildForm(frmProgKF510_n)
-                Case 3
+                Case ProductType.KM4000
                     cmdESN.Visible = False
                     ShowChildForm(frmProgKM4000)
 
-                Case 4
+                Case ProductType.KM3000
                     cmdESN.Visible = False
                     ShowChildForm(frmProgKM3000)
             End Select
@@ -1142,7 +1127,7 @@ Public Class MDIParent1
                 vars.DespConnected = False
             End If
             HideThemAll()
-            vars.Mode = 2
+            vars.Mode = OperationMode.Align
             cmdProgram.Visible = False
             cmdRead.Visible = False
             cmdLoadFile.Visible = False
@@ -1151,28 +1136,28 @@ Public Class MDIParent1
             cmdVersion.Visible = False
             ModeToolStripMenuItem.Text = "Align"
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     txtIn.Visible = True
                     txtOut.Visible = True
                     ShowChildForm(frmAlignKM3000)
 
-                Case 3
+                Case ProductType.KM4000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     txtIn.Visible = True
                     txtOut.Visible = True
                     ShowChildForm(frmAlignKM4000)
 
-                Case 1
+                Case ProductType.KG510
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     txtIn.Visible = True
                     txtOut.Visible = True
                     ShowChildForm(frmAlignKF510_n)
 
-                Case 2
+                Case ProductType.KG510B
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     txtIn.Visible = True
@@ -1203,10 +1188,10 @@ Public Class MDIParent1
             cmdVersion.Visible = False
             vars.FlashLogon = False
             Select Case vars.Product
-                Case 2
+                Case ProductType.KG510B
                     ' Each product gets its own flash mode code, and Erase and Program start
                     ' disabled every time this mode opens.
-                    vars.Mode = 8
+                    vars.Mode = OperationMode.FlashKF510B
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     frmFlashOld.cmdEraseFlash.Enabled = False
@@ -1214,8 +1199,8 @@ Public Class MDIParent1
                     ShowChildForm(frmFlashOld)
                     frmFlashOld.lblFlash.Text = "Just press the buttons, mode select is automatic. Erase takes up to 15 seconds"
 
-                Case 3
-                    vars.Mode = 7
+                Case ProductType.KM4000
+                    vars.Mode = OperationMode.FlashKM4000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     frmFlashOld.cmdEraseFlash.Enabled = False
@@ -1223,7 +1208,7 @@ Public Class MDIParent1
                     ShowChildForm(frmFlashOld)
                     frmFlashOld.lblFlash.Text = "Just press the buttons, mode select is automatic. Erase takes up to 15 seconds"
 
-                Case 4
+                Case ProductType.KM3000
                     frmFlashOld.lblFlash.Text = "To put radio into flash programming mode, short out pins 4 and 14 on the rear connector, switch"
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & " radio on." & vbCrLf & vbCrLf
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & "Press Open Flash File button, select file to program." & vbCrLf & vbCrLf
@@ -1237,14 +1222,14 @@ Public Class MDIParent1
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & ", switch the radio on and erase and program." & vbCrLf & vbCrLf
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & "As an alternative, the flash programming file is in Intel Hex format and can "
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & "be loaded into a programmer which will program AMD 29F010 chips."
-                    vars.Mode = 9
+                    vars.Mode = OperationMode.FlashKM3000
                     vars.ComSpeed = "4800,N,8,1"
                     OpenACommPort()
                     frmFlashOld.cmdEraseFlash.Enabled = False
                     frmFlashOld.cmdProgramFlash.Enabled = False
                     ShowChildForm(frmFlashOld)
 
-                Case 1
+                Case ProductType.KG510
                     frmFlashOld.lblFlash.Text = "To put radio into flash programming mode, short out pins 2 and 3 on the Serial 2 connector, switch"
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & " radio on." & vbCrLf & vbCrLf
                     frmFlashOld.lblFlash.Text = frmFlashOld.lblFlash.Text & "Press Open Flash File button, select file to program." & vbCrLf & vbCrLf
@@ -1286,12 +1271,12 @@ Public Class MDIParent1
             vars.ComSpeed = "4800,N,8,1"
             OpenACommPort()
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     ' Mode becomes 6 only for products 3 and 4. Other products keep the mode value
                     ' they had.
-                    vars.Mode = 6
-                Case 3
-                    vars.Mode = 6
+                    vars.Mode = OperationMode.Desp
+                Case ProductType.KM4000
+                    vars.Mode = OperationMode.Desp
             End Select
             frmDesp.ConfigDesp()
         Catch ex As Exception
@@ -1320,10 +1305,10 @@ Public Class MDIParent1
     End Sub
 
     Private Sub cmdLoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadFile.Click
-        Dim ldFile As Integer
+        Dim fileNo As Integer
         Try
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     ' Same rule as saving: an empty name after the dialog means cancelled, and
                     ' nothing is loaded.
@@ -1336,22 +1321,22 @@ Public Class MDIParent1
                         vars.CompleteFileName = OpenFileDialog1.FileName
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, OpenFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, OpenFileDialog1.FileName, OpenMode.Binary)
                         vars.EE3 = ""
                         vars.EE3 = vars.EE4.PadRight(65536, "0")
                         ' The KM3000 image is taken as read, with no length adjustment, unlike the
                         ' KM4000 path.
-                        vars.EE3 = LineInput(ldFile)
-                        FileClose(ldFile)
+                        vars.EE3 = LineInput(fileNo)
+                        FileClose(fileNo)
                         frmProgKM3000.UnPackEE3(True)
                         ' ProductLoaded is set only after unpacking finishes. An exception leaves
                         ' it False, so selecting the product again reloads the last settings.
                         vars.ProductLoaded(vars.Product) = True
                     End If
 
-                Case 3
+                Case ProductType.KM4000
                     OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Complete Files (*.4CP)|*.4CP"
@@ -1362,24 +1347,24 @@ Public Class MDIParent1
                         vars.CompleteFileName = OpenFileDialog1.FileName
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, OpenFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, OpenFileDialog1.FileName, OpenMode.Binary)
                         vars.EE4 = ""
-                        vars.EE4 = LineInput(ldFile)
+                        vars.EE4 = LineInput(fileNo)
 
                         ' This always leaves EE4 exactly 65536 characters. A shorter file is
                         ' padded with '0' at the end. A longer one keeps only its last 65536
                         ' characters: a 70000-character file loses its first 4464.
                         vars.EE4 = Strings.Right(vars.EE4 & vars.EE4.PadRight(65536, "0"), 65536)
-                        Console.WriteLine(CStr(Len(vars.EE4)))
+                        Console.WriteLine(Len(vars.EE4))
 
-                        FileClose(ldFile)
+                        FileClose(fileNo)
                         frmProgKM4000.UnpackEE42()
                         vars.ProductLoaded(vars.Product) = True
                     End If
 
-                Case 2
+                Case ProductType.KG510B
                     OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Complete Files (*.5CX)|*.5CX"
@@ -1390,18 +1375,18 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, OpenFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, OpenFileDialog1.FileName, OpenMode.Binary)
                         ' The Mid statement overwrites at most 4096 characters in place and never
                         ' changes EE5X's length. A shorter file leaves the rest of the previous
                         ' contents in place.
-                        Mid(vars.EE5X, 1, 4096) = LineInput(ldFile)
-                        FileClose(ldFile)
+                        Mid(vars.EE5X, 1, 4096) = LineInput(fileNo)
+                        FileClose(fileNo)
                         frmProgKF510_b.UnPackEE5X()
                         vars.ProductLoaded(vars.Product) = True
                     End If
 
-                Case 1
+                Case ProductType.KG510
                     OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     OpenFileDialog1.FileName = ""
                     OpenFileDialog1.Filter = "Complete Files (*.kfp)|*.kfp"
@@ -1412,12 +1397,12 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, OpenFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, OpenFileDialog1.FileName, OpenMode.Binary)
                         ' Same in-place rule for EE5N: at most 4096 characters are replaced and
                         ' the remainder is kept.
-                        Mid(vars.EE5N, 1, 4096) = LineInput(ldFile)
-                        FileClose(ldFile)
+                        Mid(vars.EE5N, 1, 4096) = LineInput(fileNo)
+                        FileClose(fileNo)
                         frmProgKF510_n.UnPackEE5N()
                         vars.ProductLoaded(vars.Product) = True
                     End If
@@ -1429,14 +1414,14 @@ Public Class MDIParent1
             GetExceptionInfo(ex, "")
             Err.Clear()
             ' An empty or short file throws in LineInput, before its own FileClose.
-            FileClose(ldFile)
+            FileClose(fileNo)
         End Try
     End Sub
     Private Sub cmdSaveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveFile.Click
-        Dim ldFile As Integer
+        Dim fileNo As Integer
         Try
             Select Case vars.Product
-                Case 4
+                Case ProductType.KM3000
                     SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     ' The name is cleared before the dialog so that a cancelled dialog leaves it
                     ' empty, which is what the check below tests.
@@ -1452,18 +1437,18 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, SaveFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, SaveFileDialog1.FileName, OpenMode.Binary)
                         ' FilePut of a String in Binary mode writes the characters with no length
                         ' prefix and no line end. LineInput in the loader therefore reads the
                         ' whole file back as one line.
-                        FilePut(ldFile, vars.EE3)
-                        FileClose(ldFile)
+                        FilePut(fileNo, vars.EE3)
+                        FileClose(fileNo)
 
                     End If
 
-                Case 3
+                Case ProductType.KM4000
                     SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     SaveFileDialog1.FileName = ""
                     SaveFileDialog1.Filter = "Complete Files (*.4CP)|*.4CP"
@@ -1475,15 +1460,15 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, SaveFileDialog1.FileName, OpenMode.Binary)
-                        FilePut(ldFile, vars.EE4)
-                        FileClose(ldFile)
+                        fileNo = FreeFile()
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, SaveFileDialog1.FileName, OpenMode.Binary)
+                        FilePut(fileNo, vars.EE4)
+                        FileClose(fileNo)
 
                     End If
 
-                Case 2
+                Case ProductType.KG510B
                     SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     SaveFileDialog1.FileName = ""
                     SaveFileDialog1.Filter = "Complete Files (*.5CX)|*.5CX"
@@ -1495,16 +1480,16 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, SaveFileDialog1.FileName, OpenMode.Binary)
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, SaveFileDialog1.FileName, OpenMode.Binary)
                         ' Only the first 4096 characters are saved, the same span that loading
                         ' replaces.
-                        FilePut(ldFile, Mid(vars.EE5X, 1, 4096))
-                        FileClose(ldFile)
+                        FilePut(fileNo, Mid(vars.EE5X, 1, 4096))
+                        FileClose(fileNo)
 
                     End If
 
-                Case 1
+                Case ProductType.KG510
                     SaveFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath
                     SaveFileDialog1.FileName = ""
                     SaveFileDialog1.Filter = "Complete Files (*.KFP)|*.KFP"
@@ -1516,10 +1501,10 @@ Public Class MDIParent1
                         lblLastFile.Visible = True
                         lblLastFile.Visible = True
                         lblLastFile.Text = "Last File - " & System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
-                        ldFile = FreeFile()
-                        FileOpen(ldFile, SaveFileDialog1.FileName, OpenMode.Binary)
-                        FilePut(ldFile, Mid(vars.EE5N, 1, 4096))
-                        FileClose(ldFile)
+                        fileNo = FreeFile()
+                        FileOpen(fileNo, SaveFileDialog1.FileName, OpenMode.Binary)
+                        FilePut(fileNo, Mid(vars.EE5N, 1, 4096))
+                        FileClose(fileNo)
                     End If
 
             End Select
@@ -1535,10 +1520,10 @@ Public Class MDIParent1
             txtOut.Text = ""
             lblVersion.Visible = False
             txtVersion.Visible = False
-            If vars.Product = 4 Then
+            If vars.Product = ProductType.KM3000 Then
                 ' For KM3000, Read and Program both first send query "81". ActionType records
                 ' which was asked for (0 read, 1 write), and RFType is reset before the reply.
-                vars.ActionType = 0
+                vars.ActionType = vars.ACTION_READ
                 ' tmrRFType (2000 ms) is one-shot; after 2 s it clears RFType again whether or not
                 ' a reply came.
                 tmrRFType.Enabled = True
@@ -1547,9 +1532,9 @@ Public Class MDIParent1
                 vars.IntelAmount = 0
                 vars.IntelAddr = 0
                 vars.IntelEndAddr = 0
-                vars.IntelCommand = "81"
+                vars.IntelCommand = vars.RadioRFType
                 vars.IntelData = ""
-                vars.SerialTask = "81"
+                vars.SerialTask = vars.RadioRFType
                 SendIntel()
             Else
                 DoRead()
@@ -1566,17 +1551,17 @@ Public Class MDIParent1
             txtOut.Text = ""
             lblVersion.Visible = False
             txtVersion.Visible = False
-            If vars.Product = 4 Then
-                vars.ActionType = 1
+            If vars.Product = ProductType.KM3000 Then
+                vars.ActionType = vars.ACTION_WRITE
                 tmrRFType.Enabled = True
                 vars.RFType = 0
                 vars.SerialRetry = 20
                 vars.IntelAmount = 0
                 vars.IntelAddr = 0
                 vars.IntelEndAddr = 0
-                vars.IntelCommand = "81"
+                vars.IntelCommand = vars.RadioRFType
                 vars.IntelData = ""
-                vars.SerialTask = "81"
+                vars.SerialTask = vars.RadioRFType
                 SendIntel()
             Else
                 DoWrite()
@@ -1600,14 +1585,14 @@ Public Class MDIParent1
             vars.ComSpeed = "4800,N,8,1"
             OpenACommPort()
             Select Case vars.Product
-                Case 3
-                    vars.SerialTask = "01"
+                Case ProductType.KM4000
+                    vars.SerialTask = vars.ReadEEprom
                     vars.IntelAmount = 6
                     ' The ESN read takes 6 bytes at address 32*63*8 = 16128, ending at 16134. Only
                     ' product 3 sends it.
                     vars.IntelAddr = 32 * 63 * 8
                     vars.IntelEndAddr = 32 * 63 * 8 + 6
-                    vars.IntelCommand = "01"
+                    vars.IntelCommand = vars.ReadEEprom
                     vars.IntelData = "06"
                     SendIntel()
                     vars.DoingESN = True
@@ -1629,23 +1614,23 @@ Public Class MDIParent1
             txtRetryCount.Visible = False
             OpenACommPort()
             Select Case vars.Product
-                Case 3, 4
-                    vars.SerialTask = "0B"
+                Case ProductType.KM4000, ProductType.KM3000
+                    vars.SerialTask = vars.ReadVersion
                     vars.IntelAmount = 0
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 0
-                    vars.IntelCommand = "0B"
+                    vars.IntelCommand = vars.ReadVersion
                     vars.IntelData = ""
                     SendIntel()
                     ' Products 1 and 4 share nothing here: 3 and 4 send "0B", 2 sends the same,
                     ' and product 1 sends nothing and leaves DoingVersion unchanged.
                     vars.DoingVersion = 2
-                Case 2
-                    vars.SerialTask = "0B"
+                Case ProductType.KG510B
+                    vars.SerialTask = vars.ReadVersion
                     vars.IntelAmount = 0
                     vars.IntelAddr = 0
                     vars.IntelEndAddr = 0
-                    vars.IntelCommand = "0B"
+                    vars.IntelCommand = vars.ReadVersion
                     vars.IntelData = ""
                     SendIntel()
                     vars.DoingVersion = 2
@@ -1686,7 +1671,6 @@ Public Class MDIParent1
         vars.RFType = 0
     End Sub
     Public Sub DoWriteKM3000()
-        Dim Now1 As DateTime
         If vars.Loggit = True Then
             tmrTiming.Interval = 100
             vars.Timing = 0
@@ -1700,24 +1684,23 @@ Public Class MDIParent1
         txtRetryCount.Visible = False
         vars.FirstTry = True
         vars.FirstFirstTry = True
-        Now1 = Now()
-        vars.StartTime = DateDiff(DateInterval.Second, Now1.Date, Now)
+        vars.StartTime = DateDiff(DateInterval.Second, Now.Date, Now)
         txtProg.Text = "0%"
         txtProg.Visible = True
         ProgressBar1.Visible = True
         ProgressBar1.Value = 0
-        vars.ProgMode = 2
+        vars.ProgMode = vars.ProgWrite
         frmProgKM3000.PackEE3()
         vars.ProgStart = 0
         vars.ProgEnd = 5375
         vars.IntelAmount = 32
         vars.IntelAddr = 0
         vars.IntelEndAddr = 5375
-        vars.IntelCommand = "0E"
+        vars.IntelCommand = vars.WriteFlash
         ' The "0E" write sends the first 32-byte block of EE3 as its data. Unlike DoWrite this has
         ' no Try, so exceptions reach the caller. It also makes no speed change.
         vars.IntelData = Strings.Left(vars.EE3, 64)
-        vars.SerialTask = "0E"
+        vars.SerialTask = vars.WriteFlash
         vars.SerialRetry = 20
         SendIntel()
     End Sub
@@ -1728,13 +1711,13 @@ Public Class MDIParent1
             Select Case e.KeyCode
                 Case Keys.Space
                     Select Case vars.Product
-                        Case 4
+                        Case ProductType.KM3000
                             frmDesp.TabPage32.Focus()
                             frmDesp.SendToDesp("D")
                             ' KM3000 also drops RTS on release, matching the raise on key-down.
                             ' This runs in any mode, keyed only on the product.
                             MSComm.RTSEnable = False
-                        Case 3
+                        Case ProductType.KM4000
                             frmDesp.TabPage32.Focus()
                             frmDesp.SendToDesp("D")
                     End Select
@@ -1755,11 +1738,11 @@ Public Class MDIParent1
                 Select Case e.KeyCode
                     Case Keys.Space
                         Select Case vars.Product
-                            Case 4
+                            Case ProductType.KM3000
                                 frmDesp.TabPage32.Focus()
                                 frmDesp.SendToDesp("C" & vars.DespTXMic & vars.DespTXPower)
                                 MSComm.RTSEnable = True
-                            Case 3
+                            Case ProductType.KM4000
                                 frmDesp.TabPage32.Focus()
                                 frmDesp.SendToDesp("C" & vars.DespTXMic & vars.DespTXPower)
                         End Select
@@ -1777,7 +1760,7 @@ Public Class MDIParent1
             OpenACommPort()
             HideThemAll()
             ' Info mode shows only the Program button, and this mode is not restored at startup.
-            vars.Mode = 10
+            vars.Mode = OperationMode.Info
             cmdProgram.Visible = True
             cmdRead.Visible = False
             cmdLoadFile.Visible = False
@@ -1786,14 +1769,14 @@ Public Class MDIParent1
             cmdVersion.Visible = False
             ModeToolStripMenuItem.Text = "Info"
             Select Case vars.Product
-                Case 2
+                Case ProductType.KG510B
                     ShowChildForm(frmInfo)
-                Case 1
+                Case ProductType.KG510
                     ShowChildForm(frmInfo)
-                Case 3
+                Case ProductType.KM4000
                     cmdESN.Visible = False
                     ShowChildForm(frmInfo)
-                Case 4
+                Case ProductType.KM3000
                     cmdESN.Visible = False
                     ShowChildForm(frmInfo)
             End Select

@@ -99,7 +99,7 @@ Public Class frmFlashOld
             vars.IntelCommand = vars.WriteFile
             vars.SerialRetry = 10
             proFlash.Value = vars.FileIndex
-            lblProgress.Text = "Progress - " & CStr(vars.FileIndex) & "/" & CStr(vars.FileInLen)
+            lblProgress.Text = "Progress - " & vars.FileIndex & "/" & vars.FileInLen
             proFlash.Visible = True
             lblProgress.Visible = True
             Timer1.Interval = 1000
