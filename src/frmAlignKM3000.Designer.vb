@@ -42,13 +42,13 @@ Partial Class frmAlignKM3000
         Me.udMod4 = New System.Windows.Forms.NumericUpDown
         Me.udMod3 = New System.Windows.Forms.NumericUpDown
         Me.cmd828Mod = New System.Windows.Forms.Button
-        Me.gbButtons_4 = New System.Windows.Forms.GroupBox
+        Me.gbButtons_3 = New System.Windows.Forms.GroupBox
         Me.cmdAlert_3 = New System.Windows.Forms.Button
         Me.Label719 = New System.Windows.Forms.Label
         Me.picClear_3 = New System.Windows.Forms.PictureBox
         Me.Label720 = New System.Windows.Forms.Label
         Me.picDown_3 = New System.Windows.Forms.PictureBox
-        Me.lblup_4 = New System.Windows.Forms.Label
+        Me.lblUp_3 = New System.Windows.Forms.Label
         Me.picUp_3 = New System.Windows.Forms.PictureBox
         Me.Label717 = New System.Windows.Forms.Label
         Me.picIgn_3 = New System.Windows.Forms.PictureBox
@@ -113,7 +113,7 @@ Partial Class frmAlignKM3000
         Me.GroupBox2.SuspendLayout()
         CType(Me.udMod4, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.udMod3, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.gbButtons_4.SuspendLayout()
+        Me.gbButtons_3.SuspendLayout()
         CType(Me.picClear_3, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picDown_3, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picUp_3, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -149,7 +149,7 @@ Partial Class frmAlignKM3000
         Me.TabPage1.Controls.Add(Me.GroupBox4)
         Me.TabPage1.Controls.Add(Me.GroupBox3)
         Me.TabPage1.Controls.Add(Me.GroupBox2)
-        Me.TabPage1.Controls.Add(Me.gbButtons_4)
+        Me.TabPage1.Controls.Add(Me.gbButtons_3)
         Me.TabPage1.Controls.Add(Me.GroupBox1)
         Me.TabPage1.Controls.Add(Me.GroupBox83)
         Me.TabPage1.Controls.Add(Me.cmdCTCSSDecode_3)
@@ -335,29 +335,29 @@ Partial Class frmAlignKM3000
         Me.cmd828Mod.Text = "Set"
         Me.cmd828Mod.UseVisualStyleBackColor = True
         '
-        'gbButtons_4
+        'gbButtons_3
         '
-        Me.gbButtons_4.Controls.Add(Me.cmdAlert_3)
-        Me.gbButtons_4.Controls.Add(Me.Label719)
-        Me.gbButtons_4.Controls.Add(Me.picClear_3)
-        Me.gbButtons_4.Controls.Add(Me.Label720)
-        Me.gbButtons_4.Controls.Add(Me.picDown_3)
-        Me.gbButtons_4.Controls.Add(Me.lblup_4)
-        Me.gbButtons_4.Controls.Add(Me.picUp_3)
-        Me.gbButtons_4.Controls.Add(Me.Label717)
-        Me.gbButtons_4.Controls.Add(Me.picIgn_3)
-        Me.gbButtons_4.Controls.Add(Me.Label716)
-        Me.gbButtons_4.Controls.Add(Me.picAlarm_3)
-        Me.gbButtons_4.Controls.Add(Me.Label715)
-        Me.gbButtons_4.Controls.Add(Me.picPTT2_3)
-        Me.gbButtons_4.Controls.Add(Me.Label714)
-        Me.gbButtons_4.Controls.Add(Me.picPTT1_3)
-        Me.gbButtons_4.Location = New System.Drawing.Point(144, 253)
-        Me.gbButtons_4.Name = "gbButtons_4"
-        Me.gbButtons_4.Size = New System.Drawing.Size(155, 112)
-        Me.gbButtons_4.TabIndex = 63
-        Me.gbButtons_4.TabStop = False
-        Me.gbButtons_4.Text = "Buttons"
+        Me.gbButtons_3.Controls.Add(Me.cmdAlert_3)
+        Me.gbButtons_3.Controls.Add(Me.Label719)
+        Me.gbButtons_3.Controls.Add(Me.picClear_3)
+        Me.gbButtons_3.Controls.Add(Me.Label720)
+        Me.gbButtons_3.Controls.Add(Me.picDown_3)
+        Me.gbButtons_3.Controls.Add(Me.lblUp_3)
+        Me.gbButtons_3.Controls.Add(Me.picUp_3)
+        Me.gbButtons_3.Controls.Add(Me.Label717)
+        Me.gbButtons_3.Controls.Add(Me.picIgn_3)
+        Me.gbButtons_3.Controls.Add(Me.Label716)
+        Me.gbButtons_3.Controls.Add(Me.picAlarm_3)
+        Me.gbButtons_3.Controls.Add(Me.Label715)
+        Me.gbButtons_3.Controls.Add(Me.picPTT2_3)
+        Me.gbButtons_3.Controls.Add(Me.Label714)
+        Me.gbButtons_3.Controls.Add(Me.picPTT1_3)
+        Me.gbButtons_3.Location = New System.Drawing.Point(144, 253)
+        Me.gbButtons_3.Name = "gbButtons_3"
+        Me.gbButtons_3.Size = New System.Drawing.Size(155, 112)
+        Me.gbButtons_3.TabIndex = 63
+        Me.gbButtons_3.TabStop = False
+        Me.gbButtons_3.Text = "Buttons"
         '
         'cmdAlert_3
         '
@@ -406,14 +406,14 @@ Partial Class frmAlignKM3000
         Me.picDown_3.TabIndex = 49
         Me.picDown_3.TabStop = False
         '
-        'lblup_4
+        'lblUp_3
         '
-        Me.lblup_4.AutoSize = True
-        Me.lblup_4.Location = New System.Drawing.Point(92, 16)
-        Me.lblup_4.Name = "lblup_4"
-        Me.lblup_4.Size = New System.Drawing.Size(21, 13)
-        Me.lblup_4.TabIndex = 48
-        Me.lblup_4.Text = "Up"
+        Me.lblUp_3.AutoSize = True
+        Me.lblUp_3.Location = New System.Drawing.Point(92, 16)
+        Me.lblUp_3.Name = "lblUp_3"
+        Me.lblUp_3.Size = New System.Drawing.Size(21, 13)
+        Me.lblUp_3.TabIndex = 48
+        Me.lblUp_3.Text = "Up"
         '
         'picUp_3
         '
@@ -926,8 +926,8 @@ Partial Class frmAlignKM3000
         Me.GroupBox2.PerformLayout()
         CType(Me.udMod4, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.udMod3, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.gbButtons_4.ResumeLayout(False)
-        Me.gbButtons_4.PerformLayout()
+        Me.gbButtons_3.ResumeLayout(False)
+        Me.gbButtons_3.PerformLayout()
         CType(Me.picClear_3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picDown_3, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picUp_3, System.ComponentModel.ISupportInitialize).EndInit()
@@ -990,13 +990,13 @@ Partial Class frmAlignKM3000
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdDeleteEprom As System.Windows.Forms.Button
     Friend WithEvents cmdCopy As System.Windows.Forms.Button
-    Friend WithEvents gbButtons_4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbButtons_3 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdAlert_3 As System.Windows.Forms.Button
     Friend WithEvents Label719 As System.Windows.Forms.Label
     Friend WithEvents picClear_3 As System.Windows.Forms.PictureBox
     Friend WithEvents Label720 As System.Windows.Forms.Label
     Friend WithEvents picDown_3 As System.Windows.Forms.PictureBox
-    Friend WithEvents lblup_4 As System.Windows.Forms.Label
+    Friend WithEvents lblUp_3 As System.Windows.Forms.Label
     Friend WithEvents picUp_3 As System.Windows.Forms.PictureBox
     Friend WithEvents Label717 As System.Windows.Forms.Label
     Friend WithEvents picIgn_3 As System.Windows.Forms.PictureBox

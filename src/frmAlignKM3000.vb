@@ -75,12 +75,12 @@ Public Class frmAlignKM3000
         Dim DataToSend As String
         Try
             ' Every command is framed between SSM and ESM. Nothing is written unless the port is
-            ' open, vars.Mode is 2 and vars.Product is 4. While the port is open, ServCommand is
-            ' cleared whether or not it was written; while it is closed, ServCommand keeps its
-            ' value.
+            ' open, vars.Mode is Align and vars.Product is KM3000. While the port is open,
+            ' ServCommand is cleared whether or not it was written; while it is closed,
+            ' ServCommand keeps its value.
             DataToSend = Chr(SSM) & vars.ServCommand & Chr(ESM)
             If MDIParent1.MSComm.PortOpen = True Then
-                If vars.Mode = 2 And vars.Product = 4 Then
+                If vars.Mode = vars.OperationMode.Align And vars.Product = vars.ProductType.KM3000 Then
                     MDIParent1.WriteToSerial(DataToSend)
                     ' The once-a-second "R" poll is kept out of txtOut so it does not bury the
                     ' other commands.
@@ -304,14 +304,14 @@ Public Class frmAlignKM3000
                     clb.SetItemChecked(i, False)
                 Next
                 ' All Intel fields are reset before the call. Only the command code differs from
-                ' Delete EEPROM: 0C here, 0A there.
+                ' Delete EEPROM: CopyFlash here, EraseEEprom there.
                 vars.Retry = 0
                 vars.IntelAmount = 0
                 vars.IntelAddr = 0
                 vars.IntelEndAddr = 0
-                vars.IntelCommand = "0C"
+                vars.IntelCommand = vars.CopyFlash
                 vars.IntelData = ""
-                vars.SerialTask = "0C"
+                vars.SerialTask = vars.CopyFlash
                 Call funcs.SendIntel()
             End If
         Catch ex As Exception
@@ -334,9 +334,9 @@ Public Class frmAlignKM3000
                 vars.IntelAmount = 0
                 vars.IntelAddr = 0
                 vars.IntelEndAddr = 0
-                vars.IntelCommand = "0A"
+                vars.IntelCommand = vars.EraseEEprom
                 vars.IntelData = ""
-                vars.SerialTask = "0A"
+                vars.SerialTask = vars.EraseEEprom
                 Call funcs.SendIntel()
             End If
 
@@ -349,14 +349,14 @@ Public Class frmAlignKM3000
     Private Sub cmdAlert_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAlert_3.Click
         ' Static keeps the state for the life of this form instance. It starts False, so the first
         ' click sends "(" and leaves the text "Alert Off" as designed; the next click sends ")".
-        Static bAlarm2_3 As Boolean
+        Static AlertOn As Boolean
         Try
-            If bAlarm2_3 = True Then
-                bAlarm2_3 = False
+            If AlertOn = True Then
+                AlertOn = False
                 cmdAlert_3.Text = "Alert On"
                 vars.ServCommand = ")"
             Else
-                bAlarm2_3 = True
+                AlertOn = True
                 cmdAlert_3.Text = "Alert Off"
                 vars.ServCommand = "("
             End If
@@ -372,12 +372,11 @@ Public Class frmAlignKM3000
 
     Public Sub DecodeService_3()
 
-        Dim bSkipProc As Boolean
-        Dim Mode As String
+        Dim ButtonEventHandled As Boolean
         Dim ModIndex As Integer
         Dim ModIndexSet As Integer
         Try
-            bSkipProc = False
+            ButtonEventHandled = False
             vars.ServEvent = Strings.Left(vars.Serv, 1)
             ' Signal-level lines are left out of txtIn, which keeps only the last 20 characters.
             If vars.ServEvent <> "L" Then
@@ -387,44 +386,44 @@ Public Class frmAlignKM3000
             Select Case Strings.Left(vars.Serv, 2)
                 Case "P+"
                     picPTT1_3.BackColor = Color.LimeGreen
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "P-"
                     ' Release of PTT clears both PTT indicators.
                     picPTT1_3.BackColor = Color.Black
                     picPTT2_3.BackColor = Color.Black
-                    bSkipProc = True
+                    ButtonEventHandled = True
             End Select
             Select Case Strings.Left(vars.Serv, 3)
                 Case "CM+"
                     picClear_3.BackColor = Color.LimeGreen
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "CM-"
                     picClear_3.BackColor = Color.Black
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "DN+"
                     picDown_3.BackColor = Color.LimeGreen
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "DN-"
                     picDown_3.BackColor = Color.Black
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "UP+"
                     picUp_3.BackColor = Color.LimeGreen
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "UP-"
                     picUp_3.BackColor = Color.Black
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "EM+"
                     picAlarm_3.BackColor = Color.LimeGreen
-                    bSkipProc = True
+                    ButtonEventHandled = True
                 Case "EM-"
                     picAlarm_3.BackColor = Color.Black
-                    bSkipProc = True
+                    ButtonEventHandled = True
             End Select
 
             ' The button prefixes must be handled and skipped before the single-letter switch.
             ' Otherwise "CM+" would fall into Case "C" and be parsed as modulation values, and
             ' "P+", "DN+", "UP+" and "EM+" would match other letters.
-            If bSkipProc = True Then Exit Sub
+            If ButtonEventHandled = True Then Exit Sub
 
             Select Case Strings.Left(vars.Serv, 1)
 
@@ -456,7 +455,7 @@ Public Class frmAlignKM3000
                 Case "I"
                     InhibitUD = True
                     vars.CurrentMod = Val("&H" & Mid(vars.Serv, 2, 2))
-                    vars.CurrentModSet = Val(Val("&H" & Mid(vars.Serv, 4, 4)))
+                    vars.CurrentModSet = Val("&H" & Mid(vars.Serv, 4, 4))
                     If vars.CurrentModSet \ 256 <= udMod1.Maximum And vars.CurrentModSet \ 256 >= udMod1.Minimum Then udMod1.Value = vars.CurrentModSet \ 256
                     If (vars.CurrentModSet And 255) <= udMod2.Maximum And (vars.CurrentModSet And 255) >= udMod2.Minimum Then udMod2.Value = vars.CurrentModSet And 255
                     InhibitUD = False
@@ -464,11 +463,10 @@ Public Class frmAlignKM3000
                 Case "K"
                 Case "L", "l"
 
-                    Mode = Mid(vars.Serv, 2, 1)
                     ' The mode character is followed by two hex digits of RSSI; e.g. "L1A0" shows
                     ' L1 and RSSI 160.
                     vars.RSSIValue = Val("&h" & Mid(vars.Serv, 3, 2))
-                    Select Case Mode
+                    Select Case Mid(vars.Serv, 2, 1)
                         Case "-"
                             lblSignalLevel_3.Text = "Signal Level - Muted"
                         Case "0"
@@ -533,8 +531,8 @@ Public Class frmAlignKM3000
                     ' "3020C1F" gives CurrentMod 2, Mod1 12 and Mod2 31.
                     ModIndex = Val("&H" & Mid(vars.Serv, 4, 2))
                     ModIndexSet = Val("&H" & Mid(vars.Serv, 6, 2))
-                    If ModIndex <= udMod1.Maximum And ModIndex >= udMod1.Minimum Then udMod1.Value = Strings.Right("00" & Trim(Str(ModIndex)), 2)
-                    If ModIndexSet <= udMod2.Maximum And ModIndexSet >= udMod2.Minimum Then udMod2.Value = Strings.Right("00" & Trim(Str(ModIndexSet)), 2)
+                    If ModIndex <= udMod1.Maximum And ModIndex >= udMod1.Minimum Then udMod1.Value = ModIndex
+                    If ModIndexSet <= udMod2.Maximum And ModIndexSet >= udMod2.Minimum Then udMod2.Value = ModIndexSet
                     InhibitUD = False
 
 
@@ -547,8 +545,8 @@ Public Class frmAlignKM3000
                     ' 10.
                     ModIndex = Val("&H" & Mid(vars.Serv, 2, 2))
                     ModIndexSet = Val("&H" & Mid(vars.Serv, 4, 2))
-                    If ModIndex <= udMod3.Maximum And ModIndex >= udMod3.Minimum Then udMod3.Value = Strings.Right("00" & Trim(Str(ModIndex)), 2)
-                    If ModIndexSet <= udMod4.Maximum And ModIndexSet >= udMod4.Minimum Then udMod4.Value = Strings.Right("00" & Trim(Str(ModIndexSet)), 2)
+                    If ModIndex <= udMod3.Maximum And ModIndex >= udMod3.Minimum Then udMod3.Value = ModIndex
+                    If ModIndexSet <= udMod4.Maximum And ModIndexSet >= udMod4.Minimum Then udMod4.Value = ModIndexSet
                     InhibitUD = False
 
                 Case "7"
@@ -632,16 +630,16 @@ Public Class frmAlignKM3000
         ' udMod4 is hidden, so the second byte is whatever was last decoded into it, or its
         ' starting 0.
         vars.ServCommand = "L4" & _
-                        Strings.Right("00" & Strings.Right(Hex(udMod3.Value), Len(Hex(udMod3.Value))), 2) _
-                        & Strings.Right("00" & Strings.Right(Hex(udMod4.Value), Len(Hex(udMod4.Value))), 2)
+                        Strings.Right("00" & Hex(udMod3.Value), 2) _
+                        & Strings.Right("00" & Hex(udMod4.Value), 2)
         SendIt()
     End Sub
 
     Private Sub udMod3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udMod3.ValueChanged
         If InhibitUD Then Exit Sub
         vars.ServCommand = "5" & _
-                        Strings.Right("00" & Strings.Right(Hex(udMod3.Value), Len(Hex(udMod3.Value))), 2) _
-                        & Strings.Right("00" & Strings.Right(Hex(udMod4.Value), Len(Hex(udMod4.Value))), 2)
+                        Strings.Right("00" & Hex(udMod3.Value), 2) _
+                        & Strings.Right("00" & Hex(udMod4.Value), 2)
 
         SendIt()
     End Sub
@@ -649,8 +647,8 @@ Public Class frmAlignKM3000
     Private Sub udMod4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udMod4.ValueChanged
         If InhibitUD Then Exit Sub
         vars.ServCommand = "5" & _
-                        Strings.Right("00" & Strings.Right(Hex(udMod3.Value), Len(Hex(udMod3.Value))), 2) _
-                        & Strings.Right("00" & Strings.Right(Hex(udMod4.Value), Len(Hex(udMod4.Value))), 2)
+                        Strings.Right("00" & Hex(udMod3.Value), 2) _
+                        & Strings.Right("00" & Hex(udMod4.Value), 2)
 
         SendIt()
     End Sub
@@ -665,13 +663,13 @@ Public Class frmAlignKM3000
     Private Sub udMod1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udMod1.ValueChanged
         If InhibitUD Then Exit Sub
         ' The value is padded to two hex digits; e.g. 5 gives "305" and 20 gives "314".
-        vars.ServCommand = "3" & Strings.Right("00" & Strings.Right(Hex(udMod1.Value), Len(Hex(udMod1.Value))), 2)
+        vars.ServCommand = "3" & Strings.Right("00" & Hex(udMod1.Value), 2)
         SendIt()
     End Sub
 
     Private Sub udMod2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udMod2.ValueChanged
         If InhibitUD Then Exit Sub
-        vars.ServCommand = "2" & Strings.Right("00" & Strings.Right(Hex(udMod2.Value), Len(Hex(udMod2.Value))), 2)
+        vars.ServCommand = "2" & Strings.Right("00" & Hex(udMod2.Value), 2)
         SendIt()
     End Sub
 #End Region
@@ -698,13 +696,13 @@ Public Class frmAlignKM3000
 
     Private Sub cmdVol_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVol.Click
         ' Set sends the volume as "L9"; each change of udVol sends it as "V".
-        vars.ServCommand = "L9" & Strings.Right("00" & Strings.Right(Hex(udVol.Value), Len(Hex(udVol.Value))), 2)
+        vars.ServCommand = "L9" & Strings.Right("00" & Hex(udVol.Value), 2)
         SendIt()
     End Sub
 
     Private Sub udVol_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udVol.ValueChanged
         If InhibitUD Then Exit Sub
-        vars.ServCommand = "V" & Strings.Right("00" & Strings.Right(Hex(udVol.Value), Len(Hex(udVol.Value))), 2)
+        vars.ServCommand = "V" & Strings.Right("00" & Hex(udVol.Value), 2)
         SendIt()
     End Sub
 

@@ -4,8 +4,7 @@ Partial Public Class frmAlignKM4000
     Private Sub cmdG_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdG_4.Click
         Try
             ServCommand = "G"
-            ' The TX timer is armed for 30 seconds before the command is sent. Its Tick handler is
-            ' not in this form section.
+            ' The TX timer is armed for 30 seconds before the command is sent.
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
             Interval = 30
@@ -16,7 +15,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmd1_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd1_4.Click
+    Private Sub cmdFFSKHigh_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFFSKHigh_4.Click
         Try
             ServCommand = "0"
             tmrTXTimer.Interval = 30000
@@ -30,7 +29,7 @@ Partial Public Class frmAlignKM4000
         End Try
     End Sub
 
-    Private Sub cmd0_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd0_4.Click
+    Private Sub cmdFFSKLow_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFFSKLow_4.Click
         Try
             ServCommand = "1"
             tmrTXTimer.Interval = 30000
@@ -291,9 +290,9 @@ Partial Public Class frmAlignKM4000
                 Case 24
                     ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Trim(Str(Address)), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue * 10)), 2) + "00"
                 Case 25
-                    ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Str(Str(Address)), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue)), 2) + "00"
+                    ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Str(Address), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue)), 2) + "00"
                 Case 26
-                    ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Str(Str(Address)), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue)), 2) + "00"
+                    ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Str(Address), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue)), 2) + "00"
                 Case Else
                     ServCommand = "I" + Microsoft.VisualBasic.Right("00" + Trim(Hex(Address)), 2) + Microsoft.VisualBasic.Right("00" + Trim(Hex(mValue)), 2) + "00"
             End Select

@@ -17,7 +17,7 @@ Partial Class frmAlignKM4000
         Me.lblTXTime_4 = New System.Windows.Forms.Label()
         Me.chkTXTimer_4 = New System.Windows.Forms.CheckBox()
         Me.chkRearPTT_4 = New System.Windows.Forms.CheckBox()
-        Me.gbADC_4 = New System.Windows.Forms.GroupBox()
+        Me.gbFlash_4 = New System.Windows.Forms.GroupBox()
         Me.cmdReformatFlash = New System.Windows.Forms.Button()
         Me.lblADC7_4 = New System.Windows.Forms.Label()
         Me.lblADC6_4 = New System.Windows.Forms.Label()
@@ -145,8 +145,8 @@ Partial Class frmAlignKM4000
         Me.cmdDCS_4 = New System.Windows.Forms.Button()
         Me.cmdCTCSS_4 = New System.Windows.Forms.Button()
         Me.cmdM_4 = New System.Windows.Forms.Button()
-        Me.cmd0_4 = New System.Windows.Forms.Button()
-        Me.cmd1_4 = New System.Windows.Forms.Button()
+        Me.cmdFFSKLow_4 = New System.Windows.Forms.Button()
+        Me.cmdFFSKHigh_4 = New System.Windows.Forms.Button()
         Me.cmdG_4 = New System.Windows.Forms.Button()
         Me.cmdD_4 = New System.Windows.Forms.Button()
         Me.cmdC_4 = New System.Windows.Forms.Button()
@@ -161,7 +161,7 @@ Partial Class frmAlignKM4000
         Me.GroupBox1.SuspendLayout()
         CType(Me.udProd26_4, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.udProd25_4, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.gbADC_4.SuspendLayout()
+        Me.gbFlash_4.SuspendLayout()
         Me.GroupBox85.SuspendLayout()
         Me.gbTxTimer_4.SuspendLayout()
         Me.GroupBox89.SuspendLayout()
@@ -225,7 +225,7 @@ Partial Class frmAlignKM4000
         Me.TabPage31.Controls.Add(Me.lblTXTime_4)
         Me.TabPage31.Controls.Add(Me.chkTXTimer_4)
         Me.TabPage31.Controls.Add(Me.chkRearPTT_4)
-        Me.TabPage31.Controls.Add(Me.gbADC_4)
+        Me.TabPage31.Controls.Add(Me.gbFlash_4)
         Me.TabPage31.Controls.Add(Me.GroupBox85)
         Me.TabPage31.Controls.Add(Me.gbTxTimer_4)
         Me.TabPage31.Controls.Add(Me.GroupBox89)
@@ -243,8 +243,8 @@ Partial Class frmAlignKM4000
         Me.TabPage31.Controls.Add(Me.cmdDCS_4)
         Me.TabPage31.Controls.Add(Me.cmdCTCSS_4)
         Me.TabPage31.Controls.Add(Me.cmdM_4)
-        Me.TabPage31.Controls.Add(Me.cmd0_4)
-        Me.TabPage31.Controls.Add(Me.cmd1_4)
+        Me.TabPage31.Controls.Add(Me.cmdFFSKLow_4)
+        Me.TabPage31.Controls.Add(Me.cmdFFSKHigh_4)
         Me.TabPage31.Controls.Add(Me.cmdG_4)
         Me.TabPage31.Controls.Add(Me.cmdD_4)
         Me.TabPage31.Controls.Add(Me.cmdC_4)
@@ -336,23 +336,23 @@ Partial Class frmAlignKM4000
         Me.chkRearPTT_4.Text = "Rear PTT"
         Me.chkRearPTT_4.UseVisualStyleBackColor = True
         '
-        'gbADC_4
+        'gbFlash_4
         '
-        Me.gbADC_4.Controls.Add(Me.cmdReformatFlash)
-        Me.gbADC_4.Controls.Add(Me.lblADC7_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC6_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC5_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC4_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC3_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC2_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC1_4)
-        Me.gbADC_4.Controls.Add(Me.lblADC0_4)
-        Me.gbADC_4.Location = New System.Drawing.Point(146, 368)
-        Me.gbADC_4.Name = "gbADC_4"
-        Me.gbADC_4.Size = New System.Drawing.Size(144, 100)
-        Me.gbADC_4.TabIndex = 49
-        Me.gbADC_4.TabStop = False
-        Me.gbADC_4.Text = "Flash"
+        Me.gbFlash_4.Controls.Add(Me.cmdReformatFlash)
+        Me.gbFlash_4.Controls.Add(Me.lblADC7_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC6_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC5_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC4_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC3_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC2_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC1_4)
+        Me.gbFlash_4.Controls.Add(Me.lblADC0_4)
+        Me.gbFlash_4.Location = New System.Drawing.Point(146, 368)
+        Me.gbFlash_4.Name = "gbFlash_4"
+        Me.gbFlash_4.Size = New System.Drawing.Size(144, 100)
+        Me.gbFlash_4.TabIndex = 49
+        Me.gbFlash_4.TabStop = False
+        Me.gbFlash_4.Text = "Flash"
         '
         'cmdReformatFlash
         '
@@ -1584,23 +1584,23 @@ Partial Class frmAlignKM4000
         Me.cmdM_4.Text = "Mic and TX On"
         Me.cmdM_4.UseVisualStyleBackColor = True
         '
-        'cmd0_4
+        'cmdFFSKLow_4
         '
-        Me.cmd0_4.Location = New System.Drawing.Point(5, 164)
-        Me.cmd0_4.Name = "cmd0_4"
-        Me.cmd0_4.Size = New System.Drawing.Size(135, 23)
-        Me.cmd0_4.TabIndex = 23
-        Me.cmd0_4.Text = "Send FFSK Low Tone"
-        Me.cmd0_4.UseVisualStyleBackColor = True
+        Me.cmdFFSKLow_4.Location = New System.Drawing.Point(5, 164)
+        Me.cmdFFSKLow_4.Name = "cmdFFSKLow_4"
+        Me.cmdFFSKLow_4.Size = New System.Drawing.Size(135, 23)
+        Me.cmdFFSKLow_4.TabIndex = 23
+        Me.cmdFFSKLow_4.Text = "Send FFSK Low Tone"
+        Me.cmdFFSKLow_4.UseVisualStyleBackColor = True
         '
-        'cmd1_4
+        'cmdFFSKHigh_4
         '
-        Me.cmd1_4.Location = New System.Drawing.Point(5, 138)
-        Me.cmd1_4.Name = "cmd1_4"
-        Me.cmd1_4.Size = New System.Drawing.Size(135, 23)
-        Me.cmd1_4.TabIndex = 22
-        Me.cmd1_4.Text = "Send FFSK High Tone"
-        Me.cmd1_4.UseVisualStyleBackColor = True
+        Me.cmdFFSKHigh_4.Location = New System.Drawing.Point(5, 138)
+        Me.cmdFFSKHigh_4.Name = "cmdFFSKHigh_4"
+        Me.cmdFFSKHigh_4.Size = New System.Drawing.Size(135, 23)
+        Me.cmdFFSKHigh_4.TabIndex = 22
+        Me.cmdFFSKHigh_4.Text = "Send FFSK High Tone"
+        Me.cmdFFSKHigh_4.UseVisualStyleBackColor = True
         '
         'cmdG_4
         '
@@ -1680,8 +1680,8 @@ Partial Class frmAlignKM4000
         Me.GroupBox1.PerformLayout()
         CType(Me.udProd26_4, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.udProd25_4, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.gbADC_4.ResumeLayout(False)
-        Me.gbADC_4.PerformLayout()
+        Me.gbFlash_4.ResumeLayout(False)
+        Me.gbFlash_4.PerformLayout()
         Me.GroupBox85.ResumeLayout(False)
         Me.GroupBox85.PerformLayout()
         Me.gbTxTimer_4.ResumeLayout(False)

@@ -58,9 +58,7 @@ Partial Public Class frmAlignKM4000
 
     Public Sub DecodeService_4()
         Try
-            Dim rt As String
-            Dim Step1 As String
-            Dim ValidCommand As Boolean = False
+            Dim ButtonEventHandled As Boolean = False
             Dim i, j As Integer
 
             'TThis subroutine decodes the incoming serial command string and changes the controls on
@@ -77,70 +75,67 @@ Partial Public Class frmAlignKM4000
             If vars.ServEvent <> "L" Then MDIParent1.txtIn.Text = Strings.Right(MDIParent1.txtIn.Text & vars.Serv, 20)
 
             'decode the service letters
-            Step1 = Strings.Left(vars.Serv, 2)
             ' A release carries no button number, so any message starting "P-" turns both PTT
             ' indicators off.
-            Select Case Step1
+            Select Case Strings.Left(vars.Serv, 2)
                 Case "P-"
                     picPTT1_4.BackColor = Color.Black
                     picPTT2_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
             End Select
-            Step1 = Strings.Left(vars.Serv, 3)
             ' Three-letter button, ignition and alarm prefixes are tested before the one-letter
             ' table below, and a match exits early, so "CM+" never reaches Case "C" and "P+1"
             ' never reaches Case "P". Keep this order when adding prefixes.
-            Select Case Step1
+            Select Case Strings.Left(vars.Serv, 3)
                 Case "IG+"
                     picIgn_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "IG-"
                     picIgn_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "P+1"
                     picPTT1_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "P+2"
                     picPTT2_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "P+3"
                     picPTT1_4.BackColor = Color.LimeGreen
                     picPTT2_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "CM+"
                     picClear_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "CM-"
                     picClear_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "DN+"
                     picDown_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "DN-"
                     picDown_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "UP+"
                     picUp_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "UP-"
                     picUp_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
                 Case "EM+"
                     picAlarm_4.BackColor = Color.LimeGreen
-                    ValidCommand = True
+                    ButtonEventHandled = True
                     gbButtons_4.Text = "Buttons - Red Button"
                 Case "EM-"
                     picAlarm_4.BackColor = Color.Black
-                    ValidCommand = True
+                    ButtonEventHandled = True
             End Select
 
             'if the serial command is one of the buttons then get out of the subroutine.
             'No further processing needs doing
-            If ValidCommand = True Then Exit Sub
+            If ButtonEventHandled = True Then Exit Sub
 
             'decode the remaining service letters
-            rt = Strings.Left(vars.Serv, 1)
-            Select Case rt
+            Select Case Strings.Left(vars.Serv, 1)
                 Case "A"
                 Case "B"        'Channel command
                     ' The four characters after "B" are read as hex, so "B001F" selects channel
@@ -164,10 +159,9 @@ Partial Public Class frmAlignKM4000
                     ' battery, both hex, and chars 23-26 are the ext exp in and out bytes.
                     ' "L1A0..." gives RSSI 160. An unknown state character leaves the level label
                     ' unchanged.
-                    Step1 = Mid$(vars.Serv, 2, 1)
                     vars.RSSIValue = CInt("&h" & Mid$(vars.Serv, 3, 2))
                     vars.BatteryValue = CInt("&h" & Mid$(vars.Serv, 5, 2))
-                    Select Case Step1
+                    Select Case Mid$(vars.Serv, 2, 1)
                         Case "-"        '(mute)
                             lblLValue_4.Text = " Muted"
                         Case "0"        '(L0)
@@ -187,8 +181,7 @@ Partial Public Class frmAlignKM4000
                 Case "M"        'command to change tone
 
                 Case "O"        'tone select
-                    Step1 = Mid$(vars.Serv, 2, 1)
-                    Select Case Step1
+                    Select Case Mid$(vars.Serv, 2, 1)
                         Case "N"
                             lblToneDecode_4.Text = "Mode - Open"
                         Case "C"
@@ -307,7 +300,7 @@ Partial Public Class frmAlignKM4000
                         vars.TXPower(2) = Str(vars.ServArray(34))
                         vars.TXPower(3) = Str(vars.ServArray(35))
 
-                        udTXPwr_4.Value = Str(vars.TXPower(0))
+                        udTXPwr_4.Value = vars.TXPower(0)
 
                         ' The first tone byte is tens of Hz and is capped at 240 before scaling,
                         ' so 0xF5 (245) shows as 24.
@@ -382,7 +375,6 @@ Partial Public Class frmAlignKM4000
     Public Sub SendIt_4()
         Try
             Dim OutputString As String
-            If Strings.Left(vars.ServCommand, 1) = "C" Then OutputString = ""
             ' The countdown starts only if tmrTXTimer was already enabled by the caller; this send
             ' only switches on the per-second count.
             If chkTimer_4.Checked Then
@@ -402,9 +394,10 @@ Partial Public Class frmAlignKM4000
             ' With no port selected, ServCommand is left set.
             If vars.CurrentComPort > 0 Then
                 If MDIParent1.MSComm.PortOpen = True Then
-                    ' Written only in mode 2 with product 3, but ServCommand is cleared whenever
-                    ' the port is open, so a command sent in another mode is dropped, not queued.
-                    If vars.Mode = 2 And vars.Product = 3 Then        'radio mode, motorola (2500) radio
+                    ' Written only in Align mode with the KM4000, but ServCommand is cleared
+                    ' whenever the port is open, so a command sent in another mode is dropped, not
+                    ' queued.
+                    If vars.Mode = vars.OperationMode.Align And vars.Product = vars.ProductType.KM4000 Then
                         MDIParent1.WriteToSerial(OutputString)
                         If vars.ServCommand <> "R" Then MDIParent1.txtOut.Text = vars.ServCommand
                     End If
@@ -420,7 +413,6 @@ Partial Public Class frmAlignKM4000
     Public Sub SendIt()
         Try
             Dim OutputString As String
-            If Strings.Left(vars.ServCommand, 1) = "C" Then OutputString = ""
             ' As in SendIt_4, the countdown starts only when tmrTXTimer is already running, which
             ' cmdC_4_Click arranges before calling this.
             If chkTimer_4.Checked Then
@@ -437,7 +429,7 @@ Partial Public Class frmAlignKM4000
 
             OutputString = Chr(vars.SSM) & vars.ServCommand & Chr(vars.ESM)
             If MDIParent1.MSComm.PortOpen = True Then
-                If vars.Mode = 2 And vars.Product = 3 Then        'radio mode, motorola (2500) radio
+                If vars.Mode = vars.OperationMode.Align And vars.Product = vars.ProductType.KM4000 Then
                     MDIParent1.WriteToSerial(OutputString)
                     ' Unlike SendIt_4, this appends each command in angle brackets, for example
                     ' "<A><8><Q>". "R" is never shown.

@@ -29,14 +29,9 @@
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets handlers declared with Handles attach through these fields. Assigning a
-    ''' different control to a field detaches its handlers from the old control and attaches them to
-    ''' the new one. Friend keeps the controls reachable from other code in the same assembly.
-    ''' </summary>
     Friend WithEvents tcKM4000Align As System.Windows.Forms.TabControl
     Friend WithEvents TabPage31 As System.Windows.Forms.TabPage
-    Friend WithEvents gbADC_4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbFlash_4 As System.Windows.Forms.GroupBox
     Friend WithEvents lblADC7_4 As System.Windows.Forms.Label
     Friend WithEvents lblADC6_4 As System.Windows.Forms.Label
     Friend WithEvents lblADC5_4 As System.Windows.Forms.Label
@@ -92,10 +87,6 @@
     Friend WithEvents cmdDecodeDCS_4 As System.Windows.Forms.Button
     Friend WithEvents cmdDecodeOff_4 As System.Windows.Forms.Button
     Friend WithEvents GroupBox55 As System.Windows.Forms.GroupBox
-    ''' <summary>
-    ''' A ComboBox with no selection reports SelectedIndex -1 and SelectedItem Nothing, and code
-    ''' that reads these lists has to handle that state.
-    ''' </summary>
     Friend WithEvents cboTones_4 As System.Windows.Forms.ComboBox
     Friend WithEvents cmdSendTones_4 As System.Windows.Forms.Button
     Friend WithEvents GroupBox82 As System.Windows.Forms.GroupBox
@@ -106,12 +97,6 @@
     Friend WithEvents cboCTCSS_4 As System.Windows.Forms.ComboBox
     Friend WithEvents GroupBox83 As System.Windows.Forms.GroupBox
     Friend WithEvents cmdDisplayTest As System.Windows.Forms.Button
-    ''' <summary>
-    ''' NumericUpDown.Value is a Decimal that must lie between Minimum and Maximum. Assigning a
-    ''' value outside that range throws ArgumentOutOfRangeException rather than clamping. This holds
-    ''' for the power, channel and udProd selectors alike, so a value read from the radio has to be
-    ''' range-checked before it is shown.
-    ''' </summary>
     Friend WithEvents udTXPwr_4 As System.Windows.Forms.NumericUpDown
     Friend WithEvents cboTXPwr_4 As System.Windows.Forms.ComboBox
     Friend WithEvents GroupBox84 As System.Windows.Forms.GroupBox
@@ -172,18 +157,13 @@
     Friend WithEvents cmdDCS_4 As System.Windows.Forms.Button
     Friend WithEvents cmdCTCSS_4 As System.Windows.Forms.Button
     Friend WithEvents cmdM_4 As System.Windows.Forms.Button
-    Friend WithEvents cmd0_4 As System.Windows.Forms.Button
-    Friend WithEvents cmd1_4 As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSKLow_4 As System.Windows.Forms.Button
+    Friend WithEvents cmdFFSKHigh_4 As System.Windows.Forms.Button
     Friend WithEvents cmdG_4 As System.Windows.Forms.Button
     Friend WithEvents cmdD_4 As System.Windows.Forms.Button
     Friend WithEvents cmdC_4 As System.Windows.Forms.Button
     Friend WithEvents cmdX_4 As System.Windows.Forms.Button
     Friend WithEvents cmdA_4 As System.Windows.Forms.Button
-    ''' <summary>
-    ''' Windows Forms timers raise Tick on the UI thread through the message loop. Their handlers
-    ''' may update these controls directly, but a slow handler freezes the form while it runs, and
-    ''' no Tick arrives while the UI thread is busy.
-    ''' </summary>
     Friend WithEvents tmrTimerCount_4 As System.Windows.Forms.Timer
     Friend WithEvents tmrTXTimer As System.Windows.Forms.Timer
     Friend WithEvents chkRearPTT_4 As System.Windows.Forms.CheckBox
@@ -199,9 +179,6 @@
     Friend WithEvents label999 As System.Windows.Forms.Label
     Friend WithEvents udProd25_4 As System.Windows.Forms.NumericUpDown
 
-    ''' <summary>
-    ''' Dim at class level is Private, and these three flags start False until code sets them.
-    ''' </summary>
     Dim AuxState As Boolean
     Dim AlertState As Boolean
     Dim ExtPowerState As Boolean
