@@ -13,10 +13,10 @@ Partial Class frmAlignKF510_b
         Me.udHiDev = New System.Windows.Forms.NumericUpDown()
         Me.cmdStopTones = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.cmdLowLevelTones = New System.Windows.Forms.CheckBox()
+        Me.chkLowLevelTones = New System.Windows.Forms.CheckBox()
         Me.cmdTest = New System.Windows.Forms.Button()
         Me.cmdEOT = New System.Windows.Forms.Button()
-        Me.Beacon1 = New System.Windows.Forms.Button()
+        Me.cmdBeacon1 = New System.Windows.Forms.Button()
         Me.cmdBeacon0 = New System.Windows.Forms.Button()
         Me.txtVersion_b = New System.Windows.Forms.TextBox()
         Me.Label1_b = New System.Windows.Forms.Label()
@@ -181,7 +181,7 @@ Partial Class frmAlignKF510_b
         Me.cmdTT_b = New System.Windows.Forms.Button()
         Me.cmdModOff_b = New System.Windows.Forms.Button()
         Me.udChannel_b = New System.Windows.Forms.NumericUpDown()
-        Me.cmdB_b = New System.Windows.Forms.Button()
+        Me.cmdSetChannel_b = New System.Windows.Forms.Button()
         Me.cmdCTCSS_b = New System.Windows.Forms.Button()
         Me.cmdTonesOff_b = New System.Windows.Forms.Button()
         Me.cmdFFSK0_b = New System.Windows.Forms.Button()
@@ -277,10 +277,10 @@ Partial Class frmAlignKF510_b
         Me.TabPage40.Controls.Add(Me.udHiDev)
         Me.TabPage40.Controls.Add(Me.cmdStopTones)
         Me.TabPage40.Controls.Add(Me.Label1)
-        Me.TabPage40.Controls.Add(Me.cmdLowLevelTones)
+        Me.TabPage40.Controls.Add(Me.chkLowLevelTones)
         Me.TabPage40.Controls.Add(Me.cmdTest)
         Me.TabPage40.Controls.Add(Me.cmdEOT)
-        Me.TabPage40.Controls.Add(Me.Beacon1)
+        Me.TabPage40.Controls.Add(Me.cmdBeacon1)
         Me.TabPage40.Controls.Add(Me.cmdBeacon0)
         Me.TabPage40.Controls.Add(Me.txtVersion_b)
         Me.TabPage40.Controls.Add(Me.Label1_b)
@@ -340,7 +340,7 @@ Partial Class frmAlignKF510_b
         Me.TabPage40.Controls.Add(Me.cmdTT_b)
         Me.TabPage40.Controls.Add(Me.cmdModOff_b)
         Me.TabPage40.Controls.Add(Me.udChannel_b)
-        Me.TabPage40.Controls.Add(Me.cmdB_b)
+        Me.TabPage40.Controls.Add(Me.cmdSetChannel_b)
         Me.TabPage40.Controls.Add(Me.cmdCTCSS_b)
         Me.TabPage40.Controls.Add(Me.cmdTonesOff_b)
         Me.TabPage40.Controls.Add(Me.cmdFFSK0_b)
@@ -404,15 +404,15 @@ Partial Class frmAlignKF510_b
         Me.Label1.TabIndex = 177
         Me.Label1.Text = "Hi Dev"
         '
-        'cmdLowLevelTones
+        'chkLowLevelTones
         '
-        Me.cmdLowLevelTones.AutoSize = True
-        Me.cmdLowLevelTones.Location = New System.Drawing.Point(243, 381)
-        Me.cmdLowLevelTones.Name = "cmdLowLevelTones"
-        Me.cmdLowLevelTones.Size = New System.Drawing.Size(108, 17)
-        Me.cmdLowLevelTones.TabIndex = 162
-        Me.cmdLowLevelTones.Text = "Low Level Tones"
-        Me.cmdLowLevelTones.UseVisualStyleBackColor = True
+        Me.chkLowLevelTones.AutoSize = True
+        Me.chkLowLevelTones.Location = New System.Drawing.Point(243, 381)
+        Me.chkLowLevelTones.Name = "chkLowLevelTones"
+        Me.chkLowLevelTones.Size = New System.Drawing.Size(108, 17)
+        Me.chkLowLevelTones.TabIndex = 162
+        Me.chkLowLevelTones.Text = "Low Level Tones"
+        Me.chkLowLevelTones.UseVisualStyleBackColor = True
         '
         'cmdTest
         '
@@ -432,14 +432,14 @@ Partial Class frmAlignKF510_b
         Me.cmdEOT.Text = "EOT"
         Me.cmdEOT.UseVisualStyleBackColor = True
         '
-        'Beacon1
+        'cmdBeacon1
         '
-        Me.Beacon1.Location = New System.Drawing.Point(123, 327)
-        Me.Beacon1.Name = "Beacon1"
-        Me.Beacon1.Size = New System.Drawing.Size(114, 23)
-        Me.Beacon1.TabIndex = 159
-        Me.Beacon1.Text = "Beacon1"
-        Me.Beacon1.UseVisualStyleBackColor = True
+        Me.cmdBeacon1.Location = New System.Drawing.Point(123, 327)
+        Me.cmdBeacon1.Name = "cmdBeacon1"
+        Me.cmdBeacon1.Size = New System.Drawing.Size(114, 23)
+        Me.cmdBeacon1.TabIndex = 159
+        Me.cmdBeacon1.Text = "Beacon1"
+        Me.cmdBeacon1.UseVisualStyleBackColor = True
         '
         'cmdBeacon0
         '
@@ -2010,14 +2010,14 @@ Partial Class frmAlignKF510_b
         Me.udChannel_b.TabIndex = 65
         Me.udChannel_b.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
-        'cmdB_b
+        'cmdSetChannel_b
         '
-        Me.cmdB_b.Location = New System.Drawing.Point(126, 2)
-        Me.cmdB_b.Name = "cmdB_b"
-        Me.cmdB_b.Size = New System.Drawing.Size(114, 23)
-        Me.cmdB_b.TabIndex = 63
-        Me.cmdB_b.Text = "Set Channel Number"
-        Me.cmdB_b.UseVisualStyleBackColor = True
+        Me.cmdSetChannel_b.Location = New System.Drawing.Point(126, 2)
+        Me.cmdSetChannel_b.Name = "cmdSetChannel_b"
+        Me.cmdSetChannel_b.Size = New System.Drawing.Size(114, 23)
+        Me.cmdSetChannel_b.TabIndex = 63
+        Me.cmdSetChannel_b.Text = "Set Channel Number"
+        Me.cmdSetChannel_b.UseVisualStyleBackColor = True
         '
         'cmdCTCSS_b
         '

@@ -1,11 +1,6 @@
 Partial Class frmAlignKF510_b
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' NumericUpDown.Value is a Decimal, and setting it outside Minimum..Maximum throws
-    ''' ArgumentOutOfRangeException, so a level read back from the unit must be clamped before it is
-    ''' assigned.
-    ''' </summary>
     Friend WithEvents udLev53_b As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label911 As System.Windows.Forms.Label
     Friend WithEvents udLev52_b As System.Windows.Forms.NumericUpDown
@@ -25,10 +20,6 @@ Partial Class frmAlignKF510_b
     Friend WithEvents udLev29_b As System.Windows.Forms.NumericUpDown
     Friend WithEvents udLev28_b As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label919 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' WithEvents lets Handles clauses bind to whatever control this field holds, so assigning a
-    ''' new instance moves those handlers and assigning Nothing detaches them.
-    ''' </summary>
     Friend WithEvents cmdBandwidth_b As System.Windows.Forms.Button
     Friend WithEvents udLev24_b As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label920 As System.Windows.Forms.Label
@@ -49,10 +40,7 @@ Partial Class frmAlignKF510_b
     Friend WithEvents Label927 As System.Windows.Forms.Label
     Friend WithEvents Label928 As System.Windows.Forms.Label
     Friend WithEvents Label929 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' The timing fields hold free text that may be empty or non-numeric, so it must be parsed and
-    ''' checked before use.
-    ''' </summary>
+    ' The timing boxes below hold free text, which may be empty or non-numeric.
     Friend WithEvents txtRX3_b As System.Windows.Forms.TextBox
     Friend WithEvents txtRX2_b As System.Windows.Forms.TextBox
     Friend WithEvents txtRX1_b As System.Windows.Forms.TextBox
@@ -63,10 +51,6 @@ Partial Class frmAlignKF510_b
     Friend WithEvents txtTX0_b As System.Windows.Forms.TextBox
     Friend WithEvents cmdSetTimings_b As System.Windows.Forms.Button
     Friend WithEvents Label930 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' CheckedChanged fires when code sets Checked as well as when the user clicks, so setting it
-    ''' while loading values also runs its handler.
-    ''' </summary>
     Friend WithEvents chkUseRSSIMute_b As System.Windows.Forms.CheckBox
     Friend WithEvents chkSetLow_b As System.Windows.Forms.CheckBox
     Friend WithEvents cmdReversePowerAlarm_b As System.Windows.Forms.Button
@@ -81,10 +65,6 @@ Partial Class frmAlignKF510_b
     Friend WithEvents Label935 As System.Windows.Forms.Label
     Friend WithEvents Label936 As System.Windows.Forms.Label
     Friend WithEvents Label937 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' These readouts are Windows Forms controls, so readings that arrive on another thread must be
-    ''' marshalled with Invoke before they are written here.
-    ''' </summary>
     Friend WithEvents txtLowPower_b As System.Windows.Forms.TextBox
     Friend WithEvents txtPower_b As System.Windows.Forms.TextBox
     Friend WithEvents txtFault_b As System.Windows.Forms.TextBox

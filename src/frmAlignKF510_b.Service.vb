@@ -2,8 +2,8 @@ Partial Public Class frmAlignKF510_b
     Inherits System.Windows.Forms.Form
 
 
-#Region "Standard Modules"
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+#Region "Form load, send and decode"
+    Private Sub frmAlignKF510_b_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             formShow()
         Catch ex As Exception
@@ -30,17 +30,15 @@ Partial Public Class frmAlignKF510_b
     End Sub
     ''' <summary>
     ''' Frames ServCommand between the SSM and ESM characters and writes it to the serial port.
-    ''' Nothing is sent unless Mode and Product are both 2 and a COM port is selected. ServCommand
-    ''' is cleared either way, so a command never carries over into the next call.
+    ''' Nothing is sent unless Mode is Align, Product is KG510B (the KF510X) and a COM port is
+    ''' selected. ServCommand is cleared either way, so a command never carries over into the next
+    ''' call.
     ''' </summary>
     Sub SendIt()
         Try
-            Dim TxString As String = ""
-
-            If Mode = 2 And Product = 2 Then
+            If Mode = OperationMode.Align And Product = ProductType.KG510B Then
                 If CurrentComPort > 0 Then
-                    TxString = Chr(SSM) & ServCommand & Chr(ESM)
-                    MDIParent1.WriteToSerial(TxString)
+                    MDIParent1.WriteToSerial(Chr(SSM) & ServCommand & Chr(ESM))
                     ' The outgoing log keeps only the last 60 characters. It shows the bare
                     ' command without the framing characters.
                     MDIParent1.txtOut.Text = Microsoft.VisualBasic.Right(MDIParent1.txtOut.Text & ServCommand, 60)
@@ -183,17 +181,17 @@ Partial Public Class frmAlignKF510_b
                     MaxServArray = X
                 Case "~"  'IO
                     'IO CONTROL
-                    Dim picName As PictureBox
+                    Dim picIO As PictureBox
                     For i = 2 To Len(Serv)
                         ' Character i drives picIO(i-2)_b, so "~101" lights picIO0 green, picIO1
-                        ' red and picIO2 green. If a character has no matching control, picName is
+                        ' red and picIO2 green. If a character has no matching control, picIO is
                         ' Nothing, the exception is logged, and the remaining characters are
                         ' skipped.
-                        picName = gbIO_b.Controls("picIO" & i - 2 & "_b")
+                        picIO = gbIO_b.Controls("picIO" & i - 2 & "_b")
                         If Mid(Serv, i, 1) = "1" Then
-                            picName.BackColor = Color.LimeGreen
+                            picIO.BackColor = Color.LimeGreen
                         Else
-                            picName.BackColor = Color.Red
+                            picIO.BackColor = Color.Red
                         End If
                     Next
                 Case "a"
@@ -217,7 +215,7 @@ Partial Public Class frmAlignKF510_b
     Private Sub cmdEnterService_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnterService_b.Click
         Try
             txtVersion_b.Text = ""
-            cmdLowLevelTones.Checked = False
+            chkLowLevelTones.Checked = False
             ' A, Q and R are sent in this order. The version box is cleared first so that only a
             ' fresh "Q" reply fills it.
             ServCommand = "A"
@@ -230,8 +228,8 @@ Partial Public Class frmAlignKF510_b
             ' known value.
             Bandwidth = True
             cmdBandwidth_b_Click(cmdBandwidth_b, e)
-            ' This handler toggles flag i, so each entry into service mode flips the RX line AF
-            ' state instead of setting it.
+            ' This handler toggles flag rxLineAFOn, so each entry into service mode flips the RX
+            ' line AF state instead of setting it.
             cmdRXLineAFEnable_b_Click(cmdRXLineAFEnable_b, e)
             optTXPwrX0_b.Checked = True
         Catch ex As Exception
@@ -353,18 +351,18 @@ Partial Public Class frmAlignKF510_b
     End Sub
 
     ' On/off state of each toggle button below, all off when the form is created.
-    Private f, g, h, i, j, k, l As Boolean
+    Private modOffOn, talkThroughOn, afLockOn, rxLineAFOn, micEnableOn, extModOn, rxToLineOn As Boolean
 
     Private Sub cmdModOff_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModOff_b.Click
         ' Each toggle flag is True after its second command has been sent. The next click sends
         ' the other command.
-        If f = True Then
-            f = False
+        If modOffOn = True Then
+            modOffOn = False
             ServCommand = "TF"
             SendIt()
             cmdModOff_b.Text = "Mod Off OFF"
         Else
-            f = True
+            modOffOn = True
             ServCommand = "T!"
             SendIt()
             cmdModOff_b.Text = "Mod Off ON"
@@ -377,13 +375,13 @@ Partial Public Class frmAlignKF510_b
     ''' </summary>
     Private Sub cmdTT_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTT_b.Click
         Try
-            If g = True Then
-                g = False
+            If talkThroughOn = True Then
+                talkThroughOn = False
                 ServCommand = "T0"
                 SendIt()
                 cmdTT_b.Text = "TT Off"
             Else
-                g = True
+                talkThroughOn = True
                 ServCommand = "T1"
                 SendIt()
                 cmdTT_b.Text = "TT On"
@@ -396,13 +394,13 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdAFLock_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAFLock_b.Click
         Try
-            If h = True Then
-                h = False
+            If afLockOn = True Then
+                afLockOn = False
                 ServCommand = "T4"
                 SendIt()
                 cmdAFLock_b.Text = "AF Lock Off"
             Else
-                h = True
+                afLockOn = True
                 ServCommand = "T5"
                 SendIt()
                 cmdAFLock_b.Text = "AF Lock On"
@@ -415,13 +413,13 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdRXLineAFEnable_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRXLineAFEnable_b.Click
         Try
-            If i = True Then
-                i = False
+            If rxLineAFOn = True Then
+                rxLineAFOn = False
                 ServCommand = "T6"
                 SendIt()
                 cmdRXLineAFEnable_b.Text = "RX Line AF Off"
             Else
-                i = True
+                rxLineAFOn = True
                 ServCommand = "T7"
                 SendIt()
                 cmdRXLineAFEnable_b.Text = "RX Line AF On"
@@ -434,13 +432,13 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdMicEnable_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMicEnable_b.Click
         Try
-            If j = True Then
-                j = False
+            If micEnableOn = True Then
+                micEnableOn = False
                 ServCommand = "T8"
                 SendIt()
                 cmdMicEnable_b.Text = "Mic Enable Off"
             Else
-                j = True
+                micEnableOn = True
                 ServCommand = "T9"
                 SendIt()
                 cmdMicEnable_b.Text = "Mic Enable On"
@@ -453,8 +451,8 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdExtModEnable_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExtModEnable_b.Click
         Try
-            If k = True Then
-                k = False
+            If extModOn = True Then
+                extModOn = False
                 ' Turning external modulation off sends TA when the DC checkbox is ticked and TB
                 ' when it is not.
                 If chkExtModDC_b.Checked = True Then
@@ -465,7 +463,7 @@ Partial Public Class frmAlignKF510_b
                 SendIt()
                 cmdExtModEnable_b.Text = "Ext Mod Enable Off"
             Else
-                k = True
+                extModOn = True
                 ServCommand = "TC"
                 SendIt()
                 cmdExtModEnable_b.Text = "Ext Mod Enable On"
@@ -478,13 +476,13 @@ Partial Public Class frmAlignKF510_b
 
     Private Sub cmdRXToLineEnable_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRXToLineEnable_b.Click
         Try
-            If l = True Then
-                l = False
+            If rxToLineOn = True Then
+                rxToLineOn = False
                 ServCommand = "TD"
                 SendIt()
                 cmdRXToLineEnable_b.Text = "RX Line AF Off"
             Else
-                l = True
+                rxToLineOn = True
                 ServCommand = "TE"
                 SendIt()
                 cmdRXToLineEnable_b.Text = "RX Line AF On"
@@ -495,7 +493,7 @@ Partial Public Class frmAlignKF510_b
         End Try
     End Sub
 
-    Private Sub cmdB_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdB_b.Click
+    Private Sub cmdSetChannel_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetChannel_b.Click
         Try
             ' The channel is sent as four zero-padded decimal digits, so 7 sends "B0007".
             ServCommand = "B" & Microsoft.VisualBasic.Right("0000" & udChannel_b.Value, 4)

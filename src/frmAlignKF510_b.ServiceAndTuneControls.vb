@@ -46,9 +46,9 @@ Partial Class frmAlignKF510_b
     Friend WithEvents fl As MstGrid.grdView
     Friend WithEvents cmdTest As System.Windows.Forms.Button
     Friend WithEvents cmdEOT As System.Windows.Forms.Button
-    Friend WithEvents Beacon1 As System.Windows.Forms.Button
+    Friend WithEvents cmdBeacon1 As System.Windows.Forms.Button
     Friend WithEvents cmdBeacon0 As System.Windows.Forms.Button
-    Friend WithEvents cmdLowLevelTones As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLowLevelTones As System.Windows.Forms.CheckBox
     Friend WithEvents cmdStopTones As System.Windows.Forms.Button
     Friend WithEvents udLowDev As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label2 As System.Windows.Forms.Label

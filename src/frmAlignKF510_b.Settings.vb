@@ -8,7 +8,7 @@ Partial Public Class frmAlignKF510_b
     ''' digits. Tag 2 with value 10 gives "420A". Only the low two hex digits are kept, so values
     ''' above 255 wrap.
     ''' </summary>
-    Private Sub udVol_b_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udSet6_b.ValueChanged, _
+    Private Sub udSet_b_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles udSet6_b.ValueChanged, _
                                                                                                         udSet4_b.ValueChanged, _
                                                                                                         udSet5_b.ValueChanged, _
                                                                                                         udSet3_b.ValueChanged, _
@@ -20,26 +20,26 @@ Partial Public Class frmAlignKF510_b
         Try
             ' Events fired while the form is still loading are ignored.
             If vars.AmLoaded = False Then Exit Sub
-            Dim Val As Integer = Convert.ToInt32(CType(sender, NumericUpDown).Value)
+            Dim level As Integer = Convert.ToInt32(CType(sender, NumericUpDown).Value)
             Dim Kode As Integer = CType(sender, NumericUpDown).Tag
             ' UnpackServArray_b sets this while it fills the controls, so screen updates are not
             ' echoed to the radio.
             If vars.InhUDLev Then Exit Sub
             Select Case Kode
                 Case 0
-                    vars.ServCommand = "40" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)  ' Vol 1
+                    vars.ServCommand = "40" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 1
-                    vars.ServCommand = "41" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)  ' Vol 2
+                    vars.ServCommand = "41" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 2
-                    vars.ServCommand = "42" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)  ' Vol 3
+                    vars.ServCommand = "42" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 3
-                    vars.ServCommand = "43" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)  ' Vol 4
+                    vars.ServCommand = "43" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 4
-                    vars.ServCommand = "44" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)
+                    vars.ServCommand = "44" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 5
-                    vars.ServCommand = "45" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)
+                    vars.ServCommand = "45" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
                 Case 6
-                    vars.ServCommand = "46" & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)
+                    vars.ServCommand = "46" & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
             End Select
             SendIt()
         Catch ex As Exception
@@ -193,10 +193,10 @@ Partial Public Class frmAlignKF510_b
         Try
             If vars.AmLoaded = False Then Exit Sub
             If vars.InhUDLev Then Exit Sub
-            Dim Val As Integer = Convert.ToInt32(CType(sender, NumericUpDown).Value)
+            Dim level As Integer = Convert.ToInt32(CType(sender, NumericUpDown).Value)
             Dim Kode As Integer = CType(sender, NumericUpDown).Tag
             If vars.InhUDLev Then Exit Sub
-            vars.ServCommand = "6" & Microsoft.VisualBasic.Right("00" & Hex(Kode), 2) & Microsoft.VisualBasic.Right("00" & Trim(Hex(Val)), 2)
+            vars.ServCommand = "6" & Microsoft.VisualBasic.Right("00" & Hex(Kode), 2) & Microsoft.VisualBasic.Right("00" & Trim(Hex(level)), 2)
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -278,14 +278,11 @@ Partial Public Class frmAlignKF510_b
 
         Try
             Dim state As String
-            Dim ChkState As Integer
             Dim Kode As Integer
             If vars.AmLoaded = False Then Exit Sub
             If vars.InhUDLev Then Exit Sub
-            ' A checked box converts to -1, not 1, so the test is against zero.
-            ChkState = CType(sender, CheckBox).Checked
             Kode = CType(sender, CheckBox).Tag
-            If ChkState <> 0 Then
+            If CType(sender, CheckBox).Checked Then
                 state = "01"
             Else
                 state = "00"
@@ -305,11 +302,11 @@ Partial Public Class frmAlignKF510_b
     ''' names follow the index, then the ones placed by hand.
     ''' </summary>
     Sub UnpackServArray_b(ByVal J As Integer)
-        Dim Tc As ComboBox
-        Dim TU As NumericUpDown
+        Dim cbo As ComboBox
+        Dim ud As NumericUpDown
         Dim i As Integer
-        Dim k As Integer
-        Dim TCB As CheckBox
+        Dim ctlNo As Integer
+        Dim chk As CheckBox
 
         Try
             Try
@@ -321,36 +318,36 @@ Partial Public Class frmAlignKF510_b
                 For i = 0 To J
                     ' Control names are offset by 14 from array indexes. For example, index 54
                     ' fills udLev40_b and index 98 fills cboSet0_b.
-                    k = i - 14
-                    Select Case k
+                    ctlNo = i - 14
+                    Select Case ctlNo
                         Case 16, 17, 20, 24, 28, 29, 40, 41, 45, 49, 52, 53, 57, 61
                             'Unpack all numberic values that don't need special treatment
-                            TU = gbAnalog_b.Controls("udLev" & k & "_b")
+                            ud = gbAnalog_b.Controls("udLev" & ctlNo & "_b")
                             ' An out-of-range value is replaced by 0 in ServArray itself, so a
                             ' later update-all sends 0 for that index.
-                            If vars.ServArray(i) > TU.Maximum Then vars.ServArray(i) = 0
+                            If vars.ServArray(i) > ud.Maximum Then vars.ServArray(i) = 0
                             ' These two are shown inverted. With Maximum 255, a stored 55 displays
                             ' as 200.
-                            If k = 16 Or k = 17 Then
-                                TU.Value = CType(CInt(TU.Maximum) - vars.ServArray(i), Decimal)
+                            If ctlNo = 16 Or ctlNo = 17 Then
+                                ud.Value = CInt(ud.Maximum) - vars.ServArray(i)
                             Else
-                                TU.Value = CType(vars.ServArray(i), Decimal)
+                                ud.Value = vars.ServArray(i)
                             End If
                         Case 68, 69, 72, 73, 76, 77, 80, 81
                             'Unpack all check boxes
-                            TCB = gbAnalog_b.Controls("chkLev" & k - 68 & "_b")
+                            chk = gbAnalog_b.Controls("chkLev" & ctlNo - 68 & "_b")
                             If vars.ServArray(i) = 1 Then
-                                TCB.Checked = True
+                                chk.Checked = True
                             Else
-                                TCB.Checked = False
+                                chk.Checked = False
                                 vars.ServArray(i) = 0
                             End If
                         Case 84, 85
                             ' Only 0 to 2 are accepted; anything larger is stored as 0 and selects
                             ' the first entry.
                             If vars.ServArray(i) > 2 Then vars.ServArray(i) = 0
-                            Tc = gbAnalog_b.Controls("cboSet" & k - 84 & "_b")
-                            Tc.SelectedIndex = vars.ServArray(i)
+                            cbo = gbAnalog_b.Controls("cboSet" & ctlNo - 84 & "_b")
+                            cbo.SelectedIndex = vars.ServArray(i)
                     End Select
                 Next
 
@@ -406,39 +403,39 @@ Partial Public Class frmAlignKF510_b
                         Case 106, 108, 110, 112
 
                         Case 14
-                            TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
-                            If vars.ServArray(i) > TU.Maximum Then vars.ServArray(i) = 0
-                            TU.Value = CType(vars.ServArray(i), Decimal)
+                            ud = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
+                            If vars.ServArray(i) > ud.Maximum Then vars.ServArray(i) = 0
+                            ud.Value = vars.ServArray(i)
                         Case 15
                             ' Indexes 15 and 18 are crossed here: udLev1_b shows index 18 and
                             ' udLev4_b shows index 15.
-                            TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
-                            If vars.ServArray(i + 3) > TU.Maximum Then vars.ServArray(i + 3) = 0
-                            TU.Value = CType(vars.ServArray(i + 3), Decimal)
+                            ud = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
+                            If vars.ServArray(i + 3) > ud.Maximum Then vars.ServArray(i + 3) = 0
+                            ud.Value = vars.ServArray(i + 3)
                         Case 18
-                            TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
-                            If vars.ServArray(i - 3) > TU.Maximum Then vars.ServArray(i - 3) = 0
-                            TU.Value = CType(vars.ServArray(i - 3), Decimal)
+                            ud = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
+                            If vars.ServArray(i - 3) > ud.Maximum Then vars.ServArray(i - 3) = 0
+                            ud.Value = vars.ServArray(i - 3)
                         Case 19
-                            TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
-                            If vars.ServArray(i) > TU.Maximum Then vars.ServArray(i) = 0
-                            TU.Value = CType(vars.ServArray(i), Decimal)
+                            ud = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
+                            If vars.ServArray(i) > ud.Maximum Then vars.ServArray(i) = 0
+                            ud.Value = vars.ServArray(i)
                         Case 51
-                            TU = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
-                            If vars.ServArray(i) > TU.Maximum Then vars.ServArray(i) = 0
-                            TU.Value = CType(vars.ServArray(i), Decimal)
+                            ud = gbAnalog_b.Controls("udLev" & i - 14 & "_b")
+                            If vars.ServArray(i) > ud.Maximum Then vars.ServArray(i) = 0
+                            ud.Value = vars.ServArray(i)
                         Case 177
                             If vars.ServArray(177) > udMuteRSSIHigh_b.Maximum Then vars.ServArray(177) = 0
-                            udMuteRSSIHigh_b.Value = CType(vars.ServArray(177), Decimal)
+                            udMuteRSSIHigh_b.Value = vars.ServArray(177)
                         Case 178
                             If vars.ServArray(178) > udMuteRSSILow_b.Maximum Then vars.ServArray(178) = 0
-                            udMuteRSSILow_b.Value = CType(vars.ServArray(178), Decimal)
+                            udMuteRSSILow_b.Value = vars.ServArray(178)
                         Case 180
                             If vars.ServArray(180) > udHiDev.Maximum Then vars.ServArray(180) = 0
-                            udHiDev.Value = CType(vars.ServArray(180), Decimal)
+                            udHiDev.Value = vars.ServArray(180)
                         Case 181
                             If vars.ServArray(181) > udLowDev.Maximum Then vars.ServArray(181) = 0
-                            udLowDev.Value = CType(vars.ServArray(181), Decimal)
+                            udLowDev.Value = vars.ServArray(181)
                     End Select
                 Next
             Catch ex As Exception

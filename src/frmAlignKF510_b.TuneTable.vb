@@ -182,7 +182,7 @@ Partial Public Class frmAlignKF510_b
         SendIt()
     End Sub
 
-    Private Sub Beacon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Beacon1.Click
+    Private Sub cmdBeacon1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBeacon1.Click
         ServCommand = "T@"
         SendIt()
     End Sub
@@ -197,8 +197,8 @@ Partial Public Class frmAlignKF510_b
         SendIt()
     End Sub
 
-    Private Sub cmdLowLevelTones_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLowLevelTones.CheckedChanged
-        If cmdLowLevelTones.Checked Then
+    Private Sub chkLowLevelTones_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLowLevelTones.CheckedChanged
+        If chkLowLevelTones.Checked Then
             ServCommand = "T("
         Else
             ServCommand = "T)"
@@ -241,10 +241,7 @@ Partial Public Class frmAlignKF510_b
 
 
     Private Sub cmdReloadDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReloadDefaults.Click
-        Dim n As Integer
-
-        n = MsgBox("Overwrite Default Settings", MsgBoxStyle.YesNo, "Flash Programming")
-        If n <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox("Overwrite Default Settings", MsgBoxStyle.YesNo, "Flash Programming") <> MsgBoxResult.Yes Then Exit Sub
         ServCommand = "r"
         SendIt()
         ' "r" and "8" go out in this order, 500 ms apart.

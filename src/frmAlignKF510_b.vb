@@ -37,15 +37,9 @@ Partial Public Class frmAlignKF510_b
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents cmdB_b As System.Windows.Forms.Button
+    Friend WithEvents cmdSetChannel_b As System.Windows.Forms.Button
     Friend WithEvents cmdReloadDefaults As System.Windows.Forms.Button
 
-    ''' <summary>
-    ''' Declared without bounds, this two-dimensional array is Nothing until some code in the class
-    ''' sizes it with ReDim or assigns an array. Indexing it before then throws
-    ''' NullReferenceException. Being a field of a partial class, it is shared by every file of this
-    ''' class. Any ReDim without Preserve discards the values already held.
-    ''' </summary>
     Private RowCol(,) As Integer
 
 End Class
