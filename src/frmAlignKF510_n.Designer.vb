@@ -94,12 +94,12 @@ Partial Class frmAlignKF510_n
 	Friend WithEvents cmdExitServiceMode_n As System.Windows.Forms.Button
 	Friend WithEvents cmdEnterService_n As System.Windows.Forms.Button
 	Friend WithEvents udTONEMODHigh_n As System.Windows.Forms.NumericUpDown
-	Friend WithEvents txt12kdev_n As System.Windows.Forms.Label
+	Friend WithEvents lblTXDev_n As System.Windows.Forms.Label
 	Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-	Friend WithEvents Beacon1 As System.Windows.Forms.Button
+	Friend WithEvents cmdBeacon1 As System.Windows.Forms.Button
 	Friend WithEvents cmdStopTones As System.Windows.Forms.Button
 	Friend WithEvents cmdBeacon0 As System.Windows.Forms.Button
-	Friend WithEvents cmdLowLevelTones As System.Windows.Forms.CheckBox
+	Friend WithEvents chkLowLevelTones As System.Windows.Forms.CheckBox
 	Friend WithEvents cmdEOT As System.Windows.Forms.Button
 	Friend WithEvents cmdTest As System.Windows.Forms.Button
 	Friend WithEvents lb As System.Windows.Forms.ListBox
@@ -113,10 +113,10 @@ Partial Class frmAlignKF510_n
 		Me.udTONEMODLow_n = New System.Windows.Forms.NumericUpDown
 		Me.lb = New System.Windows.Forms.ListBox
 		Me.GroupBox1 = New System.Windows.Forms.GroupBox
-		Me.Beacon1 = New System.Windows.Forms.Button
+		Me.cmdBeacon1 = New System.Windows.Forms.Button
 		Me.cmdStopTones = New System.Windows.Forms.Button
 		Me.cmdBeacon0 = New System.Windows.Forms.Button
-		Me.cmdLowLevelTones = New System.Windows.Forms.CheckBox
+		Me.chkLowLevelTones = New System.Windows.Forms.CheckBox
 		Me.cmdEOT = New System.Windows.Forms.Button
 		Me.cmdTest = New System.Windows.Forms.Button
 		Me.lblRssiMuteclose_n = New System.Windows.Forms.Label
@@ -192,7 +192,7 @@ Partial Class frmAlignKF510_n
 		Me.cmdTXOn_n = New System.Windows.Forms.Button
 		Me.cmdExitServiceMode_n = New System.Windows.Forms.Button
 		Me.cmdEnterService_n = New System.Windows.Forms.Button
-		Me.txt12kdev_n = New System.Windows.Forms.Label
+		Me.lblTXDev_n = New System.Windows.Forms.Label
 		Me.udTONEMODHigh_n = New System.Windows.Forms.NumericUpDown
 		Me.tc510Align.SuspendLayout()
 		Me.TabPage29.SuspendLayout()
@@ -285,7 +285,7 @@ Partial Class frmAlignKF510_n
 		Me.TabPage29.Controls.Add(Me.cmdTXOn_n)
 		Me.TabPage29.Controls.Add(Me.cmdExitServiceMode_n)
 		Me.TabPage29.Controls.Add(Me.cmdEnterService_n)
-		Me.TabPage29.Controls.Add(Me.txt12kdev_n)
+		Me.TabPage29.Controls.Add(Me.lblTXDev_n)
 		Me.TabPage29.Controls.Add(Me.udTONEMODHigh_n)
 		Me.TabPage29.Location = New System.Drawing.Point(4, 22)
 		Me.TabPage29.Name = "TabPage29"
@@ -314,10 +314,10 @@ Partial Class frmAlignKF510_n
 		'
 		'GroupBox1
 		'
-		Me.GroupBox1.Controls.Add(Me.Beacon1)
+		Me.GroupBox1.Controls.Add(Me.cmdBeacon1)
 		Me.GroupBox1.Controls.Add(Me.cmdStopTones)
 		Me.GroupBox1.Controls.Add(Me.cmdBeacon0)
-		Me.GroupBox1.Controls.Add(Me.cmdLowLevelTones)
+		Me.GroupBox1.Controls.Add(Me.chkLowLevelTones)
 		Me.GroupBox1.Controls.Add(Me.cmdEOT)
 		Me.GroupBox1.Controls.Add(Me.cmdTest)
 		Me.GroupBox1.Location = New System.Drawing.Point(464, 89)
@@ -327,14 +327,14 @@ Partial Class frmAlignKF510_n
 		Me.GroupBox1.TabStop = False
 		Me.GroupBox1.Text = "Beacon Tone Test"
 		'
-		'Beacon1
+		'cmdBeacon1
 		'
-		Me.Beacon1.Location = New System.Drawing.Point(6, 52)
-		Me.Beacon1.Name = "Beacon1"
-		Me.Beacon1.Size = New System.Drawing.Size(114, 23)
-		Me.Beacon1.TabIndex = 239
-		Me.Beacon1.Text = "Beacon1"
-		Me.Beacon1.UseVisualStyleBackColor = True
+		Me.cmdBeacon1.Location = New System.Drawing.Point(6, 52)
+		Me.cmdBeacon1.Name = "cmdBeacon1"
+		Me.cmdBeacon1.Size = New System.Drawing.Size(114, 23)
+		Me.cmdBeacon1.TabIndex = 239
+		Me.cmdBeacon1.Text = "Beacon1"
+		Me.cmdBeacon1.UseVisualStyleBackColor = True
 		'
 		'cmdStopTones
 		'
@@ -354,15 +354,15 @@ Partial Class frmAlignKF510_n
 		Me.cmdBeacon0.Text = "Beacon0"
 		Me.cmdBeacon0.UseVisualStyleBackColor = True
 		'
-		'cmdLowLevelTones
+		'chkLowLevelTones
 		'
-		Me.cmdLowLevelTones.AutoSize = True
-		Me.cmdLowLevelTones.Location = New System.Drawing.Point(126, 106)
-		Me.cmdLowLevelTones.Name = "cmdLowLevelTones"
-		Me.cmdLowLevelTones.Size = New System.Drawing.Size(108, 17)
-		Me.cmdLowLevelTones.TabIndex = 242
-		Me.cmdLowLevelTones.Text = "Low Level Tones"
-		Me.cmdLowLevelTones.UseVisualStyleBackColor = True
+		Me.chkLowLevelTones.AutoSize = True
+		Me.chkLowLevelTones.Location = New System.Drawing.Point(126, 106)
+		Me.chkLowLevelTones.Name = "chkLowLevelTones"
+		Me.chkLowLevelTones.Size = New System.Drawing.Size(108, 17)
+		Me.chkLowLevelTones.TabIndex = 242
+		Me.chkLowLevelTones.Text = "Low Level Tones"
+		Me.chkLowLevelTones.UseVisualStyleBackColor = True
 		'
 		'cmdEOT
 		'
@@ -1029,14 +1029,14 @@ Partial Class frmAlignKF510_n
 		Me.cmdEnterService_n.Text = "Enter Service Mode"
 		Me.cmdEnterService_n.UseVisualStyleBackColor = True
 		'
-		'txt12kdev_n
+		'lblTXDev_n
 		'
-		Me.txt12kdev_n.AutoSize = True
-		Me.txt12kdev_n.Location = New System.Drawing.Point(124, 34)
-		Me.txt12kdev_n.Name = "txt12kdev_n"
-		Me.txt12kdev_n.Size = New System.Drawing.Size(44, 13)
-		Me.txt12kdev_n.TabIndex = 231
-		Me.txt12kdev_n.Text = "TX Dev"
+		Me.lblTXDev_n.AutoSize = True
+		Me.lblTXDev_n.Location = New System.Drawing.Point(124, 34)
+		Me.lblTXDev_n.Name = "lblTXDev_n"
+		Me.lblTXDev_n.Size = New System.Drawing.Size(44, 13)
+		Me.lblTXDev_n.TabIndex = 231
+		Me.lblTXDev_n.Text = "TX Dev"
 		'
 		'udTONEMODHigh_n
 		'

@@ -7,16 +7,14 @@ Option Explicit On
 Public Class frmAlignKF510_n
 	Inherits System.Windows.Forms.Form
 	
-	''' <summary>
-	''' These toggle flags start False, so the first click of each button sends its second command
-	''' (T7, T1, T5, T3).
-	''' </summary>
-	Dim CtcssToneEnable_n As Boolean
+	' These toggle flags start False, so the first click of each button sends its second command
+	' (T7, T1, T5, T3).
+	Dim ModOff As Boolean
 	Dim TalkThrough As Boolean
 	Dim AFLock As Boolean
 	Dim RingCheck As Boolean
 	
-	Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub frmAlignKF510_n_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Try
 			formShow()
 			
@@ -49,22 +47,17 @@ Public Class frmAlignKF510_n
 	
 	''' <summary>
 	''' Frames ServCommand between SSM and ESM and writes it to the serial port. It sends only when
-	''' Mode is 2, Product is 1 and a port number above zero is set. Otherwise the command is
+	''' Mode is Align, Product is KG510 and a port number above zero is set. Otherwise the command is
 	''' dropped without notice. ServCommand is cleared in every case, so each caller must set it
 	''' again before calling.
 	''' </summary>
 	Sub SendIt()
 		
-		Dim SendChars As String
-		
 		Try
-			SendChars = ""
 			
-			If Mode = 2 And Product = 1 Then
+			If Mode = OperationMode.Align And Product = ProductType.KG510 Then
 				If CurrentComPort > 0 Then
-					SendChars = Chr(SSM) & ServCommand & Chr(ESM) 'Build Send String
-					
-					MDIParent1.WriteToSerial((SendChars))
+					MDIParent1.WriteToSerial(Chr(SSM) & ServCommand & Chr(ESM)) 'Build Send String
 					' The echo box keeps only the newest 60 command characters. The framing
 					' characters are left out of it.
 					MDIParent1.txtOut.Text = Microsoft.VisualBasic.Right(MDIParent1.txtOut.Text & ServCommand, 60) 'add to the sent string and limit it to the most current 60 characters
@@ -222,13 +215,13 @@ Public Class frmAlignKF510_n
 	Private Sub cmdModOff_n_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdModOff_n.Click
 		Try
 			' The button text shows the state just sent: T6 clears the flag, T7 sets it.
-			If CtcssToneEnable_n Then
-				CtcssToneEnable_n = False
+			If ModOff Then
+				ModOff = False
 				ServCommand = "T6" 'Mod Off Off
 				SendIt()
 				cmdModOff_n.Text = "Mod Off OFF"
 			Else
-				CtcssToneEnable_n = True
+				ModOff = True
 				ServCommand = "T7" 'Mod Off On
 				SendIt()
 				cmdModOff_n.Text = "Mod Off ON"
@@ -318,7 +311,7 @@ Public Class frmAlignKF510_n
 		End Try
 	End Sub
 	
-	Private Sub udTONEMODLow1_n_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles udTONEMODLow_n.ValueChanged
+	Private Sub udTONEMODLow_n_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles udTONEMODLow_n.ValueChanged
 		Try
 			If Not (Change) Then
 				ServCommand = "WC" & Microsoft.VisualBasic.Right("00" & Hex(udTONEMODHigh_n.Value), 2) & Microsoft.VisualBasic.Right("00" & Hex(udTONEMODLow_n.Value), 2)
@@ -435,24 +428,24 @@ Public Class frmAlignKF510_n
 			' RX3. For example 10 gives "0A". Only the low two digits are kept, so 300 is sent as
 			' "2C". Text that is not numeric makes CInt throw before SendIt, and then nothing is
 			' sent.
-			ServCommand = "L8" & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(TX0), Len(Hex(TX0))), 2)
+			ServCommand = "L8" & Microsoft.VisualBasic.Right("00" & Hex(TX0), 2)
 			TX1 = CInt(txtTX1_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(TX1), Len(Hex(TX1))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(TX1), 2)
 			
 			TX2 = CInt(txtTX2_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(TX2), Len(Hex(TX2))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(TX2), 2)
 			TX3 = CInt(txtTX3_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(TX3), Len(Hex(TX3))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(TX3), 2)
 			
 			RX0 = CInt(txtRX0_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(RX0), Len(Hex(RX0))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(RX0), 2)
 			RX1 = CInt(txtRX1_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(RX1), Len(Hex(RX1))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(RX1), 2)
 			
 			RX2 = CInt(txtRX2_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(RX2), Len(Hex(RX2))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(RX2), 2)
 			RX3 = CInt(txtRX3_n.Text)
-			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Microsoft.VisualBasic.Right(Hex(RX3), Len(Hex(RX3))), 2)
+			ServCommand = ServCommand & Microsoft.VisualBasic.Right("00" & Hex(RX3), 2)
 			SendIt()
 			' Waits 200 ms after sending the timings before another command can follow.
 			Call MDIParent1.Delay(200)
@@ -494,10 +487,8 @@ Public Class frmAlignKF510_n
 	''' positions, and most are two hex digits.
 	''' </summary>
 	Sub DecodeService_n()
-		Dim CalString As String
 		Dim flevel As Integer
 		Try
-			CalString = ""
 			' Status frames starting with "L" are not echoed, so the 60-character input echo is
 			' not flooded by them. Lowercase "l" frames are still echoed.
 			If Microsoft.VisualBasic.Left(Serv, 1) <> "L" Then
@@ -508,8 +499,7 @@ Public Class frmAlignKF510_n
 					' Shows characters 2 and 3, a space, then everything after the third
 					' character. For example "d05abc" becomes "05 abc". A frame shorter than three
 					' characters makes Right throw, and the exception is caught.
-					CalString = (Mid(Serv, 2, 2)) & " " & Microsoft.VisualBasic.Right(Serv, Len(Serv) - 3)
-					lb.Items.Add(CalString)
+					lb.Items.Add(Mid(Serv, 2, 2) & " " & Microsoft.VisualBasic.Right(Serv, Len(Serv) - 3))
 					
 				Case "C" 'ACK
 				Case "D" 'NACK
@@ -562,35 +552,35 @@ Public Class frmAlignKF510_n
 					If flevel <= udTONEMODHigh_n.Maximum Then
 						udTONEMODHigh_n.Value = flevel
 					Else
-						udTONEMODHigh_n.Value = CDec(0)
+						udTONEMODHigh_n.Value = 0
 					End If
 					
 					flevel = CInt("&h" & Mid(Serv, 18, 2))
 					If flevel <= udVol1_n.Maximum Then
 						udVol1_n.Value = flevel
 					Else
-						udVol1_n.Value = CDec(0)
+						udVol1_n.Value = 0
 					End If
 					
 					flevel = CInt("&h" & Mid(Serv, 20, 2))
 					If flevel <= udVol2_n.Maximum Then
 						udVol2_n.Value = flevel
 					Else
-						udVol2_n.Value = CDec(0)
+						udVol2_n.Value = 0
 					End If
 					
 					flevel = CInt("&h" & Mid(Serv, 26, 2))
 					If flevel <= udTXPower_n.Maximum Then
 						udTXPower_n.Value = flevel
 					Else
-						udTXPower_n.Value = CDec(0)
+						udTXPower_n.Value = 0
 					End If
 					
 					flevel = CInt("&h" & Mid(Serv, 28, 2))
 					If flevel <= udSqPot_n.Maximum Then
 						udSqPot_n.Value = flevel
 					Else
-						udSqPot_n.Value = CDec(0)
+						udSqPot_n.Value = 0
 					End If
 					
 					TX0 = CInt("&h" & Mid(Serv, 30, 2))
@@ -638,21 +628,21 @@ Public Class frmAlignKF510_n
 					Change = True
 					Select Case Mid(Serv, 2, 1)
 						Case "C"
-							udTONEMODHigh_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udTONEMODHigh_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "E"
-							udVol1_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udVol1_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "F"
-							udVol2_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udVol2_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "G"
-							udMuteRSSIHigh_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udMuteRSSIHigh_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "H"
-							udMuteRSSILow_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udMuteRSSILow_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "I"
-							udTXPower_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udTXPower_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "N"
-							udTXPower_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udTXPower_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "J"
-							udSqPot_n.Value = CDec(CInt("&h" & Mid(Serv, 3, 2)))
+							udSqPot_n.Value = CInt("&h" & Mid(Serv, 3, 2))
 						Case "M"
 							If Mid(Serv, 3, 2) = "00" Then
 								chkUseRSSIMute_n.Checked = False
@@ -684,8 +674,7 @@ Public Class frmAlignKF510_n
 		Try
 			If Not (Change) Then
 				' Power is sent as two hex digits plus a trailing "0", for example 200 gives "WIC80".
-				ServCommand = "WI" & Microsoft.VisualBasic.Right("00" & Hex(udTXPower_n.Value), 2)
-				ServCommand = ServCommand & "0"
+				ServCommand = "WI" & Microsoft.VisualBasic.Right("00" & Hex(udTXPower_n.Value), 2) & "0"
 				SendIt()
 			End If
 		Catch excep As Exception
@@ -716,7 +705,7 @@ Public Class frmAlignKF510_n
 		SendIt()
 	End Sub
 	
-	Private Sub Beacon1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Beacon1.Click
+	Private Sub cmdBeacon1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBeacon1.Click
 		ServCommand = "T@" 'Beacon 1
 		SendIt()
 	End Sub
@@ -731,8 +720,8 @@ Public Class frmAlignKF510_n
 		SendIt()
 	End Sub
 	
-	Private Sub cmdLowLevelTones_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLowLevelTones.CheckedChanged
-		If cmdLowLevelTones.Checked Then
+	Private Sub chkLowLevelTones_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLowLevelTones.CheckedChanged
+		If chkLowLevelTones.Checked Then
 			ServCommand = "T(" 'Low beacons on
 		Else
 			ServCommand = "T)" 'Low beacons off
