@@ -27,7 +27,7 @@ Partial Class frmProgKF510_b
         Me.GroupBox7 = New System.Windows.Forms.GroupBox
         Me.chkRemoteControl = New System.Windows.Forms.CheckBox
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.optfreq12 = New System.Windows.Forms.CheckBox
+        Me.chkCompander = New System.Windows.Forms.CheckBox
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.txtRXFreq1_b = New System.Windows.Forms.TextBox
         Me.cboRXTone1_b = New System.Windows.Forms.ComboBox
@@ -37,7 +37,7 @@ Partial Class frmProgKF510_b
         Me.cboTXTone1_b = New System.Windows.Forms.ComboBox
         Me.Label679 = New System.Windows.Forms.Label
         Me.Label12 = New System.Windows.Forms.Label
-        Me.optfreq10 = New System.Windows.Forms.CheckBox
+        Me.chkRXBPF2 = New System.Windows.Forms.CheckBox
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.cboRXTone0_b = New System.Windows.Forms.ComboBox
         Me.txtRXFreq0_b = New System.Windows.Forms.TextBox
@@ -155,9 +155,9 @@ Partial Class frmProgKF510_b
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.optfreq12)
+        Me.GroupBox4.Controls.Add(Me.chkCompander)
         Me.GroupBox4.Controls.Add(Me.GroupBox6)
-        Me.GroupBox4.Controls.Add(Me.optfreq10)
+        Me.GroupBox4.Controls.Add(Me.chkRXBPF2)
         Me.GroupBox4.Controls.Add(Me.GroupBox5)
         Me.GroupBox4.Controls.Add(Me.cboDivider)
         Me.GroupBox4.Controls.Add(Me.Label677)
@@ -174,15 +174,15 @@ Partial Class frmProgKF510_b
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Frequency Settings"
         '
-        'optfreq12
+        'chkCompander
         '
-        Me.optfreq12.AutoSize = True
-        Me.optfreq12.Location = New System.Drawing.Point(112, 334)
-        Me.optfreq12.Name = "optfreq12"
-        Me.optfreq12.Size = New System.Drawing.Size(102, 17)
-        Me.optfreq12.TabIndex = 31
-        Me.optfreq12.Text = "Use Compander"
-        Me.optfreq12.UseVisualStyleBackColor = True
+        Me.chkCompander.AutoSize = True
+        Me.chkCompander.Location = New System.Drawing.Point(112, 334)
+        Me.chkCompander.Name = "chkCompander"
+        Me.chkCompander.Size = New System.Drawing.Size(102, 17)
+        Me.chkCompander.TabIndex = 31
+        Me.chkCompander.Text = "Use Compander"
+        Me.chkCompander.UseVisualStyleBackColor = True
         '
         'GroupBox6
         '
@@ -267,15 +267,15 @@ Partial Class frmProgKF510_b
         Me.Label12.TabIndex = 33
         Me.Label12.Text = "TX 2"
         '
-        'optfreq10
+        'chkRXBPF2
         '
-        Me.optfreq10.AutoSize = True
-        Me.optfreq10.Location = New System.Drawing.Point(24, 334)
-        Me.optfreq10.Name = "optfreq10"
-        Me.optfreq10.Size = New System.Drawing.Size(73, 17)
-        Me.optfreq10.TabIndex = 29
-        Me.optfreq10.Text = "RX BPF 2"
-        Me.optfreq10.UseVisualStyleBackColor = True
+        Me.chkRXBPF2.AutoSize = True
+        Me.chkRXBPF2.Location = New System.Drawing.Point(24, 334)
+        Me.chkRXBPF2.Name = "chkRXBPF2"
+        Me.chkRXBPF2.Size = New System.Drawing.Size(73, 17)
+        Me.chkRXBPF2.TabIndex = 29
+        Me.chkRXBPF2.Text = "RX BPF 2"
+        Me.chkRXBPF2.UseVisualStyleBackColor = True
         '
         'GroupBox5
         '
@@ -862,8 +862,8 @@ Partial Class frmProgKF510_b
     Friend WithEvents Label642 As System.Windows.Forms.Label
     Friend WithEvents Label643 As System.Windows.Forms.Label
     Friend WithEvents cboDivider As System.Windows.Forms.ComboBox
-    Friend WithEvents optfreq12 As System.Windows.Forms.CheckBox
-    Friend WithEvents optfreq10 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCompander As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRXBPF2 As System.Windows.Forms.CheckBox
     Friend WithEvents txtRXFreq0_b As System.Windows.Forms.TextBox
     Friend WithEvents Label672 As System.Windows.Forms.Label
     Friend WithEvents txtTXFreq0_b As System.Windows.Forms.TextBox

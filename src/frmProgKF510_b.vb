@@ -5,7 +5,7 @@
 Public Class frmProgKF510_b
     Inherits System.Windows.Forms.Form
     '
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProgKF510_b_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '
         Dim i As Integer
         '
@@ -421,7 +421,7 @@ Public Class frmProgKF510_b
 
             ' This must run before StoreKF510XChan_b, because it converts the form's frequencies
             ' and tones into KF510XChan_b.
-            PackEE5X = cmdSetFreq_b_Click()
+            PackEE5X = EncodeFreqs_b()
             ' This runs even when the conversion returned False, and then it writes whatever
             ' KF510XChan_b last held.
             StoreKF510XChan_b()
@@ -593,7 +593,6 @@ Public Class frmProgKF510_b
     Public Sub GetKF510XChan_b()
         '
         Dim i As Integer
-        Dim tmp As Integer
         ' Divider stays 0 when cboDivider has no selection, and then the N part drops out of the
         ' decoded frequencies. UnPackEE5X sets cboDivider and cboBand_b from &H140 and &H141
         ' before calling here.
@@ -619,11 +618,10 @@ Public Class frmProgKF510_b
             KF510XChan_b(0).Feature1 = GetByte(&H3FF)
             KF510XChan_b(0).Feature2 = GetByte(&H400)
             '
-            tmp = KF510XChan_b(0).Feature2 And &HC0
             ' The top two bits of Feature2 pick the reference. The step is 12 / REFERENCE: 12 /
             ' 2400 = 0.005, 12 / 1920 = 0.00625, 12 / 1200 = 0.01, 12 / 960 = 0.0125. These match
             ' the cboRefBW_b labels in order.
-            Select Case tmp
+            Select Case KF510XChan_b(0).Feature2 And &HC0
                 Case 0
                     KF510XChan_b(0).REFERENCE = 2400
                     KF510XChan_b(0).ChannelSpace = 0
@@ -648,7 +646,7 @@ Public Class frmProgKF510_b
             '
             KF510XChan_b(0).TXFreq = (CInt("&h" & KF510XChan_b(0).TX_N) * (12 / KF510XChan_b(0).REFERENCE)) * Divider + ((CInt("&h" & KF510XChan_b(0).TX_A) And &H7F) * (12 / KF510XChan_b(0).REFERENCE))
             ' Frequency = (N * Divider + A) * step. TX masks A to its low seven bits. RX subtracts
-            ' IFOffset_b because cmdSetFreq_b_Click added it when encoding. Example: N = &HE2
+            ' IFOffset_b because EncodeFreqs_b added it when encoding. Example: N = &HE2
             ' (226), A = &H48 (72), step 0.005, Divider 128 gives 144.64 + 0.36 = 145.000.
             KF510XChan_b(0).RXFreq = (CInt("&h" & KF510XChan_b(0).RX_N) * (12 / KF510XChan_b(0).REFERENCE)) * Divider + (CInt("&h" & KF510XChan_b(0).RX_A) * (12 / KF510XChan_b(0).REFERENCE)) - IFOffset_b
             '
@@ -679,8 +677,7 @@ Public Class frmProgKF510_b
             KF510XChan_b(1).Feature1 = GetByte(&H409)
             KF510XChan_b(1).Feature2 = GetByte(&H40A)
             '
-            tmp = KF510XChan_b(1).Feature2 And &HC0
-            Select Case tmp
+            Select Case KF510XChan_b(1).Feature2 And &HC0
                 Case 0
                     KF510XChan_b(1).REFERENCE = 2400
                     KF510XChan_b(1).ChannelSpace = 0
@@ -789,24 +786,19 @@ Public Class frmProgKF510_b
             Me.txtBeacon1.Text = GetString(&H3DF, 20)
             Me.txtCharRXClose.Text = GetString(&H3F3, 1)
             '
-            tmp = GetByte(&H3C8)
-            If tmp = 1 Then Me.chkCharRXClose.Checked = True Else Me.chkCharRXClose.Checked = False
+            If GetByte(&H3C8) = 1 Then Me.chkCharRXClose.Checked = True Else Me.chkCharRXClose.Checked = False
             '
-            tmp = GetByte(&H3C9)
-            If tmp = 1 Then Me.chkKeydownText.Checked = True Else Me.chkKeydownText.Checked = False
+            If GetByte(&H3C9) = 1 Then Me.chkKeydownText.Checked = True Else Me.chkKeydownText.Checked = False
             '
             tmp = GetByte(&H3CA)
             If tmp >= cboBEACON_TIME.Items.Count Then tmp = 0
             cboBEACON_TIME.SelectedIndex = tmp
             '
-            tmp = GetByte(&H3F4)
-            If tmp = 1 Then Me.chkReduceLevel.Checked = True Else Me.chkReduceLevel.Checked = False
+            If GetByte(&H3F4) = 1 Then Me.chkReduceLevel.Checked = True Else Me.chkReduceLevel.Checked = False
             '
-            tmp = GetByte(&H3F5)
-            If tmp = 1 Then Me.chkBeaconCTCSS.Checked = True Else Me.chkBeaconCTCSS.Checked = False
+            If GetByte(&H3F5) = 1 Then Me.chkBeaconCTCSS.Checked = True Else Me.chkBeaconCTCSS.Checked = False
             '
-            tmp = GetByte(&H40B)
-            If tmp = 1 Then Me.chkRemoteControl.Checked = True Else Me.chkRemoteControl.Checked = False
+            If GetByte(&H40B) = 1 Then Me.chkRemoteControl.Checked = True Else Me.chkRemoteControl.Checked = False
             '
             GetKF510XChan_b()
             ' This must follow GetKF510XChan_b, which fills KF510XChan_b from the image.
@@ -857,22 +849,16 @@ Public Class frmProgKF510_b
             cboBand_b.SelectedIndex = 0
             '
             cboChanBW_b.Items.Clear()
-            i = 1
             ' Index 0 must stay 25kHz to match the &H10 bit in Feature2.
             cboChanBW_b.Items.Add("25kHz")
-            i = 2
             cboChanBW_b.Items.Add("12.5kHz")
             '
             cboRefBW_b.Items.Clear()
-            i = 1
-            ' This order must match the reference Select Case in cmdSetFreq_b_Click and the &HC0
+            ' This order must match the reference Select Case in EncodeFreqs_b and the &HC0
             ' decode in GetKF510XChan_b.
             cboRefBW_b.Items.Add("5kHz")
-            i = 2
             cboRefBW_b.Items.Add("6.25kHz")
-            i = 3
             cboRefBW_b.Items.Add("10kHz")
-            i = 4
             cboRefBW_b.Items.Add("12.5kHz")
             '
             cboChanBW_b.SelectedIndex = 1
@@ -903,15 +889,15 @@ Public Class frmProgKF510_b
             ' channel 0 only.
             If KF510XChan_b(0).Feature2 And &H20 Then
 
-                optfreq10.Checked = True
+                chkRXBPF2.Checked = True
             Else
-                optfreq10.Checked = False
+                chkRXBPF2.Checked = False
             End If
             '
             If KF510XChan_b(0).Feature2 And &H2 Then
-                optfreq12.Checked = True
+                chkCompander.Checked = True
             Else
-                optfreq12.Checked = False
+                chkCompander.Checked = False
             End If
 
             txtTXFreq1_b.Text = KF510XChan_b(1).TXFreq
@@ -931,15 +917,13 @@ Public Class frmProgKF510_b
         '
     End Sub
     '
-    Public Function cmdSetFreq_b_Click() As Boolean
+    Public Function EncodeFreqs_b() As Boolean
         '
-        Dim tmp As Double
-        Dim tmp1 As Double
-        ' This local shadows any wider IFOffset_b, so encoding here does not change the value
-        ' GetKF510XChan_b uses.
-        Dim IFOffset_b As Double
+        Dim steps As Double
+        Dim nValue As Double
+        Dim bandIFOffset As Double
         '
-        Dim txcom As Integer
+        Dim feature2 As Integer
         Dim Reference As Double
         Dim ChannelSpace As Integer
         Dim Divider As Integer
@@ -976,70 +960,69 @@ Public Class frmProgKF510_b
 
                 ' Get Frequencies
                 ' Get the IF Offset information from the Band (actually baseband) selection
-                IFOffset_b = CDbl(KF510IFInfo(cboBand_b.SelectedIndex + 1).Freq)
+                bandIFOffset = CDbl(KF510IFInfo(cboBand_b.SelectedIndex + 1).Freq)
                 '
                 KF510XChan_b(0).TXFreq = CDbl(txtTXFreq0_b.Text)
                 KF510XChan_b(0).RXFreq = CDbl(txtRXFreq0_b.Text)
 
-                ' tmp is the frequency in reference steps, e.g. 145.000 / 0.005 = 29000.
-                tmp = (KF510XChan_b(0).TXFreq) / (12 / Reference)
+                ' steps is the frequency in reference steps, e.g. 145.000 / 0.005 = 29000.
+                steps = (KF510XChan_b(0).TXFreq) / (12 / Reference)
 
                 ' N = 29000 \ 128 = 226 and A = 29000 - 226 * 128 = 72, stored as "00E2" and "48".
-                tmp1 = CLng(tmp) \ Divider
-                KF510XChan_b(0).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(tmp1), 4)
-                KF510XChan_b(0).TX_A = Microsoft.VisualBasic.Right("00" & Hex(tmp - (tmp1 * Divider)), 2)
+                nValue = CLng(steps) \ Divider
+                KF510XChan_b(0).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(nValue), 4)
+                KF510XChan_b(0).TX_A = Microsoft.VisualBasic.Right("00" & Hex(steps - (nValue * Divider)), 2)
 
                 ' The RX value includes the band's IF offset before conversion. GetKF510XChan_b
                 ' subtracts it again.
-                tmp = (KF510XChan_b(0).RXFreq + IFOffset_b) / (12 / Reference)
+                steps = (KF510XChan_b(0).RXFreq + bandIFOffset) / (12 / Reference)
 
-                tmp1 = CLng(tmp) \ Divider
-                KF510XChan_b(0).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(tmp1), 4)
-                KF510XChan_b(0).RX_A = Microsoft.VisualBasic.Right("00" & Hex(tmp - (tmp1 * Divider)), 2)
+                nValue = CLng(steps) \ Divider
+                KF510XChan_b(0).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(nValue), 4)
+                KF510XChan_b(0).RX_A = Microsoft.VisualBasic.Right("00" & Hex(steps - (nValue * Divider)), 2)
                 '
                 KF510XChan_b(1).TXFreq = CDbl(txtTXFreq1_b.Text)
                 KF510XChan_b(1).RXFreq = CDbl(txtRXFreq1_b.Text)
 
-                tmp = (KF510XChan_b(1).TXFreq) / (12 / Reference)
+                steps = (KF510XChan_b(1).TXFreq) / (12 / Reference)
 
-                tmp1 = CLng(tmp) \ Divider
-                KF510XChan_b(1).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(tmp1), 4)
-                KF510XChan_b(1).TX_A = Microsoft.VisualBasic.Right("00" & Hex(tmp - (tmp1 * Divider)), 2)
+                nValue = CLng(steps) \ Divider
+                KF510XChan_b(1).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(nValue), 4)
+                KF510XChan_b(1).TX_A = Microsoft.VisualBasic.Right("00" & Hex(steps - (nValue * Divider)), 2)
 
-                tmp = (KF510XChan_b(1).RXFreq + IFOffset_b) / (12 / Reference)
+                steps = (KF510XChan_b(1).RXFreq + bandIFOffset) / (12 / Reference)
 
-                tmp1 = CLng(tmp) \ Divider
-                KF510XChan_b(1).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(tmp1), 4)
-                KF510XChan_b(1).RX_A = Microsoft.VisualBasic.Right("00" & Hex(tmp - (tmp1 * Divider)), 2)
+                nValue = CLng(steps) \ Divider
+                KF510XChan_b(1).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(nValue), 4)
+                KF510XChan_b(1).RX_A = Microsoft.VisualBasic.Right("00" & Hex(steps - (nValue * Divider)), 2)
                 '
-                txcom = 0
-                txcom = 0
+                feature2 = 0
                 ' Example: RX BPF on, 25kHz (&H10), 12.5kHz reference (&HC0) gives &H20 + &H10 +
                 ' &HC0 = &HF0.
-                If optfreq10.Checked Then
-                    txcom = txcom + &H20
+                If chkRXBPF2.Checked Then
+                    feature2 = feature2 + &H20
                 Else
 
                 End If
                 '
-                If optfreq12.Checked Then
-                    txcom = txcom + &H2
+                If chkCompander.Checked Then
+                    feature2 = feature2 + &H2
                 Else
 
                 End If
                 '
                 If cboChanBW_b.SelectedIndex = 0 Then
-                    txcom = txcom + &H10
+                    feature2 = feature2 + &H10
                 Else
 
                 End If
-                txcom = txcom + ChannelSpace
+                feature2 = feature2 + ChannelSpace
                 '
                 KF510XChan_b(0).Feature1 = 0
                 ' Feature1 is always 0. Feature2 is identical for both channels.
-                KF510XChan_b(0).Feature2 = txcom
+                KF510XChan_b(0).Feature2 = feature2
                 KF510XChan_b(1).Feature1 = 0
-                KF510XChan_b(1).Feature2 = txcom
+                KF510XChan_b(1).Feature2 = feature2
                 '
                 KF510XChan_b(0).TXTone = CTCSSDCSToneLookup(cboTXTone0_b.SelectedIndex)
 
@@ -1068,7 +1051,7 @@ Public Class frmProgKF510_b
         '
     End Function
 
-    Private Sub cboTXTone_b_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTXTone1_b.SelectedIndexChanged
+    Private Sub cboTXTone1_b_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTXTone1_b.SelectedIndexChanged
 
     End Sub
 

@@ -27,7 +27,7 @@ Partial Class frmProgKF510_n
         Me.GroupBox7 = New System.Windows.Forms.GroupBox
         Me.chkRemoteControl = New System.Windows.Forms.CheckBox
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.optfreq12 = New System.Windows.Forms.CheckBox
+        Me.chkCompander = New System.Windows.Forms.CheckBox
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.txtRXFreq1 = New System.Windows.Forms.TextBox
         Me.cboRXTone1 = New System.Windows.Forms.ComboBox
@@ -37,7 +37,7 @@ Partial Class frmProgKF510_n
         Me.cboTXTone1 = New System.Windows.Forms.ComboBox
         Me.Label679 = New System.Windows.Forms.Label
         Me.Label12 = New System.Windows.Forms.Label
-        Me.optfreq10 = New System.Windows.Forms.CheckBox
+        Me.chkRXBPF2 = New System.Windows.Forms.CheckBox
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.cboRXTone0 = New System.Windows.Forms.ComboBox
         Me.txtRXFreq0 = New System.Windows.Forms.TextBox
@@ -156,9 +156,9 @@ Partial Class frmProgKF510_n
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.optfreq12)
+        Me.GroupBox4.Controls.Add(Me.chkCompander)
         Me.GroupBox4.Controls.Add(Me.GroupBox6)
-        Me.GroupBox4.Controls.Add(Me.optfreq10)
+        Me.GroupBox4.Controls.Add(Me.chkRXBPF2)
         Me.GroupBox4.Controls.Add(Me.GroupBox5)
         Me.GroupBox4.Controls.Add(Me.cboDivider)
         Me.GroupBox4.Controls.Add(Me.Label677)
@@ -175,15 +175,15 @@ Partial Class frmProgKF510_n
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Frequency Settings"
         '
-        'optfreq12
+        'chkCompander
         '
-        Me.optfreq12.AutoSize = True
-        Me.optfreq12.Location = New System.Drawing.Point(112, 334)
-        Me.optfreq12.Name = "optfreq12"
-        Me.optfreq12.Size = New System.Drawing.Size(102, 17)
-        Me.optfreq12.TabIndex = 31
-        Me.optfreq12.Text = "Use Compander"
-        Me.optfreq12.UseVisualStyleBackColor = True
+        Me.chkCompander.AutoSize = True
+        Me.chkCompander.Location = New System.Drawing.Point(112, 334)
+        Me.chkCompander.Name = "chkCompander"
+        Me.chkCompander.Size = New System.Drawing.Size(102, 17)
+        Me.chkCompander.TabIndex = 31
+        Me.chkCompander.Text = "Use Compander"
+        Me.chkCompander.UseVisualStyleBackColor = True
         '
         'GroupBox6
         '
@@ -268,15 +268,15 @@ Partial Class frmProgKF510_n
         Me.Label12.TabIndex = 33
         Me.Label12.Text = "TX 2"
         '
-        'optfreq10
+        'chkRXBPF2
         '
-        Me.optfreq10.AutoSize = True
-        Me.optfreq10.Location = New System.Drawing.Point(24, 334)
-        Me.optfreq10.Name = "optfreq10"
-        Me.optfreq10.Size = New System.Drawing.Size(73, 17)
-        Me.optfreq10.TabIndex = 29
-        Me.optfreq10.Text = "RX BPF 2"
-        Me.optfreq10.UseVisualStyleBackColor = True
+        Me.chkRXBPF2.AutoSize = True
+        Me.chkRXBPF2.Location = New System.Drawing.Point(24, 334)
+        Me.chkRXBPF2.Name = "chkRXBPF2"
+        Me.chkRXBPF2.Size = New System.Drawing.Size(73, 17)
+        Me.chkRXBPF2.TabIndex = 29
+        Me.chkRXBPF2.Text = "RX BPF 2"
+        Me.chkRXBPF2.UseVisualStyleBackColor = True
         '
         'GroupBox5
         '
@@ -894,7 +894,7 @@ Partial Class frmProgKF510_n
     Friend WithEvents chkKeydownText As System.Windows.Forms.CheckBox
     Friend WithEvents chkBeaconCTCSS As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents optfreq12 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCompander As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents txtRXFreq1 As System.Windows.Forms.TextBox
     Friend WithEvents cboRXTone1 As System.Windows.Forms.ComboBox
@@ -904,7 +904,7 @@ Partial Class frmProgKF510_n
     Friend WithEvents cboTXTone1 As System.Windows.Forms.ComboBox
     Friend WithEvents Label679 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
-    Friend WithEvents optfreq10 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRXBPF2 As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents cboRXTone0 As System.Windows.Forms.ComboBox
     Friend WithEvents txtRXFreq0 As System.Windows.Forms.TextBox

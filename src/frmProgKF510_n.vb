@@ -4,7 +4,7 @@ Public Class frmProgKF510_n
     ''' The image is decoded on every load, so EE5N must already hold the device image and the
     ''' combos their lists.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProgKF510_n_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call formShow()
             Call UnPackEE5N()
@@ -276,7 +276,7 @@ Public Class frmProgKF510_n
 
             EE5N = ""
             ' 8192 hex characters make 4096 zero bytes. Any address not stored below stays 00.
-            EE5N = EE5N.PadRight(8192, CChar("0"))
+            EE5N = EE5N.PadRight(8192, "0"c)
 
             StoreString(16, Microsoft.VisualBasic.Left(Trim$(txtChannelDisplay_b.Text) & "                ", 16), 16)
             StoreString(32, Microsoft.VisualBasic.Left(Trim$(txtChannelDisplay1_b.Text) & "                ", 16), 16)
@@ -370,7 +370,7 @@ Public Class frmProgKF510_n
 
             ' The beacon steps below only run when all four frequency boxes are numeric. The
             ' channel records are stored either way, holding whatever they last held.
-            PackEE5N = cmdSetFreq_n_Click()
+            PackEE5N = EncodeFreqs_n()
             StoreKF510Chan_n()
 
 
@@ -516,7 +516,7 @@ Public Class frmProgKF510_n
     ''' </summary>
     Public Sub GetKF510Chan_n()
 
-        Dim i, j, Divider As Integer
+        Dim i, Divider As Integer
 
         Try
 
@@ -540,8 +540,7 @@ Public Class frmProgKF510_n
 
             ' The top two bits of Feature2 pick the reference. Their position 0 to 3 matches the
             ' cboRefBW order, which must not change.
-            j = KF510Chan_n(0).Feature2 And &HC0
-            Select Case j
+            Select Case KF510Chan_n(0).Feature2 And &HC0
                 Case 0
                     ' 2400 ref frequency
                     KF510Chan_n(0).REFERENCE = 2400
@@ -563,8 +562,7 @@ Public Class frmProgKF510_n
 
 
             ' Bit 10 hex means 12.5 kHz channel bandwidth, which is index 1 in cboChanBW.
-            j = KF510Chan_n(0).Feature2 And &H10
-            If j = &H10 Then
+            If (KF510Chan_n(0).Feature2 And &H10) = &H10 Then
                 KF510Chan_n(0).BW = 1
             Else
                 KF510Chan_n(0).BW = 0
@@ -577,7 +575,7 @@ Public Class frmProgKF510_n
 
             ' The step is 12 / REFERENCE, which equals the Ref BW label in MHz: 12 / 960 = 0.0125.
             ' Frequency = (N * Divider + A) * step. RX subtracts the IF offset that
-            ' cmdSetFreq_n_Click added. TX uses only the low 7 bits of A; RX uses A whole.
+            ' EncodeFreqs_n added. TX uses only the low 7 bits of A; RX uses A whole.
             KF510Chan_n(0).RXFreq = (CInt("&h" & KF510Chan_n(0).RX_N) * (12 / KF510Chan_n(0).REFERENCE) * Divider) + _
               (CInt("&h" & KF510Chan_n(0).RX_A)) * (12 / KF510Chan_n(0).REFERENCE) - IFOffset_n
 
@@ -610,8 +608,7 @@ Public Class frmProgKF510_n
             KF510Chan_n(1).Feature2 = GetByte(777)
 
 
-            j = KF510Chan_n(1).Feature2 And &HC0
-            Select Case j
+            Select Case KF510Chan_n(1).Feature2 And &HC0
                 Case 0
                     ' 2400 ref frequency
                     KF510Chan_n(1).REFERENCE = 2400
@@ -633,8 +630,7 @@ Public Class frmProgKF510_n
             ' writes the same bits to both channels.
             cboRefBW.SelectedIndex = KF510Chan_n(1).ChannelSpace
 
-            j = KF510Chan_n(1).Feature2 And &H10
-            If j = &H10 Then
+            If (KF510Chan_n(1).Feature2 And &H10) = &H10 Then
                 KF510Chan_n(1).BW = 1
             Else
                 KF510Chan_n(1).BW = 0
@@ -819,7 +815,7 @@ Public Class frmProgKF510_n
         Try
 
             EE5N = ""
-            EE5N = EE5N.PadRight(8192, CChar("0"))
+            EE5N = EE5N.PadRight(8192, "0"c)
 
             ' setup the configuration objects
             cboBand.Items.Clear()
@@ -885,15 +881,15 @@ Public Class frmProgKF510_n
     ''' Converts both channels' MHz entries into N and A words plus Feature2. Returns False,
     ''' changing nothing, unless all four frequency boxes are numeric.
     ''' </summary>
-    Function cmdSetFreq_n_Click() As Boolean
+    Function EncodeFreqs_n() As Boolean
 
 
-        Dim l As Integer
+        Dim Feature2Bits As Integer
 
-        Dim TXRXFreq, IFOffset As Double
-        Dim myFreqword, i As Integer
+        Dim Reference, IFOffset As Double
+        Dim RefBits, Divider As Integer
         Dim Freqword As Double
-        Dim working As Double
+        Dim NWord As Double
 
 
         Try
@@ -902,27 +898,27 @@ Public Class frmProgKF510_n
             Select Case cboRefBW.SelectedIndex
                 Case 0
                     ' 2400 ref frequency
-                    TXRXFreq = 2400
-                    myFreqword = 0
+                    Reference = 2400
+                    RefBits = 0
                 Case 1
                     ' 1920 ref frequency
-                    TXRXFreq = 1920
-                    myFreqword = 64
+                    Reference = 1920
+                    RefBits = 64
                 Case 2
                     ' 1200 ref frequency
-                    TXRXFreq = 1200
-                    myFreqword = 128
+                    Reference = 1200
+                    RefBits = 128
                 Case 3
                     ' 960 ref frequency
-                    TXRXFreq = 960
-                    myFreqword = 192
+                    Reference = 960
+                    RefBits = 192
             End Select
 
             Select Case cboDivider.SelectedIndex
                 Case 0
-                    i = 64
+                    Divider = 64
                 Case 1
-                    i = 128
+                    Divider = 128
             End Select
 
             ' get the other parameters
@@ -940,40 +936,40 @@ Public Class frmProgKF510_n
                 KF510Chan_n(0).RXFreq = CDbl(txtRXFreq0.Text)
 
                 ' do the N and A conversions
-                Freqword = KF510Chan_n(0).TXFreq / (12 / TXRXFreq)
-                working = Freqword \ i 'Divider 
-                KF510Chan_n(0).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(working), 4)
-                KF510Chan_n(0).TX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - working * i), 2)
+                Freqword = KF510Chan_n(0).TXFreq / (12 / Reference)
+                NWord = Freqword \ Divider 'Divider 
+                KF510Chan_n(0).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(NWord), 4)
+                KF510Chan_n(0).TX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - NWord * Divider), 2)
                 ' RX is stored with the band's IF offset added. GetKF510Chan_n subtracts it again.
-                Freqword = ((KF510Chan_n(0).RXFreq + IFOffset) / (12 / TXRXFreq))
-                working = Freqword \ i
-                KF510Chan_n(0).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(working), 4)
-                KF510Chan_n(0).RX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - working * i), 2)
+                Freqword = ((KF510Chan_n(0).RXFreq + IFOffset) / (12 / Reference))
+                NWord = Freqword \ Divider
+                KF510Chan_n(0).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(NWord), 4)
+                KF510Chan_n(0).RX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - NWord * Divider), 2)
 
                 ' feature (BPF 2, Comp 2  etc) bytes
-                l = 0
+                Feature2Bits = 0
 
                 ' Bit 08 is always set. For example, BPF 2 on, 12.5 kHz and the 960 reference give
                 ' 8 + 20 hex + 10 hex + C0 hex = F8.
-                l = l + &H8
+                Feature2Bits = Feature2Bits + &H8
 
-                If optfreq10.Checked Then
-                    l = l + &H20
+                If chkRXBPF2.Checked Then
+                    Feature2Bits = Feature2Bits + &H20
                 Else
                 End If
 
                 If cboChanBW.SelectedIndex = 1 Then
-                    l = l + &H10
+                    Feature2Bits = Feature2Bits + &H10
                 Else
                 End If
 
-                If optfreq12.Checked Then
-                    l = l + &H2
+                If chkCompander.Checked Then
+                    Feature2Bits = Feature2Bits + &H2
                 Else
                 End If
-                l = l + myFreqword
+                Feature2Bits = Feature2Bits + RefBits
                 KF510Chan_n(0).Feature1 = 0
-                KF510Chan_n(0).Feature2 = l
+                KF510Chan_n(0).Feature2 = Feature2Bits
 
                 KF510Chan_n(0).TXTone = CTCSSDCSToneLookup(cboTXTone0.SelectedIndex)
                 KF510Chan_n(0).RXTone = CTCSSDCSToneLookup(cboRXTone0.SelectedIndex)
@@ -989,45 +985,45 @@ Public Class frmProgKF510_n
                 KF510Chan_n(1).RXFreq = CDbl(txtRXFreq1.Text)
 
                 ' do the N and A conversions
-                Freqword = KF510Chan_n(1).TXFreq / (12 / TXRXFreq)
-                working = Freqword \ i
-                KF510Chan_n(1).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(working), 4)
-                KF510Chan_n(1).TX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - working * i), 2)
-                Freqword = ((KF510Chan_n(1).RXFreq + IFOffset) / (12 / TXRXFreq))
-                working = Freqword \ i
-                KF510Chan_n(1).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(working), 4)
-                KF510Chan_n(1).RX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - working * i), 2)
+                Freqword = KF510Chan_n(1).TXFreq / (12 / Reference)
+                NWord = Freqword \ Divider
+                KF510Chan_n(1).TX_N = Microsoft.VisualBasic.Right("0000" & Hex(NWord), 4)
+                KF510Chan_n(1).TX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - NWord * Divider), 2)
+                Freqword = ((KF510Chan_n(1).RXFreq + IFOffset) / (12 / Reference))
+                NWord = Freqword \ Divider
+                KF510Chan_n(1).RX_N = Microsoft.VisualBasic.Right("0000" & Hex(NWord), 4)
+                KF510Chan_n(1).RX_A = Microsoft.VisualBasic.Right("00" & Hex(Freqword - NWord * Divider), 2)
 
                 ' feature (BPF 2, Comp 2  etc) bytes
-                l = 0
+                Feature2Bits = 0
 
-                l = l + &H8
+                Feature2Bits = Feature2Bits + &H8
 
-                If optfreq10.Checked Then
-                    l = l + &H20
+                If chkRXBPF2.Checked Then
+                    Feature2Bits = Feature2Bits + &H20
                 Else
                 End If
 
                 If cboChanBW.SelectedIndex = 1 Then
-                    l = l + &H10
+                    Feature2Bits = Feature2Bits + &H10
                 Else
                 End If
 
-                If optfreq12.Checked Then
-                    l = l + &H2
+                If chkCompander.Checked Then
+                    Feature2Bits = Feature2Bits + &H2
                 Else
                 End If
-                l = l + myFreqword
+                Feature2Bits = Feature2Bits + RefBits
                 KF510Chan_n(1).Feature1 = 0
-                KF510Chan_n(1).Feature2 = l
+                KF510Chan_n(1).Feature2 = Feature2Bits
 
                 KF510Chan_n(1).TXTone = CTCSSDCSToneLookup(cboTXTone1.SelectedIndex)
                 KF510Chan_n(1).RXTone = CTCSSDCSToneLookup(cboRXTone1.SelectedIndex)
 
-                cmdSetFreq_n_Click = True
+                EncodeFreqs_n = True
 
             Else
-                cmdSetFreq_n_Click = False
+                EncodeFreqs_n = False
             End If
 
         Catch ex As Exception
@@ -1097,16 +1093,16 @@ Public Class frmProgKF510_n
 
             bit_on = KF510Chan_n(0).Feature2 And &H20
             If bit_on Then
-                optfreq10.Checked = True
+                chkRXBPF2.Checked = True
             Else
-                optfreq10.Checked = False
+                chkRXBPF2.Checked = False
             End If
 
             bit_on = KF510Chan_n(0).Feature2 And &H2
             If bit_on Then
-                optfreq12.Checked = True
+                chkCompander.Checked = True
             Else
-                optfreq12.Checked = False
+                chkCompander.Checked = False
             End If
 
             bit_on = KF510Chan_n(0).Feature2 And &H1
@@ -1161,16 +1157,16 @@ Public Class frmProgKF510_n
 
             bit_on = KF510Chan_n(1).Feature2 And &H20
             If bit_on Then
-                optfreq10.Checked = True
+                chkRXBPF2.Checked = True
             Else
-                optfreq10.Checked = False
+                chkRXBPF2.Checked = False
             End If
 
             bit_on = KF510Chan_n(1).Feature2 And &H2
             If bit_on Then
-                optfreq12.Checked = True
+                chkCompander.Checked = True
             Else
-                optfreq12.Checked = False
+                chkCompander.Checked = False
             End If
 
             bit_on = KF510Chan_n(1).Feature2 And &H1

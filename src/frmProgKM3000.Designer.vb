@@ -40,13 +40,13 @@ Partial Class frmProgKM3000
         Me.cmdSaveMute = New System.Windows.Forms.Button
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.Label29 = New System.Windows.Forms.Label
-        Me.cbotone40 = New System.Windows.Forms.ComboBox
+        Me.cboToneChannelChange = New System.Windows.Forms.ComboBox
         Me.Label28 = New System.Windows.Forms.Label
-        Me.cbotone39 = New System.Windows.Forms.ComboBox
+        Me.cboToneTXExpiry = New System.Windows.Forms.ComboBox
         Me.Label27 = New System.Windows.Forms.Label
-        Me.cbotone38 = New System.Windows.Forms.ComboBox
+        Me.cboToneStopScan = New System.Windows.Forms.ComboBox
         Me.Label26 = New System.Windows.Forms.Label
-        Me.cbotone37 = New System.Windows.Forms.ComboBox
+        Me.cboToneStartScan = New System.Windows.Forms.ComboBox
         Me.gbRSSI = New System.Windows.Forms.GroupBox
         Me.chkButtonSwap = New System.Windows.Forms.CheckBox
         Me.cmdCopyToKM4000 = New System.Windows.Forms.Button
@@ -60,7 +60,7 @@ Partial Class frmProgKM3000
         Me.txtRSSI2 = New System.Windows.Forms.TextBox
         Me.txtRSSI1 = New System.Windows.Forms.TextBox
         Me.txtRSSI0 = New System.Windows.Forms.TextBox
-        Me.chk13 = New System.Windows.Forms.CheckBox
+        Me.chk23Digit = New System.Windows.Forms.CheckBox
         Me.Label30 = New System.Windows.Forms.Label
         Me.txtPowerup = New System.Windows.Forms.TextBox
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
@@ -245,13 +245,13 @@ Partial Class frmProgKM3000
         'GroupBox5
         '
         Me.GroupBox5.Controls.Add(Me.Label29)
-        Me.GroupBox5.Controls.Add(Me.cbotone40)
+        Me.GroupBox5.Controls.Add(Me.cboToneChannelChange)
         Me.GroupBox5.Controls.Add(Me.Label28)
-        Me.GroupBox5.Controls.Add(Me.cbotone39)
+        Me.GroupBox5.Controls.Add(Me.cboToneTXExpiry)
         Me.GroupBox5.Controls.Add(Me.Label27)
-        Me.GroupBox5.Controls.Add(Me.cbotone38)
+        Me.GroupBox5.Controls.Add(Me.cboToneStopScan)
         Me.GroupBox5.Controls.Add(Me.Label26)
-        Me.GroupBox5.Controls.Add(Me.cbotone37)
+        Me.GroupBox5.Controls.Add(Me.cboToneStartScan)
         Me.GroupBox5.Location = New System.Drawing.Point(187, 404)
         Me.GroupBox5.Name = "GroupBox5"
         Me.GroupBox5.Size = New System.Drawing.Size(379, 67)
@@ -268,14 +268,14 @@ Partial Class frmProgKM3000
         Me.Label29.TabIndex = 7
         Me.Label29.Text = "Channel Change"
         '
-        'cbotone40
+        'cboToneChannelChange
         '
-        Me.cbotone40.FormattingEnabled = True
-        Me.cbotone40.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
-        Me.cbotone40.Location = New System.Drawing.Point(270, 32)
-        Me.cbotone40.Name = "cbotone40"
-        Me.cbotone40.Size = New System.Drawing.Size(80, 21)
-        Me.cbotone40.TabIndex = 6
+        Me.cboToneChannelChange.FormattingEnabled = True
+        Me.cboToneChannelChange.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
+        Me.cboToneChannelChange.Location = New System.Drawing.Point(270, 32)
+        Me.cboToneChannelChange.Name = "cboToneChannelChange"
+        Me.cboToneChannelChange.Size = New System.Drawing.Size(80, 21)
+        Me.cboToneChannelChange.TabIndex = 6
         '
         'Label28
         '
@@ -286,14 +286,14 @@ Partial Class frmProgKM3000
         Me.Label28.TabIndex = 5
         Me.Label28.Text = "TX Expiry"
         '
-        'cbotone39
+        'cboToneTXExpiry
         '
-        Me.cbotone39.FormattingEnabled = True
-        Me.cbotone39.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
-        Me.cbotone39.Location = New System.Drawing.Point(184, 32)
-        Me.cbotone39.Name = "cbotone39"
-        Me.cbotone39.Size = New System.Drawing.Size(80, 21)
-        Me.cbotone39.TabIndex = 4
+        Me.cboToneTXExpiry.FormattingEnabled = True
+        Me.cboToneTXExpiry.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
+        Me.cboToneTXExpiry.Location = New System.Drawing.Point(184, 32)
+        Me.cboToneTXExpiry.Name = "cboToneTXExpiry"
+        Me.cboToneTXExpiry.Size = New System.Drawing.Size(80, 21)
+        Me.cboToneTXExpiry.TabIndex = 4
         '
         'Label27
         '
@@ -304,14 +304,14 @@ Partial Class frmProgKM3000
         Me.Label27.TabIndex = 3
         Me.Label27.Text = "Stop Scan"
         '
-        'cbotone38
+        'cboToneStopScan
         '
-        Me.cbotone38.FormattingEnabled = True
-        Me.cbotone38.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
-        Me.cbotone38.Location = New System.Drawing.Point(98, 32)
-        Me.cbotone38.Name = "cbotone38"
-        Me.cbotone38.Size = New System.Drawing.Size(80, 21)
-        Me.cbotone38.TabIndex = 2
+        Me.cboToneStopScan.FormattingEnabled = True
+        Me.cboToneStopScan.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
+        Me.cboToneStopScan.Location = New System.Drawing.Point(98, 32)
+        Me.cboToneStopScan.Name = "cboToneStopScan"
+        Me.cboToneStopScan.Size = New System.Drawing.Size(80, 21)
+        Me.cboToneStopScan.TabIndex = 2
         '
         'Label26
         '
@@ -322,14 +322,14 @@ Partial Class frmProgKM3000
         Me.Label26.TabIndex = 1
         Me.Label26.Text = "Start Scan"
         '
-        'cbotone37
+        'cboToneStartScan
         '
-        Me.cbotone37.FormattingEnabled = True
-        Me.cbotone37.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
-        Me.cbotone37.Location = New System.Drawing.Point(12, 32)
-        Me.cbotone37.Name = "cbotone37"
-        Me.cbotone37.Size = New System.Drawing.Size(80, 21)
-        Me.cbotone37.TabIndex = 0
+        Me.cboToneStartScan.FormattingEnabled = True
+        Me.cboToneStartScan.Items.AddRange(New Object() {"Stop Tone", "Blip", "Bloop", "CSUIP", "Unobtainable", "Unavailable", "Busy", "System Busy", "Alert", "GTC", "Transaction Confirmed", "Call Cleared", "Ringing", "Queued", "Diverted", "Bad Personality", "Imminent Call Termination", "No Service", "Service Mode", "Power Up", "Alarm", "Open Channel", "Manual ACKB Set", "CSUIP In", "Regrouped", "Data Received", "Interrogated", "Call Back", "Long Blip", "GTC Encrypted", "Dead Battery", "GTC2", "PTT On", "PTT Off"})
+        Me.cboToneStartScan.Location = New System.Drawing.Point(12, 32)
+        Me.cboToneStartScan.Name = "cboToneStartScan"
+        Me.cboToneStartScan.Size = New System.Drawing.Size(80, 21)
+        Me.cboToneStartScan.TabIndex = 0
         '
         'gbRSSI
         '
@@ -345,7 +345,7 @@ Partial Class frmProgKM3000
         Me.gbRSSI.Controls.Add(Me.txtRSSI2)
         Me.gbRSSI.Controls.Add(Me.txtRSSI1)
         Me.gbRSSI.Controls.Add(Me.txtRSSI0)
-        Me.gbRSSI.Controls.Add(Me.chk13)
+        Me.gbRSSI.Controls.Add(Me.chk23Digit)
         Me.gbRSSI.Controls.Add(Me.Label30)
         Me.gbRSSI.Controls.Add(Me.txtPowerup)
         Me.gbRSSI.Location = New System.Drawing.Point(187, 312)
@@ -444,15 +444,15 @@ Partial Class frmProgKM3000
         Me.txtRSSI0.Size = New System.Drawing.Size(24, 20)
         Me.txtRSSI0.TabIndex = 6
         '
-        'chk13
+        'chk23Digit
         '
-        Me.chk13.AutoSize = True
-        Me.chk13.Location = New System.Drawing.Point(312, 19)
-        Me.chk13.Name = "chk13"
-        Me.chk13.Size = New System.Drawing.Size(67, 17)
-        Me.chk13.TabIndex = 5
-        Me.chk13.Text = "2/3 Digit"
-        Me.chk13.UseVisualStyleBackColor = True
+        Me.chk23Digit.AutoSize = True
+        Me.chk23Digit.Location = New System.Drawing.Point(312, 19)
+        Me.chk23Digit.Name = "chk23Digit"
+        Me.chk23Digit.Size = New System.Drawing.Size(67, 17)
+        Me.chk23Digit.TabIndex = 5
+        Me.chk23Digit.Text = "2/3 Digit"
+        Me.chk23Digit.UseVisualStyleBackColor = True
         '
         'Label30
         '
@@ -616,13 +616,13 @@ Partial Class frmProgKM3000
     Friend WithEvents cmdSaveMute As System.Windows.Forms.Button
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents Label29 As System.Windows.Forms.Label
-    Friend WithEvents cbotone40 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboToneChannelChange As System.Windows.Forms.ComboBox
     Friend WithEvents Label28 As System.Windows.Forms.Label
-    Friend WithEvents cbotone39 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboToneTXExpiry As System.Windows.Forms.ComboBox
     Friend WithEvents Label27 As System.Windows.Forms.Label
-    Friend WithEvents cbotone38 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboToneStopScan As System.Windows.Forms.ComboBox
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents cbotone37 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboToneStartScan As System.Windows.Forms.ComboBox
     Friend WithEvents gbRSSI As System.Windows.Forms.GroupBox
     Friend WithEvents txtRSSI9 As System.Windows.Forms.TextBox
     Friend WithEvents txtRSSI8 As System.Windows.Forms.TextBox
@@ -634,7 +634,7 @@ Partial Class frmProgKM3000
     Friend WithEvents txtRSSI2 As System.Windows.Forms.TextBox
     Friend WithEvents txtRSSI1 As System.Windows.Forms.TextBox
     Friend WithEvents txtRSSI0 As System.Windows.Forms.TextBox
-    Friend WithEvents chk13 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk23Digit As System.Windows.Forms.CheckBox
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents txtPowerup As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

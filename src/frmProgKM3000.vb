@@ -89,79 +89,79 @@ Public Class frmProgKM3000
             flPMR.Column(0).Width = 45
             flPMR.Column(0).Alignment = MstGrid.TextAlignment.CenterCenter
 
-            flPMR.Cell(0, 1).Text = "In Use"
-            flPMR.Column(1).Width = 50
-            flPMR.Column(1).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.InUse).Text = "In Use"
+            flPMR.Column(PMR_COL.InUse).Width = 50
+            flPMR.Column(PMR_COL.InUse).CellType = MstGrid.CellType.CheckBox
 
-            flPMR.Cell(0, 2).Text = "TX Freq"
-            flPMR.Column(2).Width = 70
+            flPMR.Cell(0, PMR_COL.TXFreq).Text = "TX Freq"
+            flPMR.Column(PMR_COL.TXFreq).Width = 70
 
-            flPMR.Cell(0, 3).Text = "RX Freq"
-            flPMR.Column(3).Width = 70
+            flPMR.Cell(0, PMR_COL.RXFreq).Text = "RX Freq"
+            flPMR.Column(PMR_COL.RXFreq).Width = 70
 
-            flPMR.Cell(0, 4).Text = "TX Tone"
-            flPMR.Column(4).Width = 50
-            flPMR.Column(4).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.TXTone).Text = "TX Tone"
+            flPMR.Column(PMR_COL.TXTone).Width = 50
+            flPMR.Column(PMR_COL.TXTone).CellType = MstGrid.CellType.ComboBox
 
-            flPMR.Cell(0, 5).Text = "RX Tone"
-            flPMR.Column(5).Width = 50
-            flPMR.Column(5).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.RXTone).Text = "RX Tone"
+            flPMR.Column(PMR_COL.RXTone).Width = 50
+            flPMR.Column(PMR_COL.RXTone).CellType = MstGrid.CellType.ComboBox
 
-            flPMR.Cell(0, 6).Text = "TXTone Inv"
-            flPMR.Column(6).Width = 65
-            flPMR.Column(6).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.TXInv).Text = "TXTone Inv"
+            flPMR.Column(PMR_COL.TXInv).Width = 65
+            flPMR.Column(PMR_COL.TXInv).CellType = MstGrid.CellType.CheckBox
 
-            flPMR.Cell(0, 7).Text = "RXTone Inv"
-            flPMR.Column(7).Width = 65
-            flPMR.Column(7).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.RXInv).Text = "RXTone Inv"
+            flPMR.Column(PMR_COL.RXInv).Width = 65
+            flPMR.Column(PMR_COL.RXInv).CellType = MstGrid.CellType.CheckBox
 
-            flPMR.Cell(0, 8).Text = "Scan"
-            flPMR.Column(8).Width = 50
-            flPMR.Column(8).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.Scan).Text = "Scan"
+            flPMR.Column(PMR_COL.Scan).Width = 50
+            flPMR.Column(PMR_COL.Scan).CellType = MstGrid.CellType.CheckBox
 
 
-            flPMR.Cell(0, 9).Text = "Scan Type"
-            flPMR.Column(9).Width = 60
-            flPMR.Column(9).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.ScanType).Text = "Scan Type"
+            flPMR.Column(PMR_COL.ScanType).Width = 60
+            flPMR.Column(PMR_COL.ScanType).CellType = MstGrid.CellType.ComboBox
 
-            flPMR.Cell(0, 10).Text = "TX Pwr"
-            flPMR.Column(10).Width = 50
-            flPMR.Column(10).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.TXPwr).Text = "TX Pwr"
+            flPMR.Column(PMR_COL.TXPwr).Width = 50
+            flPMR.Column(PMR_COL.TXPwr).CellType = MstGrid.CellType.CheckBox
 
-            flPMR.Cell(0, 11).Text = "Channel Name"
-            flPMR.Column(11).Width = 100
+            flPMR.Cell(0, PMR_COL.ChanName).Text = "Channel Name"
+            flPMR.Column(PMR_COL.ChanName).Width = 100
 
             For I = 1 To 256
                 flPMR.Cell(I, 0).Text = CStr(I)
             Next I
 
-            flPMR.ComboBox(4).Clear()
-            flPMR.ComboBox(5).Clear()
-            flPMR.ComboBox(9).Clear()
+            flPMR.ComboBox(PMR_COL.TXTone).Clear()
+            flPMR.ComboBox(PMR_COL.RXTone).Clear()
+            flPMR.ComboBox(PMR_COL.ScanType).Clear()
             For I = 1 To Maxtones
                 ' Entries equal to "0" after the first are left out, so list index and ToneInfo
                 ' index differ once one is skipped. Tags hold list indexes.
                 If I = 1 Or (I > 1 And ToneInfo(I) <> "0") Then
-                    flPMR.ComboBox(4).AddItem(ToneInfo(I))
-                    flPMR.ComboBox(5).AddItem(ToneInfo(I))
+                    flPMR.ComboBox(PMR_COL.TXTone).AddItem(ToneInfo(I))
+                    flPMR.ComboBox(PMR_COL.RXTone).AddItem(ToneInfo(I))
                 End If
             Next
-            flPMR.ComboBox(9).AddItem("")
-            flPMR.ComboBox(9).AddItem("Hold")
-            flPMR.ComboBox(9).AddItem("Drop")
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("")
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("Hold")
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("Drop")
 
-            flPMR.ComboBox(4).ListIndex = 0
-            flPMR.ComboBox(5).ListIndex = 0
-            flPMR.ComboBox(9).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.TXTone).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.RXTone).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.ScanType).ListIndex = 0
 
             For I = 1 To 256
-                flPMR.Cell(I, 1).Text = "False"
-                flPMR.Cell(I, 4).Tag = 0
-                flPMR.Cell(I, 4).Text = flPMR.ComboBox(4).List(flPMR.Cell(I, 4).Tag)
-                flPMR.Cell(I, 5).Tag = 0
-                flPMR.Cell(I, 5).Text = flPMR.ComboBox(5).List(flPMR.Cell(I, 5).Tag)
-                flPMR.Cell(I, 9).Tag = 0
-                flPMR.Cell(I, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(I, 9).Tag)
+                flPMR.Cell(I, PMR_COL.InUse).Text = "False"
+                flPMR.Cell(I, PMR_COL.TXTone).Tag = 0
+                flPMR.Cell(I, PMR_COL.TXTone).Text = flPMR.ComboBox(PMR_COL.TXTone).List(flPMR.Cell(I, PMR_COL.TXTone).Tag)
+                flPMR.Cell(I, PMR_COL.RXTone).Tag = 0
+                flPMR.Cell(I, PMR_COL.RXTone).Text = flPMR.ComboBox(PMR_COL.RXTone).List(flPMR.Cell(I, PMR_COL.RXTone).Tag)
+                flPMR.Cell(I, PMR_COL.ScanType).Tag = 0
+                flPMR.Cell(I, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(I, PMR_COL.ScanType).Tag)
             Next I
 
             flPMR.AutoRedraw = True
@@ -175,7 +175,7 @@ Public Class frmProgKM3000
 
     Public Sub PackEE3()
         Dim I As Integer
-        Dim TextBoxName As TextBox
+        Dim rssiBox As TextBox
         Try
 
             ' StrDup repeats only the first character of "00", so this is 65536 "0" characters.
@@ -194,7 +194,7 @@ Public Class frmProgKM3000
             ' The divider keeps only its last three characters.
             StoreByte(&H1462, CInt(Strings.Right("000" & Trim(txtDivider_3.Text), 3)))
             For I = 0 To 255
-                If flPMR.Cell(I + 1, 1).Text = "False" Then 'disabled
+                If flPMR.Cell(I + 1, PMR_COL.InUse).Text = "False" Then 'disabled
                     PMRChannels3(I).TXFreq = 0.0
                     PMRChannels3(I).RXFreq = 0.0
                     PMRChannels3(I).Feature1 = 0
@@ -244,23 +244,23 @@ Public Class frmProgKM3000
 
             ' Stores the selected index (0-9), not the shown value: index 4 shows 5 in cboPMR0 and
             ' 0.5 in cboPMR1.
-            StoreByte(&H1478, Val(Strings.Right("00" & Trim(CStr(cboPMR0.SelectedIndex)), 2)))
-            StoreByte(&H1479, Val(Strings.Right("00" & Trim(CStr(cboPMR1.SelectedIndex)), 2)))
+            StoreByte(&H1478, cboPMR0.SelectedIndex)
+            StoreByte(&H1479, cboPMR1.SelectedIndex)
 
             For I = 0 To 9
-                TextBoxName = gbRSSI.Controls("txtRssi" & CStr(I))
-                StoreByte(&H146D + I, Val(TextBoxName.Text))
+                rssiBox = gbRSSI.Controls("txtRssi" & I)
+                StoreByte(&H146D + I, Val(rssiBox.Text))
             Next
-            If chk13.Checked = True Then
+            If chk23Digit.Checked = True Then
                 StoreByte(&H1477, 1)
             Else
                 StoreByte(&H1477, 0)
             End If
-            StoreByte(&H1463, Val(Strings.Right("00" & Trim(CStr(cboPMR2.SelectedIndex)), 2)))
-            StoreByte(&H1464, Val(Strings.Right("00" & Trim(CStr(cbotone37.SelectedIndex)), 2)))
-            StoreByte(&H1465, Val(Strings.Right("00" & Trim(CStr(cbotone38.SelectedIndex)), 2)))
-            StoreByte(&H1466, Val(Strings.Right("00" & Trim(CStr(cbotone39.SelectedIndex)), 2)))
-            StoreByte(&H1467, Val(Strings.Right("00" & Trim(CStr(cbotone40.SelectedIndex)), 2)))
+            StoreByte(&H1463, cboPMR2.SelectedIndex)
+            StoreByte(&H1464, cboToneStartScan.SelectedIndex)
+            StoreByte(&H1465, cboToneStopScan.SelectedIndex)
+            StoreByte(&H1466, cboToneTXExpiry.SelectedIndex)
+            StoreByte(&H1467, cboToneChannelChange.SelectedIndex)
             ' Padded or cut to exactly 16 characters at address 0, ahead of the name table at
             ' &H40.
             StoreString(&H0, Strings.Left(Trim(txtPowerup.Text) & Space(16), 16), 16)
@@ -285,10 +285,8 @@ Public Class frmProgKM3000
     End Sub
     Public Sub UnPackEE3(ByVal FromFileLoad As Boolean)
         Dim I As Integer
-        Dim TextBoxName As TextBox
-        Dim Local As String
+        Dim rssiBox As TextBox
         Try
-            Local = ""
             ' Band, reference and divider are read first because the frequency decode in the loop
             ' below reads them back from these controls.
             CBORange(cboBand_3, GetByte(&H147A))
@@ -308,11 +306,9 @@ Public Class frmProgKM3000
                 PMRChannels3(I).RX_N = Hex(GetWord(&HA61 + I * 10))
                 PMRChannels3(I).TX_A = Hex(GetByte(&HA63 + I * 10))
                 PMRChannels3(I).TX_N = Hex(GetWord(&HA64 + I * 10))
-                PMRChannels3(I).TXTone = GetByte(&HA66 + I * 10)
-                PMRChannels3(I).TXTone = ToneToRadioLookup(PMRChannels3(I).TXTone)
+                PMRChannels3(I).TXTone = ToneToRadioLookup(GetByte(&HA66 + I * 10))
 
-                PMRChannels3(I).RXTone = GetByte(&HA67 + I * 10)
-                PMRChannels3(I).RXTone = ToneToRadioLookup(PMRChannels3(I).RXTone)
+                PMRChannels3(I).RXTone = ToneToRadioLookup(GetByte(&HA67 + I * 10))
                 PMRChannels3(I).Feature1 = GetByte(&HA68 + I * 10)
                 PMRChannels3(I).Feature2 = GetByte(&HA69 + I * 10)
                 PMRDisplay3(I) = GetString(&H40 + I * 10, 10)
@@ -321,13 +317,13 @@ Public Class frmProgKM3000
                     ' Divider 32 the step is 0.0125, so N &H16B (363) and A &H18 (24) give 145.2 +
                     ' 0.3 = 145.5. TX keeps only the low 7 bits of A. RX uses all 8 bits and then
                     ' subtracts the band's IF offset, which CalculatePMR added.
-                    PMRChannels3(I).TXFreq = (Val("&h" & PMRChannels3(I).TX_N) * (12.8 / Val(txtRef_3.Text)) * txtDivider_3.Text) + ((CLng(Val("&h" & PMRChannels3(I).TX_A)) And 127) * (12.8 / Val(txtRef_3.Text)))
+                    PMRChannels3(I).TXFreq = (Val("&h" & PMRChannels3(I).TX_N) * (12.8 / Val(txtRef_3.Text)) * txtDivider_3.Text) + ((Val("&h" & PMRChannels3(I).TX_A) And 127) * (12.8 / Val(txtRef_3.Text)))
                     PMRChannels3(I).RXFreq = (Val("&h" & PMRChannels3(I).RX_N) * (12.8 / Val(txtRef_3.Text)) * txtDivider_3.Text) + (Val("&h" & PMRChannels3(I).RX_A) * (12.8 / Val(txtRef_3.Text))) - KM3000IFInfo(cboBand_3.SelectedIndex + 1).Freq
                 Else
                     ' With RFType 1 the divider is fixed at 32 and the KM4000 IF table is used.
                     ' This matches PackEE3, which forces txtDivider_3 to 32 and stores the "2"
                     ' fields that CalculatePMR derives with 32.
-                    PMRChannels3(I).TXFreq = (Val("&h" & PMRChannels3(I).TX_N) * (12.8 / Val(txtRef_3.Text)) * 32) + ((CLng(Val("&h" & PMRChannels3(I).TX_A)) And 127) * (12.8 / Val(txtRef_3.Text)))
+                    PMRChannels3(I).TXFreq = (Val("&h" & PMRChannels3(I).TX_N) * (12.8 / Val(txtRef_3.Text)) * 32) + ((Val("&h" & PMRChannels3(I).TX_A) And 127) * (12.8 / Val(txtRef_3.Text)))
                     PMRChannels3(I).RXFreq = (Val("&h" & PMRChannels3(I).RX_N) * (12.8 / Val(txtRef_3.Text)) * 32) + (Val("&h" & PMRChannels3(I).RX_A) * (12.8 / Val(txtRef_3.Text))) - KM4000IFInfo(cboBand_3.SelectedIndex + 1).Freq
                 End If
                 UnCalculatePMR(I)
@@ -347,13 +343,13 @@ Public Class frmProgKM3000
                 cboPMR1.SelectedIndex = 4
             End If
             For I = 0 To 9
-                TextBoxName = gbRSSI.Controls("txtRssi" & CStr(I))
-                TextBoxName.Text = GetByte(&H146D + I)
+                rssiBox = gbRSSI.Controls("txtRssi" & I)
+                rssiBox.Text = GetByte(&H146D + I)
             Next
             If GetByte(&H1477) = 1 Then
-                chk13.Checked = True
+                chk23Digit.Checked = True
             Else
-                chk13.Checked = False
+                chk23Digit.Checked = False
             End If
             I = GetByte(&H1463)
             If I < cboPMR2.Items.Count Then
@@ -362,30 +358,30 @@ Public Class frmProgKM3000
                 cboPMR2.SelectedIndex = 4
             End If
             I = GetByte(&H1464)
-            If I < cbotone37.Items.Count Then
-                cbotone37.SelectedIndex = I
+            If I < cboToneStartScan.Items.Count Then
+                cboToneStartScan.SelectedIndex = I
             Else
                 ' These fallbacks are list indexes: 27 is Call Back, 11 Call Cleared, 17 No
                 ' Service and 1 Blip.
-                cbotone37.SelectedIndex = 27
+                cboToneStartScan.SelectedIndex = 27
             End If
             I = GetByte(&H1465)
-            If I < cbotone38.Items.Count Then
-                cbotone38.SelectedIndex = I
+            If I < cboToneStopScan.Items.Count Then
+                cboToneStopScan.SelectedIndex = I
             Else
-                cbotone38.SelectedIndex = 11
+                cboToneStopScan.SelectedIndex = 11
             End If
             I = GetByte(&H1466)
-            If I < cbotone39.Items.Count Then
-                cbotone39.SelectedIndex = I
+            If I < cboToneTXExpiry.Items.Count Then
+                cboToneTXExpiry.SelectedIndex = I
             Else
-                cbotone39.SelectedIndex = 17
+                cboToneTXExpiry.SelectedIndex = 17
             End If
             I = GetByte(&H1467)
-            If I < cbotone40.Items.Count Then
-                cbotone40.SelectedIndex = I
+            If I < cboToneChannelChange.Items.Count Then
+                cboToneChannelChange.SelectedIndex = I
             Else
-                cbotone40.SelectedIndex = 1
+                cboToneChannelChange.SelectedIndex = 1
             End If
 
             txtPowerup.Text = GetString(&H0, 16)
@@ -407,16 +403,12 @@ Public Class frmProgKM3000
     End Sub
 
     Public Sub CalculatePMR(ByVal Ch As Integer)
-        Dim tempreal As Double
-        Dim tempint As Double
+        Dim steps As Double
+        Dim nValue As Double
         Dim Ref As Integer
         Dim Divider As Integer
-        Dim I As Integer
-        Dim Channel As Integer
         Dim TXFreqstr As String
         Dim RXFreqstr As String
-        Dim TXTone As Integer
-        Dim RXTone As Integer
 
         Dim Feature1 As Integer
         Dim Feature2 As Integer
@@ -424,7 +416,6 @@ Public Class frmProgKM3000
         Try
             TXFreqstr = ""
             RXFreqstr = ""
-            Channel = Ch
 
             ' An early exit leaves this channel's record as it was, and PackEE3 still writes it.
             ' The message repeats for each enabled channel.
@@ -436,7 +427,7 @@ Public Class frmProgKM3000
                 MsgBox("Value not set", , "Divider")
                 Exit Sub
             End If
-            If Val(cboBand_3.SelectedIndex) < 0 Then
+            If cboBand_3.SelectedIndex < 0 Then
                 MsgBox("Value not set", , "Band")
                 Exit Sub
             End If
@@ -444,8 +435,8 @@ Public Class frmProgKM3000
 
             Divider = CInt(txtDivider_3.Text)
 
-            TXFreqstr = flPMR.Cell(Ch + 1, 2).Text
-            RXFreqstr = flPMR.Cell(Ch + 1, 3).Text
+            TXFreqstr = flPMR.Cell(Ch + 1, PMR_COL.TXFreq).Text
+            RXFreqstr = flPMR.Cell(Ch + 1, PMR_COL.RXFreq).Text
 
             If IsNumeric(TXFreqstr) And IsNumeric(RXFreqstr) Then
 
@@ -454,35 +445,35 @@ Public Class frmProgKM3000
                 Else
                     IFOffset2 = KM4000IFInfo(cboBand_3.SelectedIndex + 1).Freq
                 End If
-                PMRChannels3(Channel).TXFreq = Val(TXFreqstr)
-                PMRChannels3(Channel).RXFreq = Val(RXFreqstr)
+                PMRChannels3(Ch).TXFreq = Val(TXFreqstr)
+                PMRChannels3(Ch).RXFreq = Val(RXFreqstr)
 
                 ' The step is 12.8 / Ref, which is 0.0125 with Ref 1024. RX adds the band IF
                 ' offset before dividing and UnPackEE3 subtracts the same table entry, so the band
                 ' selection must match on both sides.
-                tempreal = (PMRChannels3(Channel).RXFreq + IFOffset2) / (12.8 / Ref)
-                tempint = CLng(tempreal) \ Divider
-                PMRChannels3(Channel).RX_N2 = Strings.Right("0000" & Hex(tempint), 4)
-                PMRChannels3(Channel).RX_A2 = Strings.Right("00" & Hex(tempreal - (tempint * 32)), 2)
+                steps = (PMRChannels3(Ch).RXFreq + IFOffset2) / (12.8 / Ref)
+                nValue = CLng(steps) \ Divider
+                PMRChannels3(Ch).RX_N2 = Strings.Right("0000" & Hex(nValue), 4)
+                PMRChannels3(Ch).RX_A2 = Strings.Right("00" & Hex(steps - (nValue * 32)), 2)
 
-                tempreal = PMRChannels3(Channel).TXFreq / (12.8 / Ref)
-                tempint = CLng(tempreal) \ Divider
-                PMRChannels3(Channel).TX_N2 = Strings.Right("0000" & Hex(tempint + &H0), 4)
-                PMRChannels3(Channel).TX_A2 = Strings.Right("00" & Hex(tempreal - (tempint * 32)), 2)
+                steps = PMRChannels3(Ch).TXFreq / (12.8 / Ref)
+                nValue = CLng(steps) \ Divider
+                PMRChannels3(Ch).TX_N2 = Strings.Right("0000" & Hex(nValue), 4)
+                PMRChannels3(Ch).TX_A2 = Strings.Right("00" & Hex(steps - (nValue * 32)), 2)
 
-                tempreal = (PMRChannels3(Channel).RXFreq + IFOffset2) / (12.8 / Ref)
-                tempint = CLng(tempreal) \ Divider
-                PMRChannels3(Channel).RX_N = Strings.Right("0000" & Hex(tempint), 4)
-                PMRChannels3(Channel).RX_A = Strings.Right("00" & Hex(tempreal - (tempint * Divider)), 2)
+                steps = (PMRChannels3(Ch).RXFreq + IFOffset2) / (12.8 / Ref)
+                nValue = CLng(steps) \ Divider
+                PMRChannels3(Ch).RX_N = Strings.Right("0000" & Hex(nValue), 4)
+                PMRChannels3(Ch).RX_A = Strings.Right("00" & Hex(steps - (nValue * Divider)), 2)
 
-                tempreal = PMRChannels3(Channel).TXFreq / (12.8 / Ref)
-                tempint = CLng(tempreal) \ Divider
-                PMRChannels3(Channel).TX_N = Strings.Right("0000" & Hex(tempint + &H0), 4)
-                PMRChannels3(Channel).TX_A = Strings.Right("00" & Hex(tempreal - (tempint * Divider)), 2)
+                steps = PMRChannels3(Ch).TXFreq / (12.8 / Ref)
+                nValue = CLng(steps) \ Divider
+                PMRChannels3(Ch).TX_N = Strings.Right("0000" & Hex(nValue), 4)
+                PMRChannels3(Ch).TX_A = Strings.Right("00" & Hex(steps - (nValue * Divider)), 2)
             Else
                 ' Only the frequency fields keep their old values here; flags, tones and name
                 ' below are still updated.
-                MsgBox("Incorrect Values Set", , "Frequency Channel-" & CStr(Ch + 1))
+                MsgBox("Incorrect Values Set", , "Frequency Channel-" & (Ch + 1))
             End If
 
             Feature1 = 0
@@ -493,80 +484,78 @@ Public Class frmProgKM3000
             Feature1 = Feature1 + &H80 ' power pin always enabled 
             ' Bit 0 is scan, bit 1 Hold, bit 2 Drop. The scan type comes from the cell text, not
             ' its Tag.
-            If flPMR.Cell(Ch + 1, 8).Text = "True" Then 'scanchan tick box 
+            If flPMR.Cell(Ch + 1, PMR_COL.Scan).Text = "True" Then 'scanchan tick box 
                 Feature1 = Feature1 + 1
-                If flPMR.Cell(Ch + 1, 9).Text = "Hold" Then 'scan type
+                If flPMR.Cell(Ch + 1, PMR_COL.ScanType).Text = "Hold" Then 'scan type
                     Feature1 = Feature1 + 2
                 End If
-                If flPMR.Cell(Ch + 1, 9).Text = "Drop" Then 'scan type
+                If flPMR.Cell(Ch + 1, PMR_COL.ScanType).Text = "Drop" Then 'scan type
                     Feature1 = Feature1 + 4
                 End If
             End If
 
             ' Feature2 bits are 8 for TX tone invert, 4 for RX tone invert and 1 for TX power.
             ' UnCalculatePMR tests the same masks.
-            If flPMR.Cell(Ch + 1, 6).Text = "True" Then 'tx tone invert
+            If flPMR.Cell(Ch + 1, PMR_COL.TXInv).Text = "True" Then 'tx tone invert
                 Feature2 = Feature2 + 8
             End If
-            If flPMR.Cell(Ch + 1, 7).Text = "True" Then 'rx tone invert
+            If flPMR.Cell(Ch + 1, PMR_COL.RXInv).Text = "True" Then 'rx tone invert
                 Feature2 = Feature2 + 4
             End If
-            If flPMR.Cell(Ch + 1, 10).Text = "True" Then 'tx pwr
+            If flPMR.Cell(Ch + 1, PMR_COL.TXPwr).Text = "True" Then 'tx pwr
                 Feature2 = Feature2 + 1
             End If
-            PMRChannels3(Channel).Feature1 = Feature1
-            PMRChannels3(Channel).Feature2 = Feature2
+            PMRChannels3(Ch).Feature1 = Feature1
+            PMRChannels3(Ch).Feature2 = Feature2
 
             ' The Tag holds the combo list index set by flPMR_ComboSelectedIndexChanged. UnPackEE3
             ' uses the ToneToRadioLookup result as a list index, so CTCSSDCSToneLookup and
             ' ToneToRadioLookup must stay inverse for a tone to survive a pack and unpack.
-            PMRChannels3(Channel).TXTone = flPMR.Cell(Ch + 1, 4).Tag
-            PMRChannels3(Channel).TXTone = CTCSSDCSToneLookup(PMRChannels3(Channel).TXTone)
-            PMRChannels3(Channel).RXTone = flPMR.Cell(Ch + 1, 5).Tag
-            PMRChannels3(Channel).RXTone = CTCSSDCSToneLookup(PMRChannels3(Channel).RXTone)
+            PMRChannels3(Ch).TXTone = CTCSSDCSToneLookup(flPMR.Cell(Ch + 1, PMR_COL.TXTone).Tag)
+            PMRChannels3(Ch).RXTone = CTCSSDCSToneLookup(flPMR.Cell(Ch + 1, PMR_COL.RXTone).Tag)
 
-            PMRDisplay3(Channel) = Strings.Left(flPMR.Cell(Ch + 1, 11).Text, 10)
+            PMRDisplay3(Ch) = Strings.Left(flPMR.Cell(Ch + 1, PMR_COL.ChanName).Text, 10)
         Catch ex As Exception
             GetExceptionInfo(ex, "")
             Err.Clear()
         End Try
     End Sub
     Public Sub UnCalculatePMR(ByVal I As Integer)
-        Dim CurSel As Integer
+        Dim scanBits As Integer
         flPMRLoading = True
         Try
 
             ' Only in-use channels are written to the grid; the rest keep the defaults flpmrset
             ' set.
             If PMRChannels3(I).Feature1 And &H80 Then
-                flPMR.Cell(I + 1, 1).Text = "True" 'enabled
-                flPMR.Cell(I + 1, 2).Text = Trim(Str(PMRChannels3(I).TXFreq))
-                flPMR.Cell(I + 1, 3).Text = Trim(Str(PMRChannels3(I).RXFreq))
+                flPMR.Cell(I + 1, PMR_COL.InUse).Text = "True" 'enabled
+                flPMR.Cell(I + 1, PMR_COL.TXFreq).Text = Trim(Str(PMRChannels3(I).TXFreq))
+                flPMR.Cell(I + 1, PMR_COL.RXFreq).Text = Trim(Str(PMRChannels3(I).RXFreq))
 
-                flPMR.Cell(I + 1, 4).Tag = PMRChannels3(I).TXTone
-                flPMR.Cell(I + 1, 5).Tag = PMRChannels3(I).RXTone
-                flPMR.Cell(I + 1, 4).Text = flPMR.ComboBox(4).List(flPMR.Cell(I + 1, 4).Tag)
-                flPMR.Cell(I + 1, 5).Text = flPMR.ComboBox(5).List(flPMR.Cell(I + 1, 5).Tag)
+                flPMR.Cell(I + 1, PMR_COL.TXTone).Tag = PMRChannels3(I).TXTone
+                flPMR.Cell(I + 1, PMR_COL.RXTone).Tag = PMRChannels3(I).RXTone
+                flPMR.Cell(I + 1, PMR_COL.TXTone).Text = flPMR.ComboBox(PMR_COL.TXTone).List(flPMR.Cell(I + 1, PMR_COL.TXTone).Tag)
+                flPMR.Cell(I + 1, PMR_COL.RXTone).Text = flPMR.ComboBox(PMR_COL.RXTone).List(flPMR.Cell(I + 1, PMR_COL.RXTone).Tag)
 
 
-                If PMRChannels3(I).Feature2 And &H8 Then flPMR.Cell(I + 1, 6).Text = "True"
-                If PMRChannels3(I).Feature2 And &H4 Then flPMR.Cell(I + 1, 7).Text = "True"
+                If PMRChannels3(I).Feature2 And &H8 Then flPMR.Cell(I + 1, PMR_COL.TXInv).Text = "True"
+                If PMRChannels3(I).Feature2 And &H4 Then flPMR.Cell(I + 1, PMR_COL.RXInv).Text = "True"
 
                 If PMRChannels3(I).Feature1 And &H1 Then 'scan enabled
-                    flPMR.Cell(I + 1, 8).Text = "True"
-                    CurSel = (PMRChannels3(I).Feature1 And &H6)
-                    If CurSel = 2 Then ' scan type hold
-                        flPMR.Cell(I + 1, 9).Tag = 1
-                        flPMR.Cell(I + 1, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(I + 1, 9).Tag)
+                    flPMR.Cell(I + 1, PMR_COL.Scan).Text = "True"
+                    scanBits = (PMRChannels3(I).Feature1 And &H6)
+                    If scanBits = 2 Then ' scan type hold
+                        flPMR.Cell(I + 1, PMR_COL.ScanType).Tag = 1
+                        flPMR.Cell(I + 1, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(I + 1, PMR_COL.ScanType).Tag)
                     End If
-                    If CurSel = 4 Then ' scan type drop
-                        flPMR.Cell(I + 1, 9).Tag = 2
-                        flPMR.Cell(I + 1, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(I + 1, 9).Tag)
+                    If scanBits = 4 Then ' scan type drop
+                        flPMR.Cell(I + 1, PMR_COL.ScanType).Tag = 2
+                        flPMR.Cell(I + 1, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(I + 1, PMR_COL.ScanType).Tag)
                     End If
 
                 End If
-                If PMRChannels3(I).Feature2 And &H1 Then flPMR.Cell(I + 1, 10).Text = "True"
-                flPMR.Cell(I + 1, 11).Text = PMRDisplay3(I)
+                If PMRChannels3(I).Feature2 And &H1 Then flPMR.Cell(I + 1, PMR_COL.TXPwr).Text = "True"
+                flPMR.Cell(I + 1, PMR_COL.ChanName).Text = PMRDisplay3(I)
 
             End If
         Catch ex As Exception
@@ -636,8 +625,6 @@ Public Class frmProgKM3000
 
     Private Function GetByte(ByVal Addr As Long) As Byte
         Try
-            Dim Value As String
-            Value = Mid(EE3, 1 + Addr * 2, 2)
             GetByte = CInt("&h" & Mid(EE3, 1 + Addr * 2, 2))
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -780,12 +767,12 @@ Public Class frmProgKM3000
                         flPMR.Cell(e.Row, e.Col).Tag = 1
                         ' Ticking Scan picks Hold and unticking clears the scan type, so ticking
                         ' Scan alone packs as Hold.
-                        flPMR.Cell(e.Row, 9).Tag = 1 'scantype
-                        flPMR.Cell(e.Row, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(e.Row, 9).Tag)
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Tag = 1 'scantype
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(e.Row, PMR_COL.ScanType).Tag)
                     Else
                         flPMR.Cell(e.Row, e.Col).Tag = 0
-                        flPMR.Cell(e.Row, 9).Tag = 0 'scantype
-                        flPMR.Cell(e.Row, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(e.Row, 9).Tag)
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Tag = 0 'scantype
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(e.Row, PMR_COL.ScanType).Tag)
                     End If
                 Case 8 'scan type
                     If flPMR.Cell(e.Row, e.Col).Text = "" Then
@@ -805,19 +792,15 @@ Public Class frmProgKM3000
         End Try
     End Sub
     Private Sub flPMR_ComboSelectedIndexChanged(ByVal sender As Object, ByVal e As MstGrid.CellEventArgs) Handles flPMR.ComboSelectedIndexChanged
-        Dim Y As String
         Try
             ' e.Col - 4 shifts the cases: case 0 is column 4, 1 is column 5 and 5 is column 9.
             ' CalculatePMR reads only the tone Tags.
             Select Case e.Col - 4
                 Case 0 'tx tone
-                    Y = flPMR.ComboBox(e.Col).ListIndex
                     flPMR.Cell(e.Row, e.Col).Tag = flPMR.ComboBox(e.Col).ListIndex
                 Case 1 'rx tone
-                    Y = flPMR.ComboBox(e.Col).ListIndex
                     flPMR.Cell(e.Row, e.Col).Tag = flPMR.ComboBox(e.Col).ListIndex
                 Case 5 'scantype
-                    Y = flPMR.ComboBox(e.Col).ListIndex
                     flPMR.Cell(e.Row, e.Col).Tag = flPMR.ComboBox(e.Col).ListIndex
             End Select
         Catch ex As Exception

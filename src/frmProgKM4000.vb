@@ -5,7 +5,7 @@ Imports System.Math
 Public Class frmProgKM4000
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProgKM4000_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             tcKM4000.SelectedTab = tcKM4000.TabPages.Item("PMR")
@@ -65,84 +65,84 @@ Public Class frmProgKM4000
             flPMR.Column(0).Width = 45
             flPMR.Column(0).Alignment = MstGrid.TextAlignment.CenterCenter
 
-            flPMR.Cell(0, 1).Text = "In Use"
-            flPMR.Column(1).Width = 50
-            flPMR.Column(1).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.InUse).Text = "In Use"
+            flPMR.Column(PMR_COL.InUse).Width = 50
+            flPMR.Column(PMR_COL.InUse).CellType = MstGrid.CellType.CheckBox
 
-            flPMR.Cell(0, 2).Text = "TX Freq"
-            flPMR.Column(2).Width = 70
-            flPMR.Cell(0, 3).Text = "RX Freq"
-            flPMR.Column(3).Width = 70
-            flPMR.Cell(0, 4).Text = "TX Tone"
-            flPMR.Column(4).Width = 50
-            flPMR.Column(4).CellType = MstGrid.CellType.ComboBox
-            flPMR.Cell(0, 5).Text = "RX Tone"
-            flPMR.Column(5).Width = 50
-            flPMR.Column(5).CellType = MstGrid.CellType.ComboBox
-            flPMR.Cell(0, 6).Text = "TXTone Inv"
-            flPMR.Column(6).Width = 65
-            flPMR.Column(6).CellType = MstGrid.CellType.CheckBox
-            flPMR.Cell(0, 7).Text = "RXTone Inv"
-            flPMR.Column(7).Width = 65
-            flPMR.Column(7).CellType = MstGrid.CellType.CheckBox
-            flPMR.Cell(0, 8).Text = "Scan"
-            flPMR.Column(8).Width = 50
-            flPMR.Column(8).CellType = MstGrid.CellType.CheckBox
-            flPMR.Cell(0, 9).Text = "Scan Type"
-            flPMR.Column(9).Width = 60
-            flPMR.Column(9).CellType = MstGrid.CellType.ComboBox
-            flPMR.Cell(0, 10).Text = "TX Pwr"
-            flPMR.Column(10).Width = 50
-            flPMR.Column(10).CellType = MstGrid.CellType.CheckBox
-            flPMR.Cell(0, 11).Text = "Channel Name"
-            flPMR.Column(11).Width = 100
+            flPMR.Cell(0, PMR_COL.TXFreq).Text = "TX Freq"
+            flPMR.Column(PMR_COL.TXFreq).Width = 70
+            flPMR.Cell(0, PMR_COL.RXFreq).Text = "RX Freq"
+            flPMR.Column(PMR_COL.RXFreq).Width = 70
+            flPMR.Cell(0, PMR_COL.TXTone).Text = "TX Tone"
+            flPMR.Column(PMR_COL.TXTone).Width = 50
+            flPMR.Column(PMR_COL.TXTone).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.RXTone).Text = "RX Tone"
+            flPMR.Column(PMR_COL.RXTone).Width = 50
+            flPMR.Column(PMR_COL.RXTone).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.TXInv).Text = "TXTone Inv"
+            flPMR.Column(PMR_COL.TXInv).Width = 65
+            flPMR.Column(PMR_COL.TXInv).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.RXInv).Text = "RXTone Inv"
+            flPMR.Column(PMR_COL.RXInv).Width = 65
+            flPMR.Column(PMR_COL.RXInv).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.Scan).Text = "Scan"
+            flPMR.Column(PMR_COL.Scan).Width = 50
+            flPMR.Column(PMR_COL.Scan).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.ScanType).Text = "Scan Type"
+            flPMR.Column(PMR_COL.ScanType).Width = 60
+            flPMR.Column(PMR_COL.ScanType).CellType = MstGrid.CellType.ComboBox
+            flPMR.Cell(0, PMR_COL.TXPwr).Text = "TX Pwr"
+            flPMR.Column(PMR_COL.TXPwr).Width = 50
+            flPMR.Column(PMR_COL.TXPwr).CellType = MstGrid.CellType.CheckBox
+            flPMR.Cell(0, PMR_COL.ChanName).Text = "Channel Name"
+            flPMR.Column(PMR_COL.ChanName).Width = 100
 
             For i = 1 To 256
                 flPMR.Cell(i, 0).Text = CStr(i)
             Next
 
-            flPMR.ComboBox(4).Clear()
-            flPMR.ComboBox(5).Clear()
+            flPMR.ComboBox(PMR_COL.TXTone).Clear()
+            flPMR.ComboBox(PMR_COL.RXTone).Clear()
 
-            flPMR.ComboBox(9).Clear()
+            flPMR.ComboBox(PMR_COL.ScanType).Clear()
 
             For i = 1 To Maxtones
                 If i = 1 Or (i > 1 And ToneInfo(i) <> "0") Then
                     ' Entry 1 is always listed and later "0" entries are left out, so list
                     ' positions, which become the stored tone bytes, shift past every skipped
                     ' entry.
-                    flPMR.ComboBox(4).AddItem(ToneInfo(i), -1)
-                    flPMR.ComboBox(5).AddItem(ToneInfo(i), -1)
+                    flPMR.ComboBox(PMR_COL.TXTone).AddItem(ToneInfo(i), -1)
+                    flPMR.ComboBox(PMR_COL.RXTone).AddItem(ToneInfo(i), -1)
                 End If
             Next
 
 
             ' Index 0 blank, 1 Hold, 2 Drop; CellValueChanged and flPMRLoad use these numbers as
             ' Tags.
-            flPMR.ComboBox(9).AddItem("", -1)
-            flPMR.ComboBox(9).AddItem("Hold", -1)
-            flPMR.ComboBox(9).AddItem("Drop", -1)
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("", -1)
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("Hold", -1)
+            flPMR.ComboBox(PMR_COL.ScanType).AddItem("Drop", -1)
 
-            flPMR.ComboBox(4).ListIndex = 0
-            flPMR.ComboBox(5).ListIndex = 0
-            flPMR.ComboBox(9).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.TXTone).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.RXTone).ListIndex = 0
+            flPMR.ComboBox(PMR_COL.ScanType).ListIndex = 0
 
             ' Tag 0 on the combo cells shows the first entry: the first tone and a blank scan
             ' type.
             For i = 1 To 256
 
-                flPMR.Cell(i, 1).Text = "False"
+                flPMR.Cell(i, PMR_COL.InUse).Text = "False"
 
 
-                flPMR.Cell(i, 4).Tag = 0
-                flPMR.Cell(i, 4).Text = flPMR.ComboBox(4).List(flPMR.Cell(i, 4).Tag)
+                flPMR.Cell(i, PMR_COL.TXTone).Tag = 0
+                flPMR.Cell(i, PMR_COL.TXTone).Text = flPMR.ComboBox(PMR_COL.TXTone).List(flPMR.Cell(i, PMR_COL.TXTone).Tag)
 
-                flPMR.Cell(i, 5).Tag = 0
+                flPMR.Cell(i, PMR_COL.RXTone).Tag = 0
 
-                flPMR.Cell(i, 5).Text = flPMR.ComboBox(5).List(flPMR.Cell(i, 5).Tag)
+                flPMR.Cell(i, PMR_COL.RXTone).Text = flPMR.ComboBox(PMR_COL.RXTone).List(flPMR.Cell(i, PMR_COL.RXTone).Tag)
 
-                flPMR.Cell(i, 9).Tag = 0
-                flPMR.Cell(i, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(i, 9).Tag)
+                flPMR.Cell(i, PMR_COL.ScanType).Tag = 0
+                flPMR.Cell(i, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(i, PMR_COL.ScanType).Tag)
 
             Next i
             flPMR.AutoRedraw = True
@@ -266,8 +266,6 @@ Public Class frmProgKM4000
     Private Function GetByte(ByVal Addr As Long) As Byte
         GetByte = 0
         Try
-            Dim stemp As String
-            stemp = Mid$(EE4, 1 + (Addr * 2), 2)
             GetByte = CInt("&h" & Mid$(EE4, 1 + (Addr * 2), 2))
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -445,20 +443,14 @@ Public Class frmProgKM4000
     ''' </summary>
     Public Sub CalculatePMR(ByVal Ch As Integer)
         Try
-            Dim n As Integer
-            Dim b, rx_A, tx_A As Integer
+            Dim feature1, feature2 As Integer
             Dim Steps, NValue As Double
             Dim Ref, Div As Integer
             Dim rx_string As String
             Dim tx_string As String
-            Dim idx As Integer
-
-            Dim i As Integer
 
             tx_string = ""
             rx_string = ""
-            idx = Ch
-            n = idx
 
             ' Each failed check returns with PMRChannels(Ch) unchanged.
             If Val(txtRef_4000.Text) = 0 Then
@@ -472,66 +464,66 @@ Public Class frmProgKM4000
             End If
 
             ' SelectedIndex -1 means no band, and KM4000IFInfo is indexed from it below.
-            If Val(cboBand4000.SelectedIndex) < 0 Then
+            If cboBand4000.SelectedIndex < 0 Then
                 MsgBox("Value not set", MsgBoxStyle.OkOnly, "Band")
                 Exit Sub
             End If
 
             Ref = txtRef_4000.Text
             Div = CInt(txtDivider_4000.Text)
-            tx_string = CStr(flPMR.Cell(Ch + 1, 2).Text)
-            rx_string = CStr(flPMR.Cell(Ch + 1, 3).Text)
+            tx_string = flPMR.Cell(Ch + 1, PMR_COL.TXFreq).Text
+            rx_string = flPMR.Cell(Ch + 1, PMR_COL.RXFreq).Text
 
             If IsNumeric(tx_string) And IsNumeric(rx_string) Then
                 IFOffset2 = KM4000IFInfo(cboBand4000.SelectedIndex + 1).Freq
-                PMRChannels(idx).TXFreq = Val(tx_string)
-                PMRChannels(idx).RXFreq = Val(rx_string)
+                PMRChannels(Ch).TXFreq = Val(tx_string)
+                PMRChannels(Ch).RXFreq = Val(rx_string)
                 ' Synthesiser steps are 12.8/Ref each; RX adds the band's IF offset, TX does not.
                 ' With Ref 1024 a step is 0.0125, so TX 150 gives 12000 steps, N = 12000 \ 32 =
                 ' 375 (&H0177) and A = 0; TX 150.0125 gives 12001 steps, N 375, A 1.
-                Steps = (PMRChannels(idx).RXFreq + IFOffset2) / (12.8 / Ref)
+                Steps = (PMRChannels(Ch).RXFreq + IFOffset2) / (12.8 / Ref)
                 ' The split into N and A always uses 32, whatever the Divider box holds; a
                 ' frequency off the step grid is rounded when the Double is converted.
                 NValue = Steps \ 32
-                PMRChannels(idx).RX_N2 = Strings.Right("0000" & Hex(NValue), 4)
-                PMRChannels(idx).RX_A2 = Strings.Right("00" & Hex(Steps - (NValue * 32)), 2)
-                Steps = PMRChannels(idx).TXFreq / (12.8 / Ref)
+                PMRChannels(Ch).RX_N2 = Strings.Right("0000" & Hex(NValue), 4)
+                PMRChannels(Ch).RX_A2 = Strings.Right("00" & Hex(Steps - (NValue * 32)), 2)
+                Steps = PMRChannels(Ch).TXFreq / (12.8 / Ref)
                 NValue = Steps \ 32
-                PMRChannels(idx).TX_N2 = Strings.Right("0000" & Hex(NValue), 4)
-                PMRChannels(idx).TX_A2 = Strings.Right("00" & Hex(Steps - (NValue * 32)), 2)
+                PMRChannels(Ch).TX_N2 = Strings.Right("0000" & Hex(NValue), 4)
+                PMRChannels(Ch).TX_A2 = Strings.Right("00" & Hex(Steps - (NValue * 32)), 2)
 
                 'feature 1
 
-                b = 0
+                feature1 = 0
                 ' Feature2: bit 3 TX tone invert (column 6), bit 2 RX tone invert (column 7), bit
                 ' 0 TX power (column 10).
-                rx_A = 0
+                feature2 = 0
 
                 ' Bit 7 is always set for a channel that reaches here, and flPMRLoad shows only
                 ' channels with it. Bit 0 is scan, bit 1 hold, bit 2 drop: in use, scanning, Drop
                 ' gives 128+1+4 = 133 (&H85).
-                b = b + 128
-                If (flPMR.Cell(Ch + 1, 8).Text = "True") Then
-                    b = b + 1
-                    If (flPMR.Cell(Ch + 1, 9).Text = "Hold") Then b = b + 2
-                    If (flPMR.Cell(Ch + 1, 9).Text = "Drop") Then b = b + 4
+                feature1 = feature1 + 128
+                If (flPMR.Cell(Ch + 1, PMR_COL.Scan).Text = "True") Then
+                    feature1 = feature1 + 1
+                    If (flPMR.Cell(Ch + 1, PMR_COL.ScanType).Text = "Hold") Then feature1 = feature1 + 2
+                    If (flPMR.Cell(Ch + 1, PMR_COL.ScanType).Text = "Drop") Then feature1 = feature1 + 4
                 End If
                 'feature 2
-                If (flPMR.Cell(Ch + 1, 6).Text = "True") Then rx_A = rx_A + 8
-                If (flPMR.Cell(Ch + 1, 7).Text = "True") Then rx_A = rx_A + 4
-                If (flPMR.Cell(Ch + 1, 10).Text = "True") Then rx_A = rx_A + 1
+                If (flPMR.Cell(Ch + 1, PMR_COL.TXInv).Text = "True") Then feature2 = feature2 + 8
+                If (flPMR.Cell(Ch + 1, PMR_COL.RXInv).Text = "True") Then feature2 = feature2 + 4
+                If (flPMR.Cell(Ch + 1, PMR_COL.TXPwr).Text = "True") Then feature2 = feature2 + 1
 
-                PMRChannels(idx).Feature1 = b
-                PMRChannels(idx).Feature2 = rx_A
+                PMRChannels(Ch).Feature1 = feature1
+                PMRChannels(Ch).Feature2 = feature2
 
                 ' Tags hold the tone combo's list index, not a ToneInfo index; the two differ once
                 ' any ToneInfo entry of "0" has been skipped.
-                PMRChannels(idx).TXTone = flPMR.Cell(Ch + 1, 4).Tag
+                PMRChannels(Ch).TXTone = flPMR.Cell(Ch + 1, PMR_COL.TXTone).Tag
 
-                PMRChannels(idx).RXTone = flPMR.Cell(Ch + 1, 5).Tag
+                PMRChannels(Ch).RXTone = flPMR.Cell(Ch + 1, PMR_COL.RXTone).Tag
 
                 ' Cut to 10 characters, the size of a name slot.
-                Dial4000(idx).DISPLAY = Strings.Left(flPMR.Cell(Ch + 1, 11).Text, 10)
+                Dial4000(Ch).DISPLAY = Strings.Left(flPMR.Cell(Ch + 1, PMR_COL.ChanName).Text, 10)
             Else
                 MsgBox("Incorrect Values Set", MsgBoxStyle.OkOnly, "Frequency")
             End If
@@ -556,11 +548,6 @@ Public Class frmProgKM4000
     End Sub
 
     Private Sub flPMR_CellValueChanged(sender As Object, e As MstGrid.CellEventArgs) Handles flPMR.CellValueChanged
-        Dim i As Integer
-        Dim r, c As Integer
-
-        Dim rw, xx As Integer
-
         ' Keeps the handlers below from reacting to flPMRLoad's writes; ticking Scan there would
         ' otherwise force a loaded blank Scan Type to Hold.
         If flPMR4000Loading Then Exit Sub
@@ -603,12 +590,12 @@ Public Class frmProgKM4000
                 Case 7
                     If (flPMR.Cell(e.Row, e.Col).Text = "True") Then
                         flPMR.Cell(e.Row, e.Col).Tag = 1
-                        flPMR.Cell(e.Row, 9).Tag = 1
-                        flPMR.Cell(e.Row, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(e.Row, 9).Tag)
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Tag = 1
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(e.Row, PMR_COL.ScanType).Tag)
                     Else
                         flPMR.Cell(e.Row, e.Col).Tag = 0
-                        flPMR.Cell(e.Row, 9).Tag = 0
-                        flPMR.Cell(e.Row, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(e.Row, 9).Tag)
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Tag = 0
+                        flPMR.Cell(e.Row, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(e.Row, PMR_COL.ScanType).Tag)
                     End If
                 Case 8
                     If (flPMR.Cell(e.Row, e.Col).Text = "") Then flPMR.Cell(e.Row, e.Col).Tag = 0
@@ -630,14 +617,10 @@ Public Class frmProgKM4000
 
     End Sub
     Private Sub flPMR_ComboSelectedIndexChanged(sender As Object, e As MstGrid.CellEventArgs) Handles flPMR.ComboSelectedIndexChanged
-        Dim st As String
-        Dim i As Integer
-
         Try
             ' Columns 4, 5 and 9 keep the combo ListIndex in the Tag.
             Select Case e.Col - 4
                 Case 0, 1, 5
-                    st = flPMR.ComboBox(e.Col).ListIndex
                     flPMR.Cell(e.Row, e.Col).Tag = flPMR.ComboBox(e.Col).ListIndex
             End Select
         Catch ex As Exception
@@ -654,68 +637,55 @@ Public Class frmProgKM4000
         flPMR4000Loading = True
         Try
 
-            Dim b As Boolean
-            Dim bb As Integer
+            Dim scanBits As Integer
             ' flpmrset resets every row, so below only "True" values and set combos are written.
             flpmrset()
             flPMR.AutoRedraw = False
             ' An error part way leaves the later channels at their defaults with no report.
             Try
-                For xx = 0 To 255
-                    b = (PMRChannels(xx).Feature1 And &H80) <> 0
-                    If b Then
-                        flPMR.Cell(xx + 1, 1).Text = "True"
+                For ch = 0 To 255
+                    If (PMRChannels(ch).Feature1 And &H80) <> 0 Then
+                        flPMR.Cell(ch + 1, PMR_COL.InUse).Text = "True"
 
-                        flPMR.Cell(xx + 1, 2).Text = Trim$(Str$(PMRChannels(xx).TXFreq))
+                        flPMR.Cell(ch + 1, PMR_COL.TXFreq).Text = Trim$(Str$(PMRChannels(ch).TXFreq))
 
-                        flPMR.Cell(xx + 1, 3).Text = Trim$(Str$(PMRChannels(xx).RXFreq))
+                        flPMR.Cell(ch + 1, PMR_COL.RXFreq).Text = Trim$(Str$(PMRChannels(ch).RXFreq))
 
-                        flPMR.Cell(xx + 1, 4).Tag = PMRChannels(xx).TXTone
+                        flPMR.Cell(ch + 1, PMR_COL.TXTone).Tag = PMRChannels(ch).TXTone
 
-                        flPMR.Cell(xx + 1, 5).Tag = PMRChannels(xx).RXTone
+                        flPMR.Cell(ch + 1, PMR_COL.RXTone).Tag = PMRChannels(ch).RXTone
 
-                        flPMR.Cell(xx + 1, 4).Text = flPMR.ComboBox(4).List(flPMR.Cell(xx + 1, 4).Tag)
+                        flPMR.Cell(ch + 1, PMR_COL.TXTone).Text = flPMR.ComboBox(PMR_COL.TXTone).List(flPMR.Cell(ch + 1, PMR_COL.TXTone).Tag)
 
-                        flPMR.Cell(xx + 1, 5).Text = flPMR.ComboBox(5).List(flPMR.Cell(xx + 1, 5).Tag)
+                        flPMR.Cell(ch + 1, PMR_COL.RXTone).Text = flPMR.ComboBox(PMR_COL.RXTone).List(flPMR.Cell(ch + 1, PMR_COL.RXTone).Tag)
 
-                        b = (PMRChannels(xx).Feature2 And &H8) <> 0
+                        If (PMRChannels(ch).Feature2 And &H8) <> 0 Then flPMR.Cell(ch + 1, PMR_COL.TXInv).Text = "True"
 
-                        If b Then flPMR.Cell(xx + 1, 6).Text = "True"
+                        If (PMRChannels(ch).Feature2 And &H4) <> 0 Then flPMR.Cell(ch + 1, PMR_COL.RXInv).Text = "True"
 
-                        b = (PMRChannels(xx).Feature2 And &H4) <> 0
+                        If (PMRChannels(ch).Feature1 And &H1) <> 0 Then
 
-                        If b Then flPMR.Cell(xx + 1, 7).Text = "True"
+                            flPMR.Cell(ch + 1, PMR_COL.Scan).Text = "True"
+                            scanBits = (PMRChannels(ch).Feature1 And &H6)
+                            If (scanBits = 2) Then
+                                flPMR.Cell(ch + 1, PMR_COL.ScanType).Tag = 1
 
-                        b = (PMRChannels(xx).Feature1 And &H1) <> 0
-
-                        If (b) Then
-
-                            flPMR.Cell(xx + 1, 8).Text = "True"
-                            bb = (PMRChannels(xx).Feature1 And &H6)
-                            b = (bb = 2)
-                            If b Then
-                                flPMR.Cell(xx + 1, 9).Tag = 1
-
-                                flPMR.Cell(xx + 1, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(xx + 1, 9).Tag)
+                                flPMR.Cell(ch + 1, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(ch + 1, PMR_COL.ScanType).Tag)
 
                             End If
 
 
-                            b = (bb = 4)
+                            If (scanBits = 4) Then
+                                flPMR.Cell(ch + 1, PMR_COL.ScanType).Tag = 2
 
-                            If b Then
-                                flPMR.Cell(xx + 1, 9).Tag = 2
-
-                                flPMR.Cell(xx + 1, 9).Text = flPMR.ComboBox(9).List(flPMR.Cell(xx + 1, 9).Tag)
+                                flPMR.Cell(ch + 1, PMR_COL.ScanType).Text = flPMR.ComboBox(PMR_COL.ScanType).List(flPMR.Cell(ch + 1, PMR_COL.ScanType).Tag)
 
                             End If
                         End If
 
-                        b = (PMRChannels(xx).Feature2 And &H1) <> 0
+                        If (PMRChannels(ch).Feature2 And &H1) <> 0 Then flPMR.Cell(ch + 1, PMR_COL.TXPwr).Text = "True"
 
-                        If b Then flPMR.Cell(xx + 1, 10).Text = "True"
-
-                        flPMR.Cell(xx + 1, 11).Text = Dial4000(xx).DISPLAY
+                        flPMR.Cell(ch + 1, PMR_COL.ChanName).Text = Dial4000(ch).DISPLAY
                     End If
                 Next
 
@@ -736,28 +706,28 @@ Public Class frmProgKM4000
 
     Private Sub cmdSaveMute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveMute.Click
         Dim st As String
-        ' STX "m" ETX, sent only with the port open and ProgMode 0.
-        st = Chr(2) & "m" & Chr(3)
+        ' STX "m" ETX, sent only with the port open and ProgMode = ProgNone.
+        st = Chr(STX) & "m" & Chr(ETX)
         If MDIParent1.MSComm.PortOpen Then
-            If ProgMode = 0 Then MDIParent1.MSComm.Output = st
+            If ProgMode = ProgNone Then MDIParent1.MSComm.Output = st
         End If
     End Sub
 
     Private Sub cmdMuteInc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMuteInc.Click
         Try
 
-            ' Range 0–255 fits the two hex digits sent: 26 sends Chr(2) & "M1A" & Chr(3). The
-            ' value changes even when the port is closed or ProgMode is not 0 and nothing is sent.
+            ' Range 0–255 fits the two hex digits sent: 26 sends Chr(STX) & "M1A" & Chr(ETX). The
+            ' value changes even when the port is closed or ProgMode is not ProgNone and nothing is sent.
             If PMRMuteValue < 255 Then
                 PMRMuteValue = PMRMuteValue + 1
                 lblPMRMuteLevel.Text = CStr(PMRMuteValue)
 
                 Dim st As String
 
-                st = Chr(2) & "M" & Strings.Right("00" & Trim$(Hex(PMRMuteValue)), 2) & Chr(3)
+                st = Chr(STX) & "M" & Strings.Right("00" & Trim$(Hex(PMRMuteValue)), 2) & Chr(ETX)
 
                 If MDIParent1.MSComm.PortOpen Then
-                    If ProgMode = 0 Then MDIParent1.MSComm.Output = st
+                    If ProgMode = ProgNone Then MDIParent1.MSComm.Output = st
                 End If
             End If
         Catch ex As Exception
@@ -774,10 +744,10 @@ Public Class frmProgKM4000
                 lblPMRMuteLevel.Text = CStr(PMRMuteValue)
                 Dim st As String
 
-                st = Chr(2) & "M" & Strings.Right("00" & Trim$(Hex(PMRMuteValue)), 2) & Chr(3)
+                st = Chr(STX) & "M" & Strings.Right("00" & Trim$(Hex(PMRMuteValue)), 2) & Chr(ETX)
 
                 If MDIParent1.MSComm.PortOpen Then
-                    If ProgMode = 0 Then MDIParent1.MSComm.Output = st
+                    If ProgMode = ProgNone Then MDIParent1.MSComm.Output = st
                 End If
             End If
         Catch ex As Exception
@@ -803,7 +773,7 @@ Public Class frmProgKM4000
 
     Public Sub PackEE42()
         Dim i As Integer
-        Dim cmb As TextBox
+        Dim rssiBox As TextBox
 
 
         Try
@@ -811,7 +781,7 @@ Public Class frmProgKM4000
             ' PMRChannels is refreshed from the grid before the image is rebuilt. An unused
             ' channel gets Feature1 0, which unpacking treats as empty.
             For i = 0 To 255
-                If flPMR.Cell(i + 1, 1).Text = "False" Then
+                If flPMR.Cell(i + 1, PMR_COL.InUse).Text = "False" Then
                     PMRChannels(i).TXFreq = 0
                     PMRChannels(i).RXFreq = 0
                     PMRChannels(i).Feature1 = 0
@@ -837,29 +807,29 @@ Public Class frmProgKM4000
             StoreByte(19, Strings.Right("00" & Trim$(txtDivider_4000.Text), 2))
             ' List indices, not shown values: index 4 is "5" in cboPMR0/2 and "0.5" in cboPMR1.
             ' Unpacking sets SelectedIndex straight from them.
-            StoreByte(20, Val(Strings.Right("00" & Trim$(CStr(cboPMR0.SelectedIndex)), 2)))
-            StoreByte(21, Val(Strings.Right("00" & Trim$(CStr(cboPMR1.SelectedIndex)), 2)))
+            StoreByte(20, cboPMR0.SelectedIndex)
+            StoreByte(21, cboPMR1.SelectedIndex)
 
             For i = 0 To 9
                 ' Looking up controls by name ignores case, so "txtRssi" finds txtRSSI0–9; they
                 ' fill bytes 22–31.
-                cmb = CType(gbRSSI.Controls("txtRssi" & CStr(i)), TextBox)
-                StoreByte(22 + i, Val(cmb.Text))
+                rssiBox = CType(gbRSSI.Controls("txtRssi" & i), TextBox)
+                StoreByte(22 + i, Val(rssiBox.Text))
             Next
 
             ' checkboxes
-            If chk13.Checked Then
+            If chk23Digit.Checked Then
                 StoreByte(38, 1)
             Else
                 StoreByte(38, 0)
             End If
-            StoreByte(39, Val(Strings.Right("00" & Trim$(CStr(cboPMR2.SelectedIndex)), 2)))
+            StoreByte(39, cboPMR2.SelectedIndex)
             ' Bytes 40–43 hold list indices for Start Scan, Stop Scan, TX Expiry and Channel
             ' Change.
-            StoreByte(40, Val(Strings.Right("00" & Trim$(CStr(cbotone37.SelectedIndex)), 2)))
-            StoreByte(41, Val(Strings.Right("00" & Trim$(CStr(cbotone38.SelectedIndex)), 2)))
-            StoreByte(42, Val(Strings.Right("00" & Trim$(CStr(cbotone39.SelectedIndex)), 2)))
-            StoreByte(43, Val(Strings.Right("00" & Trim$(CStr(cbotone40.SelectedIndex)), 2)))
+            StoreByte(40, cboToneStartScan.SelectedIndex)
+            StoreByte(41, cboToneStopScan.SelectedIndex)
+            StoreByte(42, cboToneTXExpiry.SelectedIndex)
+            StoreByte(43, cboToneChannelChange.SelectedIndex)
 
             i = 1
             ' With i = 1 the power-up text lands at 64–79 and "PROGRAM" at 80–95; padding to 16
@@ -868,9 +838,6 @@ Public Class frmProgKM4000
             StoreString(64 + (i * 16), Strings.Left("PROGRAM" & "                ", 16), 16)
 
             For i = 0 To 255
-                If i = 255 Then
-                    i = i
-                End If
                 ' Channel records are 10 bytes from &HE00: RX A, RX N (2), TX A, TX N (2), TX
                 ' tone, RX tone, Feature1, Feature2; channel 255 ends at &H17FF.
                 StoreByte(&HE00 + (i * 10), Val("&h" & PMRChannels(i).RX_A2))
@@ -925,7 +892,7 @@ Public Class frmProgKM4000
     Public Sub UnpackEE42()
 
 
-        Dim cmb As TextBox
+        Dim rssiBox As TextBox
         Dim i, b As Integer
 
         Try
@@ -950,15 +917,15 @@ Public Class frmProgKM4000
             End If
 
             For i = 0 To 9
-                cmb = CType(gbRSSI.Controls("txtRssi" & CStr(i)), TextBox)
-                cmb.Text = CStr(GetByte(22 + i))
+                rssiBox = CType(gbRSSI.Controls("txtRssi" & i), TextBox)
+                rssiBox.Text = CStr(GetByte(22 + i))
             Next
 
             ' checkboxes
             If (GetByte(38) = 1) Then
-                chk13.Checked = True
+                chk23Digit.Checked = True
             Else
-                chk13.Checked = False
+                chk23Digit.Checked = False
             End If
 
             b = GetByte(39)
@@ -971,31 +938,31 @@ Public Class frmProgKM4000
             ' Bytes out of range fall back to Call Back, Call Cleared, No Service and Blip for the
             ' four tones.
             b = GetByte(40)
-            If b < cbotone37.Items.Count Then
-                cbotone37.SelectedIndex = b
+            If b < cboToneStartScan.Items.Count Then
+                cboToneStartScan.SelectedIndex = b
             Else
-                cbotone37.SelectedIndex = 27
+                cboToneStartScan.SelectedIndex = 27
             End If
 
             b = GetByte(41)
-            If b < cbotone38.Items.Count Then
-                cbotone38.SelectedIndex = b
+            If b < cboToneStopScan.Items.Count Then
+                cboToneStopScan.SelectedIndex = b
             Else
-                cbotone38.SelectedIndex = 11
+                cboToneStopScan.SelectedIndex = 11
             End If
 
             b = GetByte(42)
-            If b < cbotone39.Items.Count Then
-                cbotone39.SelectedIndex = b
+            If b < cboToneTXExpiry.Items.Count Then
+                cboToneTXExpiry.SelectedIndex = b
             Else
-                cbotone39.SelectedIndex = 17
+                cboToneTXExpiry.SelectedIndex = 17
             End If
 
             b = GetByte(43)
-            If b < cbotone40.Items.Count Then
-                cbotone40.SelectedIndex = b
+            If b < cboToneChannelChange.Items.Count Then
+                cboToneChannelChange.SelectedIndex = b
             Else
-                cbotone40.SelectedIndex = 1
+                cboToneChannelChange.SelectedIndex = 1
             End If
 
 
@@ -1114,7 +1081,7 @@ Public Class frmProgKM4000
     Public Sub UnPackEE4()
 
 
-        Dim cmb As TextBox
+        Dim rssiBox As TextBox
 
         Dim i, b As Integer
 
@@ -1144,16 +1111,16 @@ Public Class frmProgKM4000
             End If
 
             For i = 0 To 9
-                cmb = CType(gbRSSI.Controls("txtRssi" & CStr(i)), TextBox)
-                cmb.Text = CStr(GetByte(&HBDB + i))
+                rssiBox = CType(gbRSSI.Controls("txtRssi" & i), TextBox)
+                rssiBox.Text = CStr(GetByte(&HBDB + i))
 
             Next
 
             ' checkboxes
             If (GetByte(&HBEB) = 1) Then
-                chk13.Checked = True
+                chk23Digit.Checked = True
             Else
-                chk13.Checked = False
+                chk23Digit.Checked = False
             End If
 
             b = GetByte(&HBEC)
@@ -1165,34 +1132,34 @@ Public Class frmProgKM4000
             End If
 
             b = GetByte(&HBED)
-            If (b < cbotone37.Items.Count) Then
-                cbotone37.SelectedIndex = b
+            If (b < cboToneStartScan.Items.Count) Then
+                cboToneStartScan.SelectedIndex = b
             Else
-                cbotone37.SelectedIndex = 27
+                cboToneStartScan.SelectedIndex = 27
 
             End If
 
             b = GetByte(&HBEE)
-            If (b < cbotone38.Items.Count) Then
-                cbotone38.SelectedIndex = b
+            If (b < cboToneStopScan.Items.Count) Then
+                cboToneStopScan.SelectedIndex = b
             Else
-                cbotone38.SelectedIndex = 11
+                cboToneStopScan.SelectedIndex = 11
 
             End If
 
             b = GetByte(&HBEF)
-            If (b < cbotone39.Items.Count) Then
-                cbotone39.SelectedIndex = b
+            If (b < cboToneTXExpiry.Items.Count) Then
+                cboToneTXExpiry.SelectedIndex = b
             Else
-                cbotone39.SelectedIndex = 17
+                cboToneTXExpiry.SelectedIndex = 17
 
             End If
 
             b = GetByte(&HBF0)
-            If (b < cbotone40.Items.Count) Then
-                cbotone40.SelectedIndex = b
+            If (b < cboToneChannelChange.Items.Count) Then
+                cboToneChannelChange.SelectedIndex = b
             Else
-                cbotone40.SelectedIndex = 1
+                cboToneChannelChange.SelectedIndex = 1
 
             End If
 
@@ -1207,13 +1174,11 @@ Public Class frmProgKM4000
                 PMRChannels(i).TX_A2 = Hex(GetByte(&H2203 + (i * 10)))
                 PMRChannels(i).TX_N2 = Hex(GetWord(&H2204 + (i * 10)))
 
-                PMRChannels(i).TXTone = GetByte(&H2206 + (i * 10))
                 ' Tone bytes for channels 0–99 pass through ToneToRadioLookup; those for 100–255
                 ' are kept as stored.
-                PMRChannels(i).TXTone = ToneToRadioLookup(PMRChannels(i).TXTone)
+                PMRChannels(i).TXTone = ToneToRadioLookup(GetByte(&H2206 + (i * 10)))
 
-                PMRChannels(i).RXTone = GetByte(&H2207 + (i * 10))
-                PMRChannels(i).RXTone = ToneToRadioLookup(PMRChannels(i).RXTone)
+                PMRChannels(i).RXTone = ToneToRadioLookup(GetByte(&H2207 + (i * 10)))
 
                 PMRChannels(i).Feature1 = GetByte(&H2208 + (i * 10))
 

@@ -19,7 +19,7 @@ Public Class ProgramKF510Tests
             {"txtToneFreq_b", "1750"}, {"txtToneDur0", "100"}, {"txtToneDur1", "200"}, {"txtToneDur2", "300"},
             {"txtBeacon0", "GB3AB BEACON"}, {"txtBeacon1", "KEYDOWN TEXT 20CHARS"}, {"txtCharRXClose", "K"},
             {"chkCharRXClose", True}, {"chkKeydownText", True}, {"cboBEACON_TIME", 10},
-            {"chkReduceLevel", True}, {"chkBeaconCTCSS", True}, {"chkRemoteControl", True}, {"optfreq10", True}, {"optfreq12", True},
+            {"chkReduceLevel", True}, {"chkBeaconCTCSS", True}, {"chkRemoteControl", True}, {"chkRXBPF2", True}, {"chkCompander", True},
             {"cboBand" & s, 1}, {"cboRefBW" & s, 3}, {"cboChanBW" & s, 0},
             {"txtTXFreq0" & s, "433.5"}, {"txtRXFreq0" & s, "434.125"}, {"txtTXFreq1" & s, "433.55"}, {"txtRXFreq1" & s, "434.2"},
             {"cboTXTone0" & s, 5}, {"cboRXTone0" & s, 6}, {"cboTXTone1" & s, 7}, {"cboRXTone1" & s, 8}}
