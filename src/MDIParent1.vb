@@ -1622,8 +1622,8 @@ Public Class MDIParent1
                     vars.IntelCommand = vars.ReadVersion
                     vars.IntelData = ""
                     SendIntel()
-                    ' Products 1 and 4 share nothing here: 3 and 4 send "0B", 2 sends the same,
-                    ' and product 1 sends nothing and leaves DoingVersion unchanged.
+                    ' Products 3 and 4 send "0B" here and product 2 below; product 1 sends
+                    ' nothing and leaves DoingVersion unchanged.
                     vars.DoingVersion = 2
                 Case ProductType.KG510B
                     vars.SerialTask = vars.ReadVersion

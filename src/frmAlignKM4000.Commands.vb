@@ -7,7 +7,7 @@ Partial Public Class frmAlignKM4000
             ' The TX timer is armed for 30 seconds before the command is sent.
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -20,7 +20,7 @@ Partial Public Class frmAlignKM4000
             ServCommand = "0"
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
 
         Catch ex As Exception
@@ -34,7 +34,7 @@ Partial Public Class frmAlignKM4000
             ServCommand = "1"
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
 
         Catch ex As Exception
@@ -55,7 +55,7 @@ Partial Public Class frmAlignKM4000
 
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -69,7 +69,7 @@ Partial Public Class frmAlignKM4000
             ServCommand = "NC" + Microsoft.VisualBasic.Right("00" + Hex(cboCTCSS_4.SelectedIndex), 2)
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")
@@ -82,7 +82,7 @@ Partial Public Class frmAlignKM4000
             ServCommand = "ND" + Microsoft.VisualBasic.Right("00" + Hex(cboDCS_4.SelectedIndex), 2)
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            Interval = 30
+            TXTimeLeft = 30
             SendIt()
         Catch ex As Exception
             GetExceptionInfo(ex, "")

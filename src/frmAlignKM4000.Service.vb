@@ -332,7 +332,7 @@ Partial Public Class frmAlignKM4000
         Try
             ' Counts down one unit per tick and sends the stop command "D" at zero or below. With
             ' the 1000 ms interval set in SendIt, the 30 units from cmdC_4_Click last 30 seconds.
-            If vars.Interval <= 0 Then
+            If vars.TXTimeLeft <= 0 Then
                 vars.ServCommand = "D"
                 tmrTXTimer.Enabled = False
                 tmrTimerCount_4.Enabled = False
@@ -340,9 +340,9 @@ Partial Public Class frmAlignKM4000
                 chkTimer_4.Visible = True
                 SendIt_4()
             Else
-                vars.Interval = vars.Interval - 1
+                vars.TXTimeLeft = vars.TXTimeLeft - 1
                 If chkTimer_4.Checked Then
-                    gbTxTimer_4.Text = "TX Timer - " & vars.Interval
+                    gbTxTimer_4.Text = "TX Timer - " & vars.TXTimeLeft
                 Else
                     gbTxTimer_4.Text = "TX Timer"
                 End If
@@ -359,7 +359,7 @@ Partial Public Class frmAlignKM4000
     ''' </summary>
     Private Sub tmrTXTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrTXTimer.Tick
         Try
-            vars.Interval = 0
+            vars.TXTimeLeft = 0
             vars.ServCommand = "D"
             tmrTXTimer.Enabled = False
             tmrTimerCount_4.Enabled = False
@@ -382,7 +382,7 @@ Partial Public Class frmAlignKM4000
                     tmrTimerCount_4.Enabled = True
                     tmrTXTimer.Interval = 30000
                     tmrTimerCount_4.Interval = 1000
-                    gbTxTimer_4.Text = "TX Timer - " & vars.Interval
+                    gbTxTimer_4.Text = "TX Timer - " & vars.TXTimeLeft
                     chkTimer_4.Visible = False
                 End If
             Else        'timer is off
@@ -420,7 +420,7 @@ Partial Public Class frmAlignKM4000
                     tmrTimerCount_4.Enabled = True
                     tmrTXTimer.Interval = 30000
                     tmrTimerCount_4.Interval = 1000
-                    gbTxTimer_4.Text = "TX Timer - " & vars.Interval
+                    gbTxTimer_4.Text = "TX Timer - " & vars.TXTimeLeft
                     chkTimer_4.Visible = False
                 End If
             Else        'timer is off
@@ -521,7 +521,7 @@ Partial Public Class frmAlignKM4000
             vars.ServCommand = "C"
             tmrTXTimer.Interval = 30000
             tmrTXTimer.Enabled = True
-            vars.Interval = 30
+            vars.TXTimeLeft = 30
             SendIt()
 
             ' Trim$ removes the space Str adds, so index 2 sends "P2". With nothing selected,

@@ -545,7 +545,7 @@ Module vars
     Public DespPos As Integer
     Public DecDesp As Boolean
     Public Const Flash As Integer = 9
-    Public Interval As Integer
+    Public TXTimeLeft As Integer
     Public ExtExpIn As Integer
     Public ExtExpOut As Integer
     Public L2 As String
