@@ -1,10 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Public Class frmAlignKM4000
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Every control field below stays Nothing until InitializeComponent has run, so nothing in
-    ''' this constructor may touch a control before that call.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -12,12 +8,7 @@
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes the base Dispose run even when disposing the component list throws, so
-        ' the window handle and child controls are still released.
         Try
-            ' When disposing is False the call comes from the finalizer, where other managed
-            ' objects must not be touched. components can also be Nothing, and this check keeps
-            ' that case from raising a NullReferenceException.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
@@ -182,8 +173,5 @@
     Dim AuxState As Boolean
     Dim AlertState As Boolean
     Dim ExtPowerState As Boolean
-    ''' <summary>
-    ''' Set explicitly to False, the same value a Boolean field gets by default.
-    ''' </summary>
     Private Loading As Boolean = False
 End Class
