@@ -329,7 +329,7 @@ Public Class MDIParent1
                 If vars.ProductLoaded(i) = True Then
                 End If
             Next
-            ' Only products 3 and 4 get SaveLastOne on close, and any error there is swallowed.
+            ' Only the KM4000 and KM3000 get SaveLastOne on close, and any error there is swallowed.
             SaveLastOne(ProductType.KM4000) 'last selected
             SaveLastOne(ProductType.KM3000) 'last selected
         Catch
@@ -509,7 +509,7 @@ Public Class MDIParent1
                 ' There is a fixed 100 ms wait between closing and reopening the same port.
                 Threading.Thread.Sleep(100)
             End If
-            ' RTS is held low when opening. The designer default is True, and for product 4 the
+            ' RTS is held low when opening. The designer default is True, and for the KM3000 the
             ' despatcher key handlers drive RTS high only while space is held.
             MSComm.RTSEnable = False
             MSComm.CommPort = vars.CurrentComPort
@@ -607,10 +607,10 @@ Public Class MDIParent1
                     If vars.FirstTry = True Then
                         Select Case vars.Product
                             Case ProductType.KG510, ProductType.KG510B
-                                ' The speed is hunted only for products 1 and 2, and only while
+                                ' The speed is hunted only for the KG510 and KG510B, and only while
                                 ' FirstTry is True. After the decrement, SerialRetry 4 gives 9600,
                                 ' 3 gives 4800, 2 gives 19200, 1 gives 9600 and 0 gives 4800.
-                                ' Products 3 and 4 reopen at the speed they already had.
+                                ' The KM4000 and KM3000 reopen at the speed they already had.
                                 Select Case vars.SerialRetry Mod 3
                                     Case 0
                                         vars.ComSpeed = "4800,N,8,1"
@@ -1272,7 +1272,7 @@ Public Class MDIParent1
             OpenACommPort()
             Select Case vars.Product
                 Case ProductType.KM3000
-                    ' Mode becomes 6 only for products 3 and 4. Other products keep the mode value
+                    ' Mode becomes Desp only for the KM4000 and KM3000. Other products keep the mode value
                     ' they had.
                     vars.Mode = OperationMode.Desp
                 Case ProductType.KM4000
@@ -1589,7 +1589,7 @@ Public Class MDIParent1
                     vars.SerialTask = vars.ReadEEprom
                     vars.IntelAmount = 6
                     ' The ESN read takes 6 bytes at address 32*63*8 = 16128, ending at 16134. Only
-                    ' product 3 sends it.
+                    ' the KM4000 sends it.
                     vars.IntelAddr = 32 * 63 * 8
                     vars.IntelEndAddr = 32 * 63 * 8 + 6
                     vars.IntelCommand = vars.ReadEEprom
@@ -1622,8 +1622,8 @@ Public Class MDIParent1
                     vars.IntelCommand = vars.ReadVersion
                     vars.IntelData = ""
                     SendIntel()
-                    ' Products 3 and 4 send "0B" here and product 2 below; product 1 sends
-                    ' nothing and leaves DoingVersion unchanged.
+                    ' The KM4000 and KM3000 send "0B" here and the KG510B below; the KG510
+                    ' sends nothing and leaves DoingVersion unchanged.
                     vars.DoingVersion = 2
                 Case ProductType.KG510B
                     vars.SerialTask = vars.ReadVersion

@@ -411,7 +411,7 @@ Module funcs
                         Case ProductType.KG510B
                             Mid(EE5X, (CInt("&h" & Message.Address) * 2) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
                         Case ProductType.KG510
-                            ' This equals (address - 5888) * 2, because the product 1 buffer
+                            ' This equals (address - 5888) * 2, because the KG510 buffer
                             ' begins at radio address 5888.
                             Mid(EEDataBuffer, (((CInt("&h" & Message.Address) * 2)) - 11776) + 1, CInt("&h" & Message.Count) * 2) = Message.Buffer
                     End Select
@@ -827,7 +827,7 @@ Module funcs
 
                                 If SerialTask = WriteEEprom Then
                                     If Product = ProductType.KM4000 Then
-                                        ' For product 3, once a write reaches the window &H3D00 to
+                                        ' For the KM4000, once a write reaches the window &H3D00 to
                                         ' &H3FFF, the next block goes to &H4000 and the rest of
                                         ' the window is left unwritten. With 32-byte blocks the
                                         ' sequence is &H3CE0, &H3D00, then &H4000.
@@ -844,7 +844,7 @@ Module funcs
                                         Case ProductType.KG510B, ProductType.KM4000
                                             IntelData = Mid(EEDataBuffer, (IntelAddr * 2) + 1, IntelAmount * 2)
                                         Case ProductType.KG510
-                                            ' Product 1's image starts at radio address 5888, so
+                                            ' The KG510's image starts at radio address 5888, so
                                             ' address 5920 maps to buffer position 65.
                                             IntelData = Mid(EEDataBuffer, ((IntelAddr - 5888) * 2) + 1, IntelAmount * 2)
                                     End Select
@@ -931,7 +931,7 @@ Module funcs
                                     Beep()
                                     MDIParent1.Timer1.Enabled = False
                                     If ProgMode = ProgRead Then
-                                        ' Product 1 reads into EEDataBuffer, so the image is
+                                        ' The KG510 reads into EEDataBuffer, so the image is
                                         ' copied into EE5N before unpacking.
                                         EE5N = EEDataBuffer
                                         frmProgKF510_n.UnPackEE5N()
@@ -1090,7 +1090,7 @@ Module funcs
                                         MDIParent1.txtVersion.Visible = True
                                         MDIParent1.txtVersion.Text = MDIParent1.txtVersion.Text & " " & versionText
                                         Console.WriteLine(MDIParent1.txtVersion.Text)
-                                        ' Product 3 expects DoingVersion replies, and the radio is
+                                        ' The KM4000 expects DoingVersion replies, and the radio is
                                         ' reset only after the last one.
                                         DoingVersion = DoingVersion - 1
                                         If DoingVersion = 0 Then

@@ -658,9 +658,6 @@ Module vars
     Public RotateIn As Integer
     Public appData As String = ""
     Public ComArray(32) As Integer
-    ''' <summary>
-    ''' MAX_SER starts at 2, which equals MAX_57600.
-    ''' </summary>
     Public MAX_SER As Integer = MAX_57600
     Public ComDelay As Integer = 2
     ''' <summary>
